@@ -4,32 +4,32 @@ Option Explicit On
 Partial Public Class frmDBS0030
     Inherits frmUmaBase
 
-    Friend WithEvents lblHKijoHeichiUma As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoHeichiChaku As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoHeichiShussou As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoShogaiUma As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoShogaiChaku As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoShogaiShussou As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriHeichiUma As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriHeichiChaku As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriHeichiShussou As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriShogaiUma As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriShogaiChaku As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriShogaiShussou As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoHeichiGrade As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoHeichiDate As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoShogaiGrade As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHKijoShogaiDate As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriHeichiGrade As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriHeichiDate As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriShogaiGrade As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblHShoriShogaiDate As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblJushoShoriGrade3 As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblJushoShoriDate3 As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblJushoShoriGrade2 As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblJushoShoriDate2 As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblJushoShoriGrade1 As DRADEREXControl.DRADEREXLabel
-    Friend WithEvents lblJushoShoriDate1 As DRADEREXControl.DRADEREXLabel
+    Friend WithEvents lblHKijoHeichiUma As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoHeichiChaku As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoHeichiShussou As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoShogaiUma As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoShogaiChaku As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoShogaiShussou As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriHeichiUma As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriHeichiChaku As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriHeichiShussou As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriShogaiUma As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriShogaiChaku As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriShogaiShussou As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoHeichiGrade As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoHeichiDate As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoShogaiGrade As AMSControl.AMSLabel
+    Friend WithEvents lblHKijoShogaiDate As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriHeichiGrade As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriHeichiDate As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriShogaiGrade As AMSControl.AMSLabel
+    Friend WithEvents lblHShoriShogaiDate As AMSControl.AMSLabel
+    Friend WithEvents lblJushoShoriGrade3 As AMSControl.AMSLabel
+    Friend WithEvents lblJushoShoriDate3 As AMSControl.AMSLabel
+    Friend WithEvents lblJushoShoriGrade2 As AMSControl.AMSLabel
+    Friend WithEvents lblJushoShoriDate2 As AMSControl.AMSLabel
+    Friend WithEvents lblJushoShoriGrade1 As AMSControl.AMSLabel
+    Friend WithEvents lblJushoShoriDate1 As AMSControl.AMSLabel
 
 #Region "　プロパティ　"
 
@@ -94,7 +94,7 @@ Partial Public Class frmDBS0030
             If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
 
             'リンク先フォームに渡すデータ取得
-            lstrCode = CType(sender, DRADEREXControl.DRADEREXLabel).Tag.ToString
+            lstrCode = CType(sender, AMSControl.AMSLabel).Tag.ToString
 
             'Form表示
             CType(Me.ParentForm, frmUmaMain).GsbOpenFromJumpList(3, lstrCode, Me, "", lstrRaceCode)
@@ -118,7 +118,7 @@ Partial Public Class frmDBS0030
             If e.Button <> System.Windows.Forms.MouseButtons.Left Then Exit Sub
 
             'タグ取得
-            lstrTag = CType(sender, DRADEREXControl.DRADEREXLabel).Tag.ToString
+            lstrTag = CType(sender, AMSControl.AMSLabel).Tag.ToString
 
             ' A tag that is not an integer, or is negative, opens nothing. For example, "-1" or ""
             ' is ignored without an error.
@@ -152,7 +152,7 @@ Partial Public Class frmDBS0030
             If e.Button <> System.Windows.Forms.MouseButtons.Left Then Exit Sub
 
             'タグ取得
-            lstrTag = CType(sender, DRADEREXControl.DRADEREXLabel).Tag.ToString
+            lstrTag = CType(sender, AMSControl.AMSLabel).Tag.ToString
 
             If Integer.TryParse(lstrTag, llngTag) = True Then
                 If llngTag >= 0 Then

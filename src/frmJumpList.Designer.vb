@@ -28,8 +28,8 @@ Partial Class frmJumpList
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.cmdClose = New DRADEREXControl.DRADEREXButton(Me.components)
-        Me.dgvJumplist = New DRADEREXControl.DRADEREXGridView(Me.components)
+        Me.cmdClose = New AMSControl.AMSButton(Me.components)
+        Me.dgvJumplist = New AMSControl.AMSGridView(Me.components)
         Me.SYUBETSUCODE = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.SYUBETSU = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DISP_NM = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -41,7 +41,7 @@ Partial Class frmJumpList
         Me.RACE_NICHIJI = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.RACE_NUMBER = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.RACE_DATAKBN = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.cmdSentaku = New DRADEREXControl.DRADEREXButton(Me.components)
+        Me.cmdSentaku = New AMSControl.AMSButton(Me.components)
         CType(Me.dgvJumplist, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -224,10 +224,10 @@ Partial Class frmJumpList
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents cmdClose As DRADEREXControl.DRADEREXButton
-    Friend WithEvents dgvJumplist As DRADEREXControl.DRADEREXGridView
+    Friend WithEvents cmdClose As AMSControl.AMSButton
+    Friend WithEvents dgvJumplist As AMSControl.AMSGridView
     Friend WithEvents NM As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents cmdSentaku As DRADEREXControl.DRADEREXButton
+    Friend WithEvents cmdSentaku As AMSControl.AMSButton
     Friend WithEvents SYUBETSUCODE As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents SYUBETSU As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DISP_NM As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -1,8 +1,8 @@
 Option Explicit On
 
-Imports DRADEREXControl
-Imports DRADEREXBase
-Imports DraderexDB
+Imports AMSControl
+Imports AMSBase
+Imports AmsDb
 Imports UmaJVData
 
 Partial Public Class frmSBH0020
@@ -27,13 +27,13 @@ Partial Public Class frmSBH0020
         ' pnlUmaban1. It advances once per row in both modes.
         Dim vRecActive As Integer
         Dim vRetCode As Integer
-        Dim objJvn As DRADEREXDatabase.DRADEREXDatabase
+        Dim objJvn As AMSDatabase.AMSDatabase
 
         '現在アクティブになっているレコード番号保持
         vRecActive = 1
 
         ' One database object serves every silks lookup in this call.
-        objJvn = New DRADEREXDatabase.DRADEREXDatabase(clsJvnDb)
+        objJvn = New AMSDatabase.AMSDatabase(clsJvnDb)
 
         With Me
 
@@ -122,7 +122,7 @@ Partial Public Class frmSBH0020
                             vFuku_ImgIndex.SetIndex()
 
                             '画像データ取得(5778)
-                            vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, DraderexDb.DraderexDb.COMPPARE.EQ, DraderexDb.DraderexDb.READMODE.READ, vDatabuff, Nothing)
+                            vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQ, AmsDb.AmsDb.READMODE.READ, vDatabuff, Nothing)
 
 
                             ' On a non-zero code from the silks lookup, code 16 retries with the
@@ -136,7 +136,7 @@ Partial Public Class frmSBH0020
                                     vFuku_ImgIndex.SetIndex()
 
                                     '画像データ取得(5778)
-                                    vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, DraderexDb.DraderexDb.COMPPARE.EQ, DraderexDb.DraderexDb.READMODE.READ, vDatabuff, Nothing)
+                                    vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQ, AmsDb.AmsDb.READMODE.READ, vDatabuff, Nothing)
 
 
                                     ' The fallback logs any code other than 0 and 16, so code 16
@@ -165,7 +165,7 @@ Partial Public Class frmSBH0020
                                     vFuku_ImgIndex.SetIndex()
 
                                     '画像データ取得(5778)
-                                    vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, DraderexDb.DraderexDb.COMPPARE.EQ, DraderexDb.DraderexDb.READMODE.READ, vDatabuff, Nothing)
+                                    vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQ, AmsDb.AmsDb.READMODE.READ, vDatabuff, Nothing)
 
 
                                     If vRetCode <> 0 AndAlso
@@ -660,7 +660,7 @@ Partial Public Class frmSBH0020
                             vFuku_ImgIndex.SetIndex()
 
                             '画像データ取得(5778)
-                            vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, DraderexDb.DraderexDb.COMPPARE.EQ, DraderexDb.DraderexDb.READMODE.READ, vDatabuff, Nothing)
+                            vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQ, AmsDb.AmsDb.READMODE.READ, vDatabuff, Nothing)
 
 
                             If vRetCode <> 0 Then
@@ -672,7 +672,7 @@ Partial Public Class frmSBH0020
                                     vFuku_ImgIndex.SetIndex()
 
                                     '画像データ取得(5778)
-                                    vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, DraderexDb.DraderexDb.COMPPARE.EQ, DraderexDb.DraderexDb.READMODE.READ, vDatabuff, Nothing)
+                                    vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQ, AmsDb.AmsDb.READMODE.READ, vDatabuff, Nothing)
 
 
                                     If vRetCode <> 0 AndAlso
@@ -697,7 +697,7 @@ Partial Public Class frmSBH0020
                                     vFuku_ImgIndex.SetIndex()
 
                                     '画像データ取得(5778)
-                                    vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, DraderexDb.DraderexDb.COMPPARE.EQ, DraderexDb.DraderexDb.READMODE.READ, vDatabuff, Nothing)
+                                    vRetCode = GfnDataSelect(objJvn, "FUKU_IMG", 0, vFuku_ImgIndex.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQ, AmsDb.AmsDb.READMODE.READ, vDatabuff, Nothing)
 
 
                                     If vRetCode <> 0 AndAlso

@@ -88,7 +88,7 @@ Public Class frmSDL0010
 
     End Sub
 
-    Private Sub frmSDL0010_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmSDL0010_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             Dim BlnKeyCheck As Boolean = False
             ' The arrow keys move the shared current day: up and down by seven days, left and
