@@ -178,6 +178,95 @@ Public Class frmSDL0010
         End Try
     End Sub
 
+    '----------
+    'worker処理
+    '----------
+    ''' <summary>
+    ''' Reads the chosen year's races (JV_RA_RACE index 0, by year) and fills the meeting days with
+    ''' their day codes, and one list row per day and course whose 重賞案内 names that meeting's
+    ''' graded races. A meeting stays data kind 9 (grey) only when all its races are 9.
+    ''' </summary>
+    Private Sub bgw_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+        Dim dbJvd As New AMSDatabase.AMSDatabase(clsJvnDb)
+        Dim JVRACE As New JVLink_Stluct.JV_RA_RACE
+        Dim JVRACEIDX As New JVData_IndexInf.JV_RA_RACE_INDEX_0
+        Dim dtWork As DataTable = MdtData.Clone()
+        Dim lstKaisai As New List(Of DateTime)
+        Dim lstYoubiCD As New List(Of String)
+        Dim drRow As DataRow = Nothing
+        Dim intRet As Integer
+        Dim intMode As Integer = AmsDb.AmsDb.READMODE.READ_KEY_EQUAL
+        Dim strData As String = ""
+        Dim strGrade As String
+
+        Try
+            MdicSchedule.Clear()
+
+            JVRACEIDX.Initialize()
+            JVRACEIDX.Year = nudKaisaiYear.Text
+            JVRACEIDX.SetIndex()
+
+            Do
+                intRet = mdlUmaCmn.GfnDataSelect(dbJvd, "JV_RA_RACE", 0, JVRACEIDX.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQUAL, intMode, strData, bgw)
+                If intRet = AmsDb.AmsDb.DB_DATA_NOTHING OrElse intRet = AmsDb.AmsDb.DB_DATA_NOTHING_AND_END_READ Then Exit Do
+                If intRet <> 0 Then
+                    GfnSetRetryFlag(Me, intRet)
+                    Return
+                End If
+                intMode = AmsDb.AmsDb.READMODE.NEXT
+
+                JVRACE.Initialize()
+                JVRACE.SetData(strData)
+
+                '削除データは除く
+                If JVRACE.head.DataKubun <> "0" Then
+                    Dim dtmDay As New DateTime(CInt(JVRACE.id.Year), CInt(JVRACE.id.MonthDay.Substring(0, 2)), CInt(JVRACE.id.MonthDay.Substring(2, 2)))
+                    If MdicSchedule.ContainsKey(dtmDay) = False Then
+                        MdicSchedule.Add(dtmDay, New Dictionary(Of String, DataRow))
+                        lstKaisai.Add(dtmDay)
+                        lstYoubiCD.Add(JVRACE.RaceInfo.YoubiCD)
+                    End If
+
+                    '開催（日・競馬場）ごとに１行
+                    If MdicSchedule(dtmDay).TryGetValue(JVRACE.id.JyoCD, drRow) = False Then
+                        drRow = dtWork.NewRow
+                        drRow("NICHIJI") = dtmDay.ToString("yyyy/MM/dd")
+                        drRow("KEIBAJO_CD") = JVRACE.id.JyoCD
+                        drRow("KEIBAJO_MEI") = JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(JVRACE.id.JyoCD)
+                        drRow("KAISU") = JVRACE.id.Kaiji
+                        drRow("NISSU") = JVRACE.id.Nichiji
+                        drRow("RACE_MEI") = ""
+                        drRow("DATA_KBN") = JVRACE.head.DataKubun
+                        MdicSchedule(dtmDay).Add(JVRACE.id.JyoCD, drRow)
+                    End If
+                    If JVRACE.head.DataKubun <> "9" Then drRow("DATA_KBN") = JVRACE.head.DataKubun
+
+                    '重賞案内（G1～G3、グレードなし重賞、J・G1～J・G3）
+                    If {"A", "B", "C", "D", "F", "G", "H"}.Contains(JVRACE.GradeCD) Then
+                        strGrade = GfnChkJapanGrade(JVRACE.id.Year, JVRACE.RaceInfo.TokuNum, JVRACE.GradeCD, JVRACE.RaceInfo.Hondai)
+                        drRow("RACE_MEI") = drRow("RACE_MEI").ToString & IIf(drRow("RACE_MEI").ToString = "", "", "、") & _
+                                            JVRACE.RaceInfo.Hondai.Trim & IIf(strGrade = "", "", "(" & strGrade & ")")
+                    End If
+                End If
+
+                If bgw.CancellationPending Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
+            Loop
+
+            MintKaisaiCnt = lstKaisai.Count
+            MdtmKaisai = lstKaisai.ToArray
+            MstrYoubiCD = lstYoubiCD.ToArray
+
+        Catch ex As Exception
+            GsbError(ex.ToString)
+        Finally
+            dbJvd = Nothing
+        End Try
+
+    End Sub
+
     Private Sub bgw_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgw.RunWorkerCompleted
 
         Try

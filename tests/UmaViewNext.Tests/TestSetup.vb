@@ -1,0 +1,2 @@
+' WinForms under Mono runs on one UI thread: the test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
