@@ -31,6 +31,7 @@ Namespace AmsPrint
 
         Public Const ERR_NO_PRINTER As Integer = 1
         Public Const ERR_PRINT As Integer = 2
+        Private Const PRINT_DPI As Integer = 300
 
         Public Property DocumentName As String = ""
         Public Property PrintFormatPageInfo As String = ""
@@ -93,14 +94,25 @@ Namespace AmsPrint
         End Sub
 
         Private Sub sbPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
-            ' 描画の原点を用紙の左上に合わせる(HardMargin は 1/100 インチ)
-            e.Graphics.PageUnit = GraphicsUnit.Millimeter
-            e.Graphics.TranslateTransform(-e.PageSettings.HardMarginX * 0.254F, -e.PageSettings.HardMarginY * 0.254F)
-            DrawPage(e.Graphics)
+            ' Mono(libgdiplus)のプリンタ用 Graphics は文字の位置と単位を正しく扱わないので、
+            ' ページを画像に描いてから用紙いっぱいに貼る(原点は用紙の左上、HardMargin は 1/100 インチ)
+            Using bmp As New Bitmap(CInt(e.PageBounds.Width * PRINT_DPI / 100), CInt(e.PageBounds.Height * PRINT_DPI / 100))
+                bmp.SetResolution(PRINT_DPI, PRINT_DPI)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    g.Clear(Color.White)
+                    DrawPage(g)
+                End Using
+                e.Graphics.PageUnit = GraphicsUnit.Display
+                e.Graphics.DrawImage(bmp, -e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY, e.PageBounds.Width, e.PageBounds.Height)
+            End Using
             e.HasMorePages = False
         End Sub
 
-        ''' <summary>レイアウトの全項目を Graphics へ描く(単位 mm、原点は用紙の左上)。</summary>
+        ''' <summary>
+        ''' レイアウトの全項目を Graphics へ描く(原点は用紙の左上)。
+        ''' Mono(libgdiplus)は PageUnit が mm だと文字を描かないので、ピクセル単位で描き mm は自分で換算する。
+        ''' 印刷時は画像(PRINT_DPI)に描く。
+        ''' </summary>
         Friend Sub DrawPage(ByVal g As Graphics)
             Dim lstLines As List(Of String) = fnLayoutLines()
             Dim strPage() As String = lstLines(0).Split(","c)
@@ -110,7 +122,9 @@ Namespace AmsPrint
             Dim dicFill As Dictionary(Of String, String) = fnToDictionary(FillColorData)
             Dim dicLine As Dictionary(Of String, String) = fnToDictionary(LineColorData)
 
-            g.PageUnit = GraphicsUnit.Millimeter
+            g.PageUnit = GraphicsUnit.Pixel
+            Dim kx As Single = g.DpiX / 25.4F
+            Dim ky As Single = g.DpiY / 25.4F
             g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
 
             For intLine As Integer = 1 To lstLines.Count - 1
@@ -118,7 +132,7 @@ Namespace AmsPrint
                 ReDim Preserve f(9)
                 Dim strName As String = If(f(0), "").Trim
                 Dim strKind As String = If(f(1), "").Trim.ToLower
-                Dim rc As New RectangleF(fnNum(f(2)), fnNum(f(3)), fnNum(f(4)), fnNum(f(5)))
+                Dim rc As New RectangleF(fnNum(f(2)) * kx, fnNum(f(3)) * ky, fnNum(f(4)) * kx, fnNum(f(5)) * ky)
                 Dim sngSize As Single = fnNum(f(6))
                 Dim strAlign As String = If(f(7), "").Trim.ToUpper
                 Dim blnBorder As Boolean = If(f(8), "").Trim = "1"
@@ -126,7 +140,7 @@ Namespace AmsPrint
 
                 Select Case strKind
                     Case "line"
-                        Using pen As New Pen(clrLine, If(sngSize > 0, sngSize, 0.2F))
+                        Using pen As New Pen(clrLine, If(sngSize > 0, sngSize, 0.2F) * kx)
                             g.DrawLine(pen, rc.X, rc.Y, rc.Right, rc.Bottom)
                         End Using
                         Continue For
@@ -154,23 +168,27 @@ Namespace AmsPrint
                 End Select
 
                 If blnBorder Then
-                    Using pen As New Pen(clrLine, 0.2F)
+                    Using pen As New Pen(clrLine, 0.2F * kx)
                         g.DrawRectangle(pen, rc.X, rc.Y, rc.Width, rc.Height)
                     End Using
                 End If
             Next
         End Sub
 
-        ''' <summary>文字を枠内に書く。入りきらなければ文字を小さくする。V は 1 文字ずつ縦に並べる。</summary>
+        ''' <summary>
+        ''' 文字を枠内に書く。横書きは幅で折り返し、入りきらなければ文字を小さくする(3pt まで)。
+        ''' V は 1 文字ずつ上から縦に並べる。
+        ''' </summary>
         Private Shared Sub sbDrawText(ByVal g As Graphics, ByVal strText As String, ByVal rc As RectangleF, ByVal strFont As String, ByVal sngSize As Single, ByVal strAlign As String, ByVal clrFore As Color)
-            Using sf As New StringFormat(StringFormatFlags.NoWrap), br As New SolidBrush(clrFore)
+            Using sf As New StringFormat, br As New SolidBrush(clrFore)
                 sf.LineAlignment = StringAlignment.Center
                 sf.Alignment = If(strAlign = "L", StringAlignment.Near, If(strAlign = "R", StringAlignment.Far, StringAlignment.Center))
 
+                strText = strText.Replace(vbCrLf, vbLf)
                 If strAlign = "V" Then
-                    ' 1 文字の高さは文字サイズ(pt)の mm 換算。縦に入りきらなければ縮める
-                    Dim sngStep As Single = Math.Min(sngSize * 25.4F / 72.0F, rc.Height / strText.Length)
-                    Using fnt As New Font(strFont, Math.Min(sngSize, sngStep * 72.0F / 25.4F), GraphicsUnit.Point)
+                    ' 1 文字の高さは文字サイズ(pt)のピクセル換算。縦に入りきらなければ縮める
+                    Dim sngStep As Single = Math.Min(sngSize * g.DpiY / 72.0F, rc.Height / strText.Length)
+                    Using fnt As New Font(strFont, Math.Min(sngSize, sngStep * 72.0F / g.DpiY), GraphicsUnit.Point)
                         For i As Integer = 0 To strText.Length - 1
                             g.DrawString(strText.Substring(i, 1), fnt, br, New RectangleF(rc.X, rc.Y + i * sngStep, rc.Width, sngStep), sf)
                         Next
@@ -178,15 +196,18 @@ Namespace AmsPrint
                     Exit Sub
                 End If
 
-                Dim fnt2 As New Font(strFont, sngSize, GraphicsUnit.Point)
-                Dim szText As SizeF = g.MeasureString(strText, fnt2, New PointF(0, 0), sf)
-                If szText.Width > rc.Width AndAlso szText.Width > 0 Then
-                    Dim sngNew As Single = Math.Max(sngSize * rc.Width / szText.Width, 3.0F)
-                    fnt2.Dispose()
-                    fnt2 = New Font(strFont, sngNew, GraphicsUnit.Point)
-                End If
-                g.DrawString(strText, fnt2, br, rc, sf)
-                fnt2.Dispose()
+                ' 枠線に付かないよう左右を 0.4mm 空ける
+                rc.Inflate(-0.4F * g.DpiX / 25.4F, 0)
+                Do
+                    Using fnt As New Font(strFont, sngSize, GraphicsUnit.Point)
+                        Dim sz As SizeF = g.MeasureString(strText, fnt, New SizeF(rc.Width, 10000), sf)
+                        If sngSize <= 3 OrElse (sz.Width <= rc.Width + 0.01 AndAlso sz.Height <= rc.Height + 0.01) Then
+                            g.DrawString(strText, fnt, br, rc, sf)
+                            Exit Do
+                        End If
+                    End Using
+                    sngSize = Math.Max(sngSize * 0.9F, 3.0F)
+                Loop
             End Using
         End Sub
 

@@ -1,7 +1,8 @@
 ' JV-Data record structures (JVLink_Stluct): the records JvLinkConnect stores in the JV_* tables
 ' and the screens read back. Each record is fixed-width Shift_JIS text; positions are 1-based byte
-' offsets as in the JV-Data format. Shared nested structures come first; each has Initialize,
-' SetData(bytes, position) and SIZE (its width in bytes).
+' offsets as in the JV-Data format (LENGTH: the record's length with its CR LF). Nested structures
+' read themselves with SetData(bytes, position) and give their width as SIZE; the shared ones, which
+' come first, also have Initialize. GetFieldInfo is the table JvLinkConnect creates for a record.
 Namespace UmaJVData
 
     Public Module JVLink_Stluct
@@ -960,6 +961,1201 @@ Namespace UmaJVData
             End Sub
             Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
                 Return RaceTableFields(LENGTH)
+            End Function
+        End Structure
+
+#End Region
+
+#Region "WF, TK, RC, CS, HC, DM, TM, CK"
+
+        ''' <summary>重勝式対象レース情報 (8)</summary>
+        Public Structure WF_RACE_INFO
+            Public Const SIZE As Integer = 8
+            Public JyoCD As String      '2
+            Public Kaiji As String      '2
+            Public Nichiji As String    '2
+            Public RaceNum As String    '2
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                JyoCD = MidB(bytData, intPos, 2)
+                Kaiji = MidB(bytData, intPos + 2, 2)
+                Nichiji = MidB(bytData, intPos + 4, 2)
+                RaceNum = MidB(bytData, intPos + 6, 2)
+            End Sub
+        End Structure
+
+        ''' <summary>有効票数情報 (11)</summary>
+        Public Structure WF_YUKO_HYO_INFO
+            Public Const SIZE As Integer = 11
+            Public Yuko_Hyo As String   '11
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Yuko_Hyo = MidB(bytData, intPos, 11)
+            End Sub
+        End Structure
+
+        ''' <summary>重勝式払戻情報 (29)</summary>
+        Public Structure WF_PAY_INFO
+            Public Const SIZE As Integer = 29
+            Public Kumiban As String        '10 組番 (5レースの馬番)
+            Public Pay As String            '9 払戻金
+            Public Tekichu_Hyo As String    '10 的中票数
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Kumiban = MidB(bytData, intPos, 10)
+                Pay = MidB(bytData, intPos + 10, 9)
+                Tekichu_Hyo = MidB(bytData, intPos + 19, 10)
+            End Sub
+        End Structure
+
+        ''' <summary>WF 重勝式(WIN5) (7215); key: KaisaiDate (fields Year, MonthDay)</summary>
+        Public Structure JV_WF_INFO
+            Public Const LENGTH As Integer = 7215
+            Public head As RECORD_ID                        '1
+            Public KaisaiDate As YMD                        '12 開催年月日
+            Public WFRaceInfo() As WF_RACE_INFO             '22 (x 5)
+            Public Hatsubai_Hyo As String                   '68 (11) 重勝式発売票数
+            Public WFYukoHyoInfo() As WF_YUKO_HYO_INFO      '79 (x 5) 有効票数 (1-5レース目)
+            Public HenkanFlag As String                     '134 (1) 返還フラグ
+            Public FuseiritsuFlag As String                 '135 (1) 不成立フラグ
+            Public TekichunashiFlag As String               '136 (1) 的中無フラグ
+            Public COShoki As String                        '137 (15) キャリーオーバー金額初期
+            Public COZanDaka As String                      '152 (15) キャリーオーバー金額残高
+            Public WFPayInfo() As WF_PAY_INFO               '167 (x 243)
+            Public Sub Initialize()
+                SetData("")
+            End Sub
+            Public Sub SetData(ByRef strBuff As String)
+                Dim bytData() As Byte = AMSDatabase.AMSDatabase.Str2Byte(strBuff)
+                head.SetData(bytData, 1)
+                KaisaiDate.SetData(bytData, 12)
+                ReDim WFRaceInfo(4)
+                ReDim WFYukoHyoInfo(4)
+                For i As Integer = 0 To 4
+                    WFRaceInfo(i).SetData(bytData, 22 + WF_RACE_INFO.SIZE * i)
+                    WFYukoHyoInfo(i).SetData(bytData, 79 + WF_YUKO_HYO_INFO.SIZE * i)
+                Next
+                Hatsubai_Hyo = MidB(bytData, 68, 11)
+                HenkanFlag = MidB(bytData, 134, 1)
+                FuseiritsuFlag = MidB(bytData, 135, 1)
+                TekichunashiFlag = MidB(bytData, 136, 1)
+                COShoki = MidB(bytData, 137, 15)
+                COZanDaka = MidB(bytData, 152, 15)
+                ReDim WFPayInfo(242)
+                For i As Integer = 0 To 242
+                    WFPayInfo(i).SetData(bytData, 167 + WF_PAY_INFO.SIZE * i)
+                Next
+            End Sub
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                                   Fld("Year", 4, True), Fld("MonthDay", 4, True))
+            End Function
+        End Structure
+
+        ''' <summary>登録馬毎情報 (70)</summary>
+        Public Structure TOKUUMA_INFO
+            Public Const SIZE As Integer = 70
+            Public Num As String                '3 連番
+            Public KettoNum As String           '10
+            Public Bamei As String              '36
+            Public UmaKigoCD As String          '2
+            Public SexCD As String              '1
+            Public TozaiCD As String            '1
+            Public ChokyosiCode As String       '5
+            Public ChokyosiRyakusyo As String   '8
+            Public Futan As String              '3 (0.1kg)
+            Public Koryu As String              '1 交流区分
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Num = MidB(bytData, intPos, 3)
+                KettoNum = MidB(bytData, intPos + 3, 10)
+                Bamei = MidB(bytData, intPos + 13, 36)
+                UmaKigoCD = MidB(bytData, intPos + 49, 2)
+                SexCD = MidB(bytData, intPos + 51, 1)
+                TozaiCD = MidB(bytData, intPos + 52, 1)
+                ChokyosiCode = MidB(bytData, intPos + 53, 5)
+                ChokyosiRyakusyo = MidB(bytData, intPos + 58, 8)
+                Futan = MidB(bytData, intPos + 66, 3)
+                Koryu = MidB(bytData, intPos + 69, 1)
+            End Sub
+        End Structure
+
+        ''' <summary>TK 特別登録馬 (21657)</summary>
+        Public Structure JV_TK_TOKUUMA
+            Public Const LENGTH As Integer = 21657
+            Public head As RECORD_ID
+            Public id As RACE_ID
+            Public RaceInfo As RACE_INFO            '28
+            Public GradeCD As String                '615 (1)
+            Public JyokenInfo As RACE_JYOKEN        '616
+            Public Kyori As String                  '637 (4)
+            Public TrackCD As String                '641 (2)
+            Public TorokuTosu As String             '653 (3)
+            Public TokuUmaInfo() As TOKUUMA_INFO    '656 (x 300)
+            Public Sub Initialize()
+                SetData("")
+            End Sub
+            Public Sub SetData(ByRef strBuff As String)
+                Dim bytData() As Byte = AMSDatabase.AMSDatabase.Str2Byte(strBuff)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                RaceInfo.SetData(bytData, 28)
+                GradeCD = MidB(bytData, 615, 1)
+                JyokenInfo.SetData(bytData, 616)
+                Kyori = MidB(bytData, 637, 4)
+                TrackCD = MidB(bytData, 641, 2)
+                TorokuTosu = MidB(bytData, 653, 3)
+                ReDim TokuUmaInfo(299)
+                For i As Integer = 0 To 299
+                    TokuUmaInfo(i).SetData(bytData, 656 + TOKUUMA_INFO.SIZE * i)
+                Next
+            End Sub
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH)
+            End Function
+        End Structure
+
+        ''' <summary>レコード保持馬情報 (130)</summary>
+        Public Structure RECUMA_INFO
+            Public Const SIZE As Integer = 130
+            Public KettoNum As String       '10
+            Public Bamei As String          '36
+            Public UmaKigoCD As String      '2
+            Public SexCD As String          '1
+            Public ChokyosiCode As String   '5
+            Public ChokyosiName As String   '34
+            Public Futan As String          '3
+            Public KisyuCode As String      '5
+            Public KisyuName As String      '34
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                KettoNum = MidB(bytData, intPos, 10)
+                Bamei = MidB(bytData, intPos + 10, 36)
+                UmaKigoCD = MidB(bytData, intPos + 46, 2)
+                SexCD = MidB(bytData, intPos + 48, 1)
+                ChokyosiCode = MidB(bytData, intPos + 49, 5)
+                ChokyosiName = MidB(bytData, intPos + 54, 34)
+                Futan = MidB(bytData, intPos + 88, 3)
+                KisyuCode = MidB(bytData, intPos + 91, 5)
+                KisyuName = MidB(bytData, intPos + 96, 34)
+            End Sub
+        End Structure
+
+        ''' <summary>RC レコードマスタ (501)</summary>
+        Public Structure JV_RC_RECORD
+            Public Const LENGTH As Integer = 501
+            Public head As RECORD_ID
+            Public RecInfoKubun As String           '12 (1) 1:コースレコード 2:G1レコード
+            Public id As RACE_ID                    '13
+            Public TokuNum As String                '29 (4)
+            Public Hondai As String                 '33 (60)
+            Public GradeCD As String                '93 (1)
+            Public SyubetuCD As String              '94 (2)
+            Public Kyori As String                  '96 (4)
+            Public TrackCD As String                '100 (2)
+            Public RecKubun As String               '102 (1)
+            Public RecTime As String                '103 (4)
+            Public TenkoBaba As TENKO_BABA_INFO     '107
+            Public RecUmaInfo() As RECUMA_INFO      '110 (x 3)
+            Public Sub Initialize()
+                SetData("")
+            End Sub
+            Public Sub SetData(ByRef strBuff As String)
+                Dim bytData() As Byte = AMSDatabase.AMSDatabase.Str2Byte(strBuff)
+                head.SetData(bytData, 1)
+                RecInfoKubun = MidB(bytData, 12, 1)
+                id.SetData(bytData, 13)
+                TokuNum = MidB(bytData, 29, 4)
+                Hondai = MidB(bytData, 33, 60)
+                GradeCD = MidB(bytData, 93, 1)
+                SyubetuCD = MidB(bytData, 94, 2)
+                Kyori = MidB(bytData, 96, 4)
+                TrackCD = MidB(bytData, 100, 2)
+                RecKubun = MidB(bytData, 102, 1)
+                RecTime = MidB(bytData, 103, 4)
+                TenkoBaba.SetData(bytData, 107)
+                ReDim RecUmaInfo(2)
+                For i As Integer = 0 To 2
+                    RecUmaInfo(i).SetData(bytData, 110 + RECUMA_INFO.SIZE * i)
+                Next
+            End Sub
+            ''' <summary>Primary key: RecInfoKubun, race, TokuNum, SyubetuCD, Kyori, TrackCD.</summary>
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                                   Fld("RecInfoKubun", 1, True), Fld("Year", 4, True), Fld("MonthDay", 4, True),
+                                   Fld("JyoCD", 2, True), Fld("Kaiji", 2, True), Fld("Nichiji", 2, True),
+                                   Fld("RaceNum", 2, True), Fld("TokuNum", 4, True), Fld("Hondai", 60),
+                                   Fld("GradeCD", 1), Fld("SyubetuCD", 2, True), Fld("Kyori", 4, True),
+                                   Fld("TrackCD", 2, True))
+            End Function
+        End Structure
+
+        ''' <summary>CS コース情報 (6829)</summary>
+        Public Structure JV_CS_COURSE
+            Public Const LENGTH As Integer = 6829
+            Public head As RECORD_ID
+            Public JyoCD As String      '12 (2)
+            Public Kyori As String      '14 (4)
+            Public TrackCD As String    '18 (2)
+            Public KaishuDate As YMD    '20 コース改修年月日
+            Public CourseEx As String   '28 (6800) コース説明
+            Public Sub Initialize()
+                SetData("")
+            End Sub
+            Public Sub SetData(ByRef strBuff As String)
+                Dim bytData() As Byte = AMSDatabase.AMSDatabase.Str2Byte(strBuff)
+                head.SetData(bytData, 1)
+                JyoCD = MidB(bytData, 12, 2)
+                Kyori = MidB(bytData, 14, 4)
+                TrackCD = MidB(bytData, 18, 2)
+                KaishuDate.SetData(bytData, 20)
+                CourseEx = MidB(bytData, 28, 6800)
+            End Sub
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                                   Fld("JyoCD", 2, True), Fld("Kyori", 4, True), Fld("TrackCD", 2, True),
+                                   Fld("KaishuDate", 8, True))
+            End Function
+        End Structure
+
+        ''' <summary>HC 坂路調教 (60); times in 0.1秒</summary>
+        Public Structure JV_HC_HANRO
+            Public Const LENGTH As Integer = 60
+            Public head As RECORD_ID
+            Public TresenKubun As String    '12 (1) 0:美浦 1:栗東
+            Public ChokyoDate As YMD        '13
+            Public ChokyoTime As String     '21 (4, hhmm)
+            Public KettoNum As String       '25 (10)
+            Public HaronTime4 As String     '35 (4) 4ハロン合計
+            Public LapTime4 As String       '39 (3) 800M-600M
+            Public HaronTime3 As String     '42 (4)
+            Public LapTime3 As String       '46 (3)
+            Public HaronTime2 As String     '49 (4)
+            Public LapTime2 As String       '53 (3)
+            Public LapTime1 As String       '56 (3) 200M-0M
+            Public Sub Initialize()
+                SetData("")
+            End Sub
+            Public Sub SetData(ByRef strBuff As String)
+                Dim bytData() As Byte = AMSDatabase.AMSDatabase.Str2Byte(strBuff)
+                head.SetData(bytData, 1)
+                TresenKubun = MidB(bytData, 12, 1)
+                ChokyoDate.SetData(bytData, 13)
+                ChokyoTime = MidB(bytData, 21, 4)
+                KettoNum = MidB(bytData, 25, 10)
+                HaronTime4 = MidB(bytData, 35, 4)
+                LapTime4 = MidB(bytData, 39, 3)
+                HaronTime3 = MidB(bytData, 42, 4)
+                LapTime3 = MidB(bytData, 46, 3)
+                HaronTime2 = MidB(bytData, 49, 4)
+                LapTime2 = MidB(bytData, 53, 3)
+                LapTime1 = MidB(bytData, 56, 3)
+            End Sub
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                                   Fld("TresenKubun", 1, True), Fld("ChokyoDate", 8, True),
+                                   Fld("ChokyoTime", 4, True), Fld("KettoNum", 10, True))
+            End Function
+        End Structure
+
+        ''' <summary>マイニング予想 (15): 馬番 2, 予想走破タイム 5, 誤差+ 4, 誤差- 4</summary>
+        Public Structure DM_INFO
+            Public Const SIZE As Integer = 15
+            Public Umaban As String
+            Public DMTime As String
+            Public DMGosaP As String
+            Public DMGosaM As String
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Umaban = MidB(bytData, intPos, 2)
+                DMTime = MidB(bytData, intPos + 2, 5)
+                DMGosaP = MidB(bytData, intPos + 7, 4)
+                DMGosaM = MidB(bytData, intPos + 11, 4)
+            End Sub
+        End Structure
+
+        ''' <summary>DM タイム型データマイニング予想 (303)</summary>
+        Public Structure JV_DM_INFO
+            Public Const LENGTH As Integer = 303
+            Public head As RECORD_ID
+            Public id As RACE_ID
+            Public DMInfo() As DM_INFO      '32 (x 18); 28-31 作成時分
+            Public Sub Initialize()
+                SetData("")
+            End Sub
+            Public Sub SetData(ByRef strBuff As String)
+                Dim bytData() As Byte = AMSDatabase.AMSDatabase.Str2Byte(strBuff)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                ReDim DMInfo(17)
+                For i As Integer = 0 To 17
+                    DMInfo(i).SetData(bytData, 32 + DM_INFO.SIZE * i)
+                Next
+            End Sub
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH)
+            End Function
+        End Structure
+
+        ''' <summary>対戦型マイニング予想 (6): 馬番 2, 予測スコア 4</summary>
+        Public Structure TM_INFO
+            Public Const SIZE As Integer = 6
+            Public Umaban As String
+            Public TMScore As String
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Umaban = MidB(bytData, intPos, 2)
+                TMScore = MidB(bytData, intPos + 2, 4)
+            End Sub
+        End Structure
+
+        ''' <summary>TM 対戦型データマイニング予想 (141)</summary>
+        Public Structure JV_TM_INFO
+            Public Const LENGTH As Integer = 141
+            Public head As RECORD_ID
+            Public id As RACE_ID
+            Public TMInfo() As TM_INFO      '32 (x 18); 28-31 作成時分
+            Public Sub Initialize()
+                SetData("")
+            End Sub
+            Public Sub SetData(ByRef strBuff As String)
+                Dim bytData() As Byte = AMSDatabase.AMSDatabase.Str2Byte(strBuff)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                ReDim TMInfo(17)
+                For i As Integer = 0 To 17
+                    TMInfo(i).SetData(bytData, 32 + TM_INFO.SIZE * i)
+                Next
+            End Sub
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH)
+            End Function
+        End Structure
+
+        ''' <summary>VintCount 着回数(3桁 x 6) from VintPos.</summary>
+        Friend Function Chaku3List(ByVal VbytData() As Byte, ByVal VintPos As Integer, ByVal VintCount As Integer) As CHAKUKAISU3_INFO()
+            Dim stcList(VintCount - 1) As CHAKUKAISU3_INFO
+            For i As Integer = 0 To VintCount - 1
+                stcList(i).SetData(VbytData, VintPos + CHAKUKAISU3_INFO.SIZE * i)
+            Next
+            Return stcList
+        End Function
+
+        ''' <summary>
+        ''' 出走別着度数 馬 (1357). Offsets from the start of the block (record byte 28); the 状態別,
+        ''' 競馬場別 and 登録レース数 parts are not read.
+        ''' </summary>
+        Public Structure CHAKUUMA_INFO
+            Public Const SIZE As Integer = 1357
+            Public KettoNum As String                           '+0 (10)
+            Public Bamei As String                              '+10 (36)
+            Public RuikeiHonsyoHeiti As String                  '+46 (9) 平地本賞金累計
+            Public RuikeiHonsyoSyogai As String                 '+55 (9)
+            Public RuikeiFukaHeichi As String                   '+64 (9)
+            Public RuikeiFukaSyogai As String                   '+73 (9)
+            Public RuikeiSyutokuHeichi As String                '+82 (9) 平地収得賞金累計
+            Public RuikeiSyutokuSyogai As String                '+91 (9)
+            Public ChakuSogo As CHAKUKAISU3_INFO                '+100 総合
+            Public ChakuKaisuBa() As CHAKUKAISU3_INFO           '+136 (x 7) 芝直,芝右,芝左,ダ直,ダ右,ダ左,障害
+            Public ChakuKaisuSibaKyori() As CHAKUKAISU3_INFO    '+478 (x 9) 芝 ～1200 … 2801～
+            Public ChakuKaisuDirtKyori() As CHAKUKAISU3_INFO    '+640 (x 9) ダ
+            Public Kyakusitu() As String                        '+1342 (3 x 4) 逃げ,先行,差し,追込
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                KettoNum = MidB(bytData, intPos, 10)
+                Bamei = MidB(bytData, intPos + 10, 36)
+                RuikeiHonsyoHeiti = MidB(bytData, intPos + 46, 9)
+                RuikeiHonsyoSyogai = MidB(bytData, intPos + 55, 9)
+                RuikeiFukaHeichi = MidB(bytData, intPos + 64, 9)
+                RuikeiFukaSyogai = MidB(bytData, intPos + 73, 9)
+                RuikeiSyutokuHeichi = MidB(bytData, intPos + 82, 9)
+                RuikeiSyutokuSyogai = MidB(bytData, intPos + 91, 9)
+                ChakuSogo.SetData(bytData, intPos + 100)
+                ChakuKaisuBa = Chaku3List(bytData, intPos + 136, 7)
+                ChakuKaisuSibaKyori = Chaku3List(bytData, intPos + 478, 9)
+                ChakuKaisuDirtKyori = Chaku3List(bytData, intPos + 640, 9)
+                ReDim Kyakusitu(3)
+                For i As Integer = 0 To 3
+                    Kyakusitu(i) = MidB(bytData, intPos + 1342 + 3 * i, 3)
+                Next
+            End Sub
+        End Structure
+
+        ''' <summary>
+        ''' 出走別着度数 騎手の本年・累計成績 (1220): 設定年, 本賞金・付加賞金 (平地, 障害), 芝・ダート・障害
+        ''' の着回数; the distance and course parts after them are not read.
+        ''' </summary>
+        Public Structure CHAKU_SEI_RUIKEI_INFO
+            Public Const SIZE As Integer = 1220
+            Public SetYear As String                    '+0 (4)
+            Public HonSyokinHeichi As String            '+4 (10)
+            Public HonSyokinSyogai As String            '+14 (10)
+            Public FukaSyokinHeichi As String           '+24 (10)
+            Public FukaSyokinSyogai As String           '+34 (10)
+            Public ChakuKaisuSiba As CHAKUKAISU6_INFO   '+44
+            Public ChakuKaisuDirt As CHAKUKAISU6_INFO   '+80
+            Public ChakuKaisuSyogai As CHAKUKAISU6_INFO '+116
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                SetYear = MidB(bytData, intPos, 4)
+                HonSyokinHeichi = MidB(bytData, intPos + 4, 10)
+                HonSyokinSyogai = MidB(bytData, intPos + 14, 10)
+                FukaSyokinHeichi = MidB(bytData, intPos + 24, 10)
+                FukaSyokinSyogai = MidB(bytData, intPos + 34, 10)
+                ChakuKaisuSiba.SetData(bytData, intPos + 44)
+                ChakuKaisuDirt.SetData(bytData, intPos + 80)
+                ChakuKaisuSyogai.SetData(bytData, intPos + 116)
+            End Sub
+        End Structure
+
+        ''' <summary>出走別着度数 騎手 (2479): 騎手コード 5, 騎手名 34, 本年・累計成績 x 2</summary>
+        Public Structure CHAKUKISYU_INFO
+            Public Const SIZE As Integer = 2479
+            Public KisyuCode As String
+            Public KisyuName As String
+            Public HonRuikei() As CHAKU_SEI_RUIKEI_INFO     '(0) 本年 (1) 累計
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                KisyuCode = MidB(bytData, intPos, 5)
+                KisyuName = MidB(bytData, intPos + 5, 34)
+                ReDim HonRuikei(1)
+                For i As Integer = 0 To 1
+                    HonRuikei(i).SetData(bytData, intPos + 39 + CHAKU_SEI_RUIKEI_INFO.SIZE * i)
+                Next
+            End Sub
+        End Structure
+
+        ''' <summary>
+        ''' CK 出走別着度数 (6870): race, 馬 (28), 騎手 (1385), then 調教師, 馬主, 生産者 (not read).
+        ''' Key: race, KettoNum.
+        ''' </summary>
+        Public Structure JV_CK_CHAKU
+            Public Const LENGTH As Integer = 6870
+            Public head As RECORD_ID
+            Public id As RACE_ID
+            Public UmaChaku As CHAKUUMA_INFO        '28
+            Public KisyuChaku As CHAKUKISYU_INFO    '1385
+            Public Sub Initialize()
+                SetData("")
+            End Sub
+            Public Sub SetData(ByRef strBuff As String)
+                Dim bytData() As Byte = AMSDatabase.AMSDatabase.Str2Byte(strBuff)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                UmaChaku.SetData(bytData, 28)
+                KisyuChaku.SetData(bytData, 28 + CHAKUUMA_INFO.SIZE)
+            End Sub
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH, Fld("KettoNum", 10, True))
+            End Function
+        End Structure
+
+#End Region
+
+
+        ''' <summary>The bytes of a record from the 1-based position VintPos to its end.</summary>
+        Private Function BytesFrom(ByVal VbytData() As Byte, ByVal VintPos As Integer) As Byte()
+            If VbytData Is Nothing OrElse VbytData.Length < VintPos Then Return New Byte() {}
+            Dim bytResult(VbytData.Length - VintPos) As Byte
+            Array.Copy(VbytData, VintPos - 1, bytResult, 0, bytResult.Length)
+            Return bytResult
+        End Function
+
+#Region "Masters"
+
+        ''' <summary>競走馬マスタ UM (1609)</summary>
+        Public Structure JV_UM_UMA
+            Public Const LENGTH As Integer = 1609
+            Public head As RECORD_ID                        '1
+            Public KettoNum As String                       '12 10 血統登録番号
+            Public DelKubun As String                       '22 1 競走馬抹消区分
+            Public RegDate As YMD                           '23 競走馬登録年月日
+            Public DelDate As YMD                           '31 競走馬抹消年月日
+            Public BirthDate As YMD                         '39 生年月日
+            Public Bamei As String                          '47 36
+            Public BameiKana As String                      '83 36
+            Public BameiEng As String                       '119 60
+            Public UmaKigoCD As String                      '199 2 (179 在きゅうフラグ, 180 予備 19)
+            Public SexCD As String                          '201 1
+            Public HinsyuCD As String                       '202 1
+            Public KeiroCD As String                        '203 2
+            Public Ketto3Info() As KETTO3_INFO              '205 46 x 14 (父,母,父父,父母,母父,母母,…)
+            Public TozaiCD As String                        '849 1
+            Public ChokyosiCode As String                   '850 5
+            Public ChokyosiRyakusyo As String               '855 8
+            Public Syotai As String                         '863 20 招待地域名
+            Public BreederCode As String                    '883 8
+            Public BreederName As String                    '891 72 生産者名(法人格無)
+            Public SanchiName As String                     '963 20
+            Public BanusiCode As String                     '983 6
+            Public BanusiName As String                     '989 64 馬主名(法人格無)
+            Public RuikeiHonsyoHeiti As String              '1053 9 平地本賞金累計 (百円)
+            Public RuikeiHonsyoSyogai As String             '1062 9
+            Public RuikeiFukaHeichi As String               '1071 9
+            Public RuikeiFukaSyogai As String               '1080 9
+            Public RuikeiSyutokuHeichi As String            '1089 9
+            Public RuikeiSyutokuSyogai As String            '1098 9
+            Public ChakuSogo As CHAKUKAISU3_INFO            '1107 総合着回数
+            Public ChakuChuo As CHAKUKAISU3_INFO            '1125 中央合計着回数
+            Public ChakuKaisuBa() As CHAKUKAISU3_INFO       '1143 18 x 7 芝直,芝右,芝左,ダ直,ダ右,ダ左,障害
+            Public ChakuKaisuJyotai() As CHAKUKAISU3_INFO   '1269 18 x 12 芝良…不,ダ良…不,障良…不
+            Public ChakuKaisuKyori() As CHAKUKAISU3_INFO    '1485 18 x 6 芝1600以下,芝2200以下,芝2200超,ダ(同)
+            Public Kyakusitu() As String                    '1593 3 x 4 逃げ,先行,差し,追込
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                KettoNum = MidB(bytData, 12, 10)
+                DelKubun = MidB(bytData, 22, 1)
+                RegDate.SetData(bytData, 23)
+                DelDate.SetData(bytData, 31)
+                BirthDate.SetData(bytData, 39)
+                Bamei = MidB(bytData, 47, 36)
+                BameiKana = MidB(bytData, 83, 36)
+                BameiEng = MidB(bytData, 119, 60)
+                UmaKigoCD = MidB(bytData, 199, 2)
+                SexCD = MidB(bytData, 201, 1)
+                HinsyuCD = MidB(bytData, 202, 1)
+                KeiroCD = MidB(bytData, 203, 2)
+                ReDim Ketto3Info(13)
+                For i As Integer = 0 To 13
+                    Ketto3Info(i).SetData(bytData, 205 + KETTO3_INFO.SIZE * i)
+                Next
+                TozaiCD = MidB(bytData, 849, 1)
+                ChokyosiCode = MidB(bytData, 850, 5)
+                ChokyosiRyakusyo = MidB(bytData, 855, 8)
+                Syotai = MidB(bytData, 863, 20)
+                BreederCode = MidB(bytData, 883, 8)
+                BreederName = MidB(bytData, 891, 72)
+                SanchiName = MidB(bytData, 963, 20)
+                BanusiCode = MidB(bytData, 983, 6)
+                BanusiName = MidB(bytData, 989, 64)
+                RuikeiHonsyoHeiti = MidB(bytData, 1053, 9)
+                RuikeiHonsyoSyogai = MidB(bytData, 1062, 9)
+                RuikeiFukaHeichi = MidB(bytData, 1071, 9)
+                RuikeiFukaSyogai = MidB(bytData, 1080, 9)
+                RuikeiSyutokuHeichi = MidB(bytData, 1089, 9)
+                RuikeiSyutokuSyogai = MidB(bytData, 1098, 9)
+                ChakuSogo.SetData(bytData, 1107)
+                ChakuChuo.SetData(bytData, 1125)
+                ReDim ChakuKaisuBa(6)
+                For i As Integer = 0 To 6
+                    ChakuKaisuBa(i).SetData(bytData, 1143 + CHAKUKAISU3_INFO.SIZE * i)
+                Next
+                ReDim ChakuKaisuJyotai(11)
+                For i As Integer = 0 To 11
+                    ChakuKaisuJyotai(i).SetData(bytData, 1269 + CHAKUKAISU3_INFO.SIZE * i)
+                Next
+                ReDim ChakuKaisuKyori(5)
+                For i As Integer = 0 To 5
+                    ChakuKaisuKyori(i).SetData(bytData, 1485 + CHAKUKAISU3_INFO.SIZE * i)
+                Next
+                ReDim Kyakusitu(3)
+                For i As Integer = 0 To 3
+                    Kyakusitu(i) = MidB(bytData, 1593 + 3 * i, 3)
+                Next
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("KettoNum", 10, True), Fld("Filler1", 25), Fld("Bamei", 36))
+            End Function
+        End Structure
+
+        ''' <summary>騎手マスタ KS (4173)</summary>
+        Public Structure JV_KS_KISYU
+            Public Const LENGTH As Integer = 4173
+            Public head As RECORD_ID                        '1
+            Public KisyuCode As String                      '12 5
+            Public DelKubun As String                       '17 1 騎手抹消区分
+            Public IssueDate As YMD                         '18 騎手免許交付年月日
+            Public DelDate As YMD                           '26 騎手免許抹消年月日
+            Public BirthDate As YMD                         '34
+            Public KisyuName As String                      '42 34 (76 予備 34)
+            Public KisyuNameKana As String                  '110 30
+            Public KisyuRyakusyo As String                  '140 8
+            Public KisyuNameEng As String                   '148 80
+            Public SexCD As String                          '228 1
+            Public SikakuCD As String                       '229 1 騎乗資格コード
+            Public MinaraiCD As String                      '230 1 騎手見習コード
+            Public TozaiCD As String                        '231 1
+            Public Syotai As String                         '232 20 招待地域名
+            Public ChokyosiCode As String                   '252 5 所属調教師コード
+            Public ChokyosiRyakusyo As String               '257 8
+            Public HatuKiJyo() As HATUKIJYO_INFO            '265 67 x 2 (平地,障害)
+            Public HatuSyori() As HATUSYORI_INFO            '399 64 x 2 (平地,障害)
+            Public SaikinJyusyo() As SAIKIN_JYUSYO_INFO     '527 163 x 3
+            Public HonZenRuikei() As HON_ZEN_RUIKEISEI_INFO '1016 1052 x 3 (本年,前年,累計)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                KisyuCode = MidB(bytData, 12, 5)
+                DelKubun = MidB(bytData, 17, 1)
+                IssueDate.SetData(bytData, 18)
+                DelDate.SetData(bytData, 26)
+                BirthDate.SetData(bytData, 34)
+                KisyuName = MidB(bytData, 42, 34)
+                KisyuNameKana = MidB(bytData, 110, 30)
+                KisyuRyakusyo = MidB(bytData, 140, 8)
+                KisyuNameEng = MidB(bytData, 148, 80)
+                SexCD = MidB(bytData, 228, 1)
+                SikakuCD = MidB(bytData, 229, 1)
+                MinaraiCD = MidB(bytData, 230, 1)
+                TozaiCD = MidB(bytData, 231, 1)
+                Syotai = MidB(bytData, 232, 20)
+                ChokyosiCode = MidB(bytData, 252, 5)
+                ChokyosiRyakusyo = MidB(bytData, 257, 8)
+                ReDim HatuKiJyo(1)
+                ReDim HatuSyori(1)
+                For i As Integer = 0 To 1
+                    HatuKiJyo(i).SetData(bytData, 265 + HATUKIJYO_INFO.SIZE * i)
+                    HatuSyori(i).SetData(bytData, 399 + HATUSYORI_INFO.SIZE * i)
+                Next
+                ReDim SaikinJyusyo(2)
+                ReDim HonZenRuikei(2)
+                For i As Integer = 0 To 2
+                    SaikinJyusyo(i).SetData(bytData, 527 + SAIKIN_JYUSYO_INFO.SIZE * i)
+                    HonZenRuikei(i).SetData(bytData, 1016 + HON_ZEN_RUIKEISEI_INFO.SIZE * i)
+                Next
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("KisyuCode", 5, True), Fld("Filler1", 25), Fld("KisyuName", 34))
+            End Function
+        End Structure
+
+        ''' <summary>調教師マスタ CH (3862)</summary>
+        Public Structure JV_CH_CHOKYOSI
+            Public Const LENGTH As Integer = 3862
+            Public head As RECORD_ID                        '1
+            Public ChokyosiCode As String                   '12 5
+            Public DelKubun As String                       '17 1
+            Public IssueDate As YMD                         '18 調教師免許交付年月日
+            Public DelDate As YMD                           '26 調教師免許抹消年月日
+            Public BirthDate As YMD                         '34
+            Public ChokyosiName As String                   '42 34
+            Public ChokyosiNameKana As String               '76 30
+            Public ChokyosiRyakusyo As String               '106 8
+            Public ChokyosiNameEng As String                '114 80
+            Public SexCD As String                          '194 1
+            Public TozaiCD As String                        '195 1
+            Public Syotai As String                         '196 20
+            Public SaikinJyusyo() As SAIKIN_JYUSYO_INFO     '216 163 x 3
+            Public HonZenRuikei() As HON_ZEN_RUIKEISEI_INFO '705 1052 x 3 (本年,前年,累計)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                ChokyosiCode = MidB(bytData, 12, 5)
+                DelKubun = MidB(bytData, 17, 1)
+                IssueDate.SetData(bytData, 18)
+                DelDate.SetData(bytData, 26)
+                BirthDate.SetData(bytData, 34)
+                ChokyosiName = MidB(bytData, 42, 34)
+                ChokyosiNameKana = MidB(bytData, 76, 30)
+                ChokyosiRyakusyo = MidB(bytData, 106, 8)
+                ChokyosiNameEng = MidB(bytData, 114, 80)
+                SexCD = MidB(bytData, 194, 1)
+                TozaiCD = MidB(bytData, 195, 1)
+                Syotai = MidB(bytData, 196, 20)
+                ReDim SaikinJyusyo(2)
+                ReDim HonZenRuikei(2)
+                For i As Integer = 0 To 2
+                    SaikinJyusyo(i).SetData(bytData, 216 + SAIKIN_JYUSYO_INFO.SIZE * i)
+                    HonZenRuikei(i).SetData(bytData, 705 + HON_ZEN_RUIKEISEI_INFO.SIZE * i)
+                Next
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("ChokyosiCode", 5, True), Fld("Filler1", 25), Fld("ChokyosiName", 34))
+            End Function
+        End Structure
+
+        ''' <summary>馬主マスタ BN (477)</summary>
+        Public Structure JV_BN_BANUSI
+            Public Const LENGTH As Integer = 477
+            Public head As RECORD_ID                        '1
+            Public BanusiCode As String                     '12 6
+            Public BanusiName_Co As String                  '18 64 馬主名(法人格有)
+            Public BanusiName As String                     '82 64 馬主名(法人格無)
+            Public BanusiNameKana As String                 '146 50
+            Public BanusiNameEng As String                  '196 100
+            Public Fukusyoku As String                      '296 60 服色標示
+            Public HonRuikei() As SEI_RUIKEI_INFO           '356 60 x 2 (本年,累計)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                BanusiCode = MidB(bytData, 12, 6)
+                BanusiName_Co = MidB(bytData, 18, 64)
+                BanusiName = MidB(bytData, 82, 64)
+                BanusiNameKana = MidB(bytData, 146, 50)
+                BanusiNameEng = MidB(bytData, 196, 100)
+                Fukusyoku = MidB(bytData, 296, 60)
+                ReDim HonRuikei(1)
+                For i As Integer = 0 To 1
+                    HonRuikei(i).SetData(bytData, 356 + SEI_RUIKEI_INFO.SIZE * i)
+                Next
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("BanusiCode", 6, True), Fld("BanusiName_Co", 64), Fld("BanusiName", 64))
+            End Function
+        End Structure
+
+        ''' <summary>生産者マスタ BR (545)</summary>
+        Public Structure JV_BR_BREEDER
+            Public Const LENGTH As Integer = 545
+            Public head As RECORD_ID                        '1
+            Public BreederCode As String                    '12 8
+            Public BreederName_Co As String                 '20 72 生産者名(法人格有)
+            Public BreederName As String                    '92 72 生産者名(法人格無)
+            Public BreederNameKana As String                '164 72
+            Public BreederNameEng As String                 '236 168
+            Public Address As String                        '404 20 生産者住所自治省名
+            Public HonRuikei() As SEI_RUIKEI_INFO           '424 60 x 2 (本年,累計)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                BreederCode = MidB(bytData, 12, 8)
+                BreederName_Co = MidB(bytData, 20, 72)
+                BreederName = MidB(bytData, 92, 72)
+                BreederNameKana = MidB(bytData, 164, 72)
+                BreederNameEng = MidB(bytData, 236, 168)
+                Address = MidB(bytData, 404, 20)
+                ReDim HonRuikei(1)
+                For i As Integer = 0 To 1
+                    HonRuikei(i).SetData(bytData, 424 + SEI_RUIKEI_INFO.SIZE * i)
+                Next
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("BreederCode", 8, True), Fld("BreederName_Co", 72), Fld("BreederName", 72))
+            End Function
+        End Structure
+
+        ''' <summary>繁殖馬マスタ HN (251)</summary>
+        Public Structure JV_HN_HANSYOKU
+            Public Const LENGTH As Integer = 251
+            Public head As RECORD_ID                        '1
+            Public HansyokuNum As String                    '12 10 繁殖登録番号 (22 予備 8)
+            Public KettoNum As String                       '30 10 (40 予備 1)
+            Public Bamei As String                          '41 36
+            Public BameiKana As String                      '77 40
+            Public BameiEng As String                       '117 80
+            Public BirthYear As String                      '197 4
+            Public SexCD As String                          '201 1
+            Public HinsyuCD As String                       '202 1
+            Public KeiroCD As String                        '203 2
+            Public HansyokuMochiKubun As String             '205 1 繁殖馬持込区分
+            Public ImportYear As String                     '206 4
+            Public SanchiName As String                     '210 20
+            Public HansyokuFNum As String                   '230 10 父馬繁殖登録番号
+            Public HansyokuMNum As String                   '240 10 母馬繁殖登録番号
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                HansyokuNum = MidB(bytData, 12, 10)
+                KettoNum = MidB(bytData, 30, 10)
+                Bamei = MidB(bytData, 41, 36)
+                BameiKana = MidB(bytData, 77, 40)
+                BameiEng = MidB(bytData, 117, 80)
+                BirthYear = MidB(bytData, 197, 4)
+                SexCD = MidB(bytData, 201, 1)
+                HinsyuCD = MidB(bytData, 202, 1)
+                KeiroCD = MidB(bytData, 203, 2)
+                HansyokuMochiKubun = MidB(bytData, 205, 1)
+                ImportYear = MidB(bytData, 206, 4)
+                SanchiName = MidB(bytData, 210, 20)
+                HansyokuFNum = MidB(bytData, 230, 10)
+                HansyokuMNum = MidB(bytData, 240, 10)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("HansyokuNum", 10, True), Fld("Filler1", 19), Fld("Bamei", 36))
+            End Function
+        End Structure
+
+        ''' <summary>系統情報 BT (6889)</summary>
+        Public Structure JV_BT_KEITO
+            Public Const LENGTH As Integer = 6889
+            Public head As RECORD_ID                        '1
+            Public HansyokuNum As String                    '12 10 (22 系統ID 30)
+            Public KeitoName As String                      '52 36
+            Public KeitoEx As String                        '88 6800 系統説明
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                HansyokuNum = MidB(bytData, 12, 10)
+                KeitoName = MidB(bytData, 52, 36)
+                KeitoEx = MidB(bytData, 88, 6800)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("HansyokuNum", 10, True), Fld("Filler1", 30), Fld("KeitoName", 36))
+            End Function
+        End Structure
+
+        ''' <summary>馬名の意味由来 HY (123)</summary>
+        Public Structure JV_HY_BAMEIORIGIN
+            Public Const LENGTH As Integer = 123
+            Public head As RECORD_ID                        '1
+            Public KettoNum As String                       '12 10 (22 馬名 36)
+            Public Origin As String                         '58 64
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                KettoNum = MidB(bytData, 12, 10)
+                Origin = MidB(bytData, 58, 64)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("KettoNum", 10, True))
+            End Function
+        End Structure
+
+#End Region
+
+#Region "Real-time changes"
+
+        ''' <summary>出走取消・競走除外 AV (78). The table keeps one record per race and horse number.</summary>
+        Public Structure JV_AV_INFO
+            Public Const LENGTH As Integer = 78
+            Public head As RECORD_ID                        '1 (DataKubun 1 出走取消, 2 競走除外)
+            Public id As RACE_ID                            '12
+            Public HappyoTime As MDHM                       '28
+            Public Umaban As String                         '36 2 (38 馬名 36, 74 事由区分 3)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                HappyoTime.SetData(bytData, 28)
+                Umaban = MidB(bytData, 36, 2)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH, Fld("HappyoTime", 8), Fld("Umaban", 2, True))
+            End Function
+        End Structure
+
+        ''' <summary>騎手変更の変更後・変更前 (43)</summary>
+        Public Structure JC_INFO
+            Public Const SIZE As Integer = 43
+            Public Futan As String          '3 負担重量 (0.1kg)
+            Public KisyuCode As String      '5
+            Public KisyuName As String      '34
+            Public MinaraiCD As String      '1
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Futan = MidB(bytData, intPos, 3)
+                KisyuCode = MidB(bytData, intPos + 3, 5)
+                KisyuName = MidB(bytData, intPos + 8, 34)
+                MinaraiCD = MidB(bytData, intPos + 42, 1)
+            End Sub
+        End Structure
+
+        ''' <summary>騎手変更 JC (161). The table keeps every change: race, announcement time, horse number.</summary>
+        Public Structure JV_JC_INFO
+            Public Const LENGTH As Integer = 161
+            Public head As RECORD_ID                        '1
+            Public id As RACE_ID                            '12
+            Public HappyoTime As MDHM                       '28
+            Public Umaban As String                         '36 2 (38 馬名 36)
+            Public JCInfoAfter As JC_INFO                   '74 変更後 (117 変更前)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                HappyoTime.SetData(bytData, 28)
+                Umaban = MidB(bytData, 36, 2)
+                JCInfoAfter.SetData(bytData, 74)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH, Fld("HappyoTime", 8, True), Fld("Umaban", 2, True))
+            End Function
+        End Structure
+
+        ''' <summary>発走時刻 (4)</summary>
+        Public Structure TC_INFO
+            Public Const SIZE As Integer = 4
+            Public Ji As String             '2
+            Public Fun As String            '2
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Ji = MidB(bytData, intPos, 2)
+                Fun = MidB(bytData, intPos + 2, 2)
+            End Sub
+        End Structure
+
+        ''' <summary>発走時刻変更 TC (45). One record per race: a later change replaces the earlier.</summary>
+        Public Structure JV_TC_INFO
+            Public Const LENGTH As Integer = 45
+            Public head As RECORD_ID                        '1
+            Public id As RACE_ID                            '12
+            Public HappyoTime As MDHM                       '28
+            Public TCInfoAfter As TC_INFO                   '36 変更後 (40 変更前)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                HappyoTime.SetData(bytData, 28)
+                TCInfoAfter.SetData(bytData, 36)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH)
+            End Function
+        End Structure
+
+        ''' <summary>コース (6): 距離, トラックコード</summary>
+        Public Structure CC_INFO
+            Public Const SIZE As Integer = 6
+            Public Kyori As String          '4
+            Public TruckCd As String        '2
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Kyori = MidB(bytData, intPos, 4)
+                TruckCd = MidB(bytData, intPos + 4, 2)
+            End Sub
+        End Structure
+
+        ''' <summary>コース変更 CC (50). One record per race.</summary>
+        Public Structure JV_CC_INFO
+            Public Const LENGTH As Integer = 50
+            Public head As RECORD_ID                        '1
+            Public id As RACE_ID                            '12
+            Public HappyoTime As MDHM                       '28
+            Public CCInfoAfter As CC_INFO                   '36 変更後 (42 変更前, 48 事由 1)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                HappyoTime.SetData(bytData, 28)
+                CCInfoAfter.SetData(bytData, 36)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH)
+            End Function
+        End Structure
+
+        ''' <summary>
+        ''' 天候馬場状態 WE (42). Its race key has no race number (id.RaceNum stays ""): the notices of
+        ''' a meeting day, kept in announcement time order.
+        ''' </summary>
+        Public Structure JV_WE_WEATHER
+            Public Const LENGTH As Integer = 42
+            Public head As RECORD_ID                        '1
+            Public id As RACE_ID                            '12 Year 4, MonthDay 4, JyoCD 2, Kaiji 2, Nichiji 2
+            Public HappyoTime As MDHM                       '26
+            Public HenkoID As String                        '34 1 (1 天候馬場, 2 天候, 3 馬場)
+            Public TenkoBaba As TENKO_BABA_INFO             '35 変更後 (38 変更前)
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                id.Year = MidB(bytData, 12, 4)
+                id.MonthDay = MidB(bytData, 16, 4)
+                id.JyoCD = MidB(bytData, 20, 2)
+                id.Kaiji = MidB(bytData, 22, 2)
+                id.Nichiji = MidB(bytData, 24, 2)
+                id.RaceNum = ""
+                HappyoTime.SetData(bytData, 26)
+                HenkoID = MidB(bytData, 34, 1)
+                TenkoBaba.SetData(bytData, 35)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return TableFields(LENGTH, Fld("RecordSpec", 2), Fld("DataKubun", 1), Fld("MakeDate", 8),
+                        Fld("Year", 4, True), Fld("MonthDay", 4, True), Fld("JyoCD", 2, True),
+                        Fld("Kaiji", 2, True), Fld("Nichiji", 2, True),
+                        Fld("HappyoTime", 8, True), Fld("HenkoID", 1, True))
+            End Function
+        End Structure
+
+        ''' <summary>馬体重 (45)</summary>
+        Public Structure BATAIJYU_INFO
+            Public Const SIZE As Integer = 45
+            Public Umaban As String         '2
+            Public BaTaijyu As String       '3 (2 の後に馬名 36)
+            Public ZogenFugo As String      '1
+            Public ZogenSa As String        '3
+            Public Sub SetData(ByVal bytData() As Byte, ByVal intPos As Integer)
+                Umaban = MidB(bytData, intPos, 2)
+                BaTaijyu = MidB(bytData, intPos + 38, 3)
+                ZogenFugo = MidB(bytData, intPos + 41, 1)
+                ZogenSa = MidB(bytData, intPos + 42, 3)
+            End Sub
+        End Structure
+
+        ''' <summary>馬体重 WH (847). One record per race: 18 horses in horse number order.</summary>
+        Public Structure JV_WH_BATAIJYU
+            Public Const LENGTH As Integer = 847
+            Public head As RECORD_ID                        '1
+            Public id As RACE_ID                            '12
+            Public HappyoTime As MDHM                       '28
+            Public BataijyuInfo() As BATAIJYU_INFO          '36 45 x 18
+
+            Public Sub Initialize()
+                SetBytes(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef strBuff As String)
+                SetBytes(AMSDatabase.AMSDatabase.Str2Byte(strBuff))
+            End Sub
+
+            Private Sub SetBytes(ByVal bytData() As Byte)
+                head.SetData(bytData, 1)
+                id.SetData(bytData, 12)
+                HappyoTime.SetData(bytData, 28)
+                ReDim BataijyuInfo(17)
+                For i As Integer = 0 To 17
+                    BataijyuInfo(i).SetData(bytData, 36 + BATAIJYU_INFO.SIZE * i)
+                Next
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return RaceTableFields(LENGTH)
+            End Function
+        End Structure
+
+#End Region
+
+#Region "Images"
+
+        ''' <summary>勝負服画像 FUKU_IMG: 服色標示 (60), then the image file bytes to the end.</summary>
+        Public Structure FUKU_IMG
+            Public Fukusyoku As String      '1 60
+            Public ImageData() As Byte      '61 -
+
+            Public Sub Initialize()
+                SetData(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef bytData() As Byte)
+                Fukusyoku = MidB(bytData, 1, 60)
+                ImageData = BytesFrom(bytData, 61)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return {Fld("Fukusyoku", 60, True), Fld("Rest", 1)}
+            End Function
+        End Structure
+
+        ''' <summary>
+        ''' コース図 COURSE_IMG: key (16) = コース改修年月日 8, 競馬場コード 2, 距離 4, トラックコード 2,
+        ''' then the image file bytes to the end.
+        ''' </summary>
+        Public Structure COURSE_IMG
+            Public Course As String         '1 16
+            Public ImageData() As Byte      '17 -
+
+            Public Sub Initialize()
+                SetData(New Byte() {})
+            End Sub
+
+            Public Sub SetData(ByRef bytData() As Byte)
+                Course = MidB(bytData, 1, 16)
+                ImageData = BytesFrom(bytData, 17)
+            End Sub
+
+            Public Shared Function GetFieldInfo() As AmsDb.AmsDb.DataFieldInfo()
+                Return {Fld("Course", 16, True), Fld("Rest", 1)}
             End Function
         End Structure
 

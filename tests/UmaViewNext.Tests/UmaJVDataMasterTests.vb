@@ -134,7 +134,7 @@ Public Class UmaJVDataTestsB
 
         Dim tc As New JV_TC_INFO
         tc.SetData(Rec(45, 1, "TC1", 12, "2024052605021211", 36, "1550"))
-        Assert.Equal("15" & "50", tc.TCInfoAfter.Ji & tc.TCInfoAfter.Fun)
+        Assert.Equal("1550", tc.TCInfoAfter.Ji & tc.TCInfoAfter.Fun)
 
         Dim cc As New JV_CC_INFO
         cc.SetData(Rec(50, 1, "CC1", 12, "2024052605021211", 36, "240024"))
