@@ -212,7 +212,7 @@ Public Class frmDBS0015
                     End If
 
                     'レース情報を取得
-                    Call GsbSetMasterRaceInf(0, Rdata.id, DBData, , , , Rdata.KakuteiJyuni, Rdata.IJyoCD, Me)
+                    Call GsbSetMasterRaceInf(0, Rdata.id, DBData, "", "", "", Rdata.KakuteiJyuni, Rdata.IJyoCD, Me)
                     ' A retry stops the scan and returns False. Rows already added stay in the
                     ' table.
                     If Me.RetryFlag = True Then

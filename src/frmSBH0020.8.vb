@@ -116,7 +116,7 @@ Partial Public Class frmSBH0020
 				FukuImgIdx.SetIndex()
 
 				' 勝負服情報取得
-				Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, , , Data_Renamed)
+				Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
 				' 0 means a silks record was found and 16 means none was found. Both paths fall
 				' back to the "No_Image" record. Any other code is only logged.
 				Select Case Retuen
@@ -141,7 +141,7 @@ Partial Public Class frmSBH0020
 							FukuImgIdx.Fukusyoku = "No_Image"
 							FukuImgIdx.SetIndex()
 							' 勝負服情報取得
-							Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, , , Data_Renamed)
+							Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
 							Select Case Retuen
 								Case 0
 								Case 16
@@ -154,7 +154,7 @@ Partial Public Class frmSBH0020
 						FukuImgIdx.Initialize()
 						FukuImgIdx.Fukusyoku = "No_Image"
 						FukuImgIdx.SetIndex()
-						Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, , , Data_Renamed)
+						Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
 						Select Case Retuen
 							Case 0
 							Case 16

@@ -198,7 +198,7 @@ Namespace AMSDatabase
         ''' VstcSelect gives for the leading index fields (the first record at or after it, or the
         ''' last at or before it for Ge kinds and mode 1); modes 2 and 3 step from this instance's
         ''' position (see AmsDb.READMODE).
-        ''' Returns 0, DB_DATA_NOTHING (16) or, stepping past the end, DB_DATA_NOTHING_AND_END_READ (17).
+        ''' Returns 0, DB_KEY_NOTHING (16) when no (further) record fits, DB_DATA_NOTHING (17) without the table.
         ''' </summary>
         Public Function GfnDataSelect(ByVal VstrTableName As String, ByVal VintIndexNo As UInt16, ByVal VstcSelect() As AmsDb.AmsDb.SelectInfo,
                                       ByVal VenmComp As AmsDb.AmsDb.COMPPARE, ByVal VenmMode As AmsDb.AmsDb.READMODE, ByRef RbytData() As Byte) As Integer
@@ -215,7 +215,7 @@ Namespace AMSDatabase
                 End If
                 If intMode < 2 Then
                     Dim clsTable As DbTable = clsStore.Table(VstrTableName)
-                    If clsTable Is Nothing OrElse Not clsTable.HasIndex(VintIndexNo) Then Return AmsDb.AmsDb.DB_TABLE_NOTHING
+                    If clsTable Is Nothing OrElse Not clsTable.HasIndex(VintIndexNo) Then Return AmsDb.AmsDb.DB_DATA_NOTHING
                     MclsCursor = New Cursor(clsTable, VintIndexNo, VstcSelect, VenmComp, intMode = 1 OrElse VenmComp = AmsDb.AmsDb.COMPPARE.Ge)
                     Return MclsCursor.First(RbytData)
                 End If
@@ -510,18 +510,18 @@ Namespace AMSDatabase
                 Else
                     MintPos = intLow
                 End If
-                Return Current(RbytData, AmsDb.AmsDb.DB_DATA_NOTHING)
+                Return Current(RbytData, AmsDb.AmsDb.DB_KEY_NOTHING)
             End Function
 
             Public Function Move(ByVal VblnBack As Boolean, ByRef RbytData() As Byte) As Integer
-                If MintPos < 0 OrElse MintPos >= MentList.Length Then Return AmsDb.AmsDb.DB_DATA_NOTHING_AND_END_READ
+                If MintPos < 0 OrElse MintPos >= MentList.Length Then Return AmsDb.AmsDb.DB_KEY_NOTHING
                 MintPos += If(VblnBack OrElse MblnBackward, -1, 1)
-                Return Current(RbytData, AmsDb.AmsDb.DB_DATA_NOTHING_AND_END_READ)
+                Return Current(RbytData, AmsDb.AmsDb.DB_KEY_NOTHING)
             End Function
 
             Private Function Current(ByRef RbytData() As Byte, ByVal VintEnd As Integer) As Integer
                 If MintPos < 0 OrElse MintPos >= MentList.Length Then Return VintEnd
-                If MblnFilter AndAlso CompareKey(MintPos) <> 0 Then Return AmsDb.AmsDb.DB_DATA_NOTHING
+                If MblnFilter AndAlso CompareKey(MintPos) <> 0 Then Return AmsDb.AmsDb.DB_KEY_NOTHING
                 RbytData = MentList(MintPos).Record
                 Return AmsDb.AmsDb.DB_NORMAL
             End Function

@@ -7,13 +7,17 @@ Namespace AmsDb
 
         ''' <summary>Read or write done.</summary>
         Public Const DB_NORMAL As Integer = 0
-        ''' <summary>No record fits the key.</summary>
-        Public Const DB_DATA_NOTHING As Integer = 16
-        ''' <summary>A step went past the first or last record of the index.</summary>
+        ''' <summary>No record fits the key, or a step found no further record: the read has ended.</summary>
+        Public Const DB_KEY_NOTHING As Integer = 16
+        ''' <summary>
+        ''' No data at all: the table or index is not defined. A missing record is DB_KEY_NOTHING, so that
+        ''' reading an unset setting keeps its default (clsUMA_CONFIG, first start).
+        ''' </summary>
+        Public Const DB_DATA_NOTHING As Integer = 17
         Public Const DB_DATA_NOTHING_AND_END_READ As Integer = 17
         ''' <summary>Another thread is writing the database and this instance does not wait (ExclusionDisable False).</summary>
         Public Const DB_EXCLUSION As Integer = 23
-        ''' <summary>The table or index is not defined.</summary>
+        ''' <summary>GfnDataWrite, GfnTableAddIndex: the table or a field is not defined.</summary>
         Public Const DB_TABLE_NOTHING As Integer = 31
         ''' <summary>GfnCheckDBInfo: no database in the folder.</summary>
         Public Const DBERR_CODE_NOT_EXIST As Integer = 4

@@ -96,21 +96,29 @@ Namespace AmsPrint
         Private Sub sbPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
             ' Mono(libgdiplus)のプリンタ用 Graphics は文字の位置と単位を正しく扱わないので、
             ' ページを画像に描いてから用紙いっぱいに貼る(原点は用紙の左上、HardMargin は 1/100 インチ)
-            Using bmp As New Bitmap(CInt(e.PageBounds.Width * PRINT_DPI / 100), CInt(e.PageBounds.Height * PRINT_DPI / 100))
+            ' 用紙の大きさ(1/100 インチ)。Mono の PageBounds は横向きでも縦のままなので用紙から求める
+            Dim intW As Integer = e.PageSettings.PaperSize.Width
+            Dim intH As Integer = e.PageSettings.PaperSize.Height
+            If e.PageSettings.Landscape Then
+                intW = e.PageSettings.PaperSize.Height
+                intH = e.PageSettings.PaperSize.Width
+            End If
+            Using bmp As New Bitmap(intW * PRINT_DPI \ 100, intH * PRINT_DPI \ 100)
                 bmp.SetResolution(PRINT_DPI, PRINT_DPI)
                 Using g As Graphics = Graphics.FromImage(bmp)
                     g.Clear(Color.White)
                     DrawPage(g)
                 End Using
                 e.Graphics.PageUnit = GraphicsUnit.Display
-                e.Graphics.DrawImage(bmp, -e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY, e.PageBounds.Width, e.PageBounds.Height)
+                e.Graphics.DrawImage(bmp, -e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY, intW, intH)
             End Using
             e.HasMorePages = False
         End Sub
 
         ''' <summary>
         ''' レイアウトの全項目を Graphics へ描く(原点は用紙の左上)。
-        ''' Mono(libgdiplus)は PageUnit が mm だと文字を描かないので、ピクセル単位で描き mm は自分で換算する。
+        ''' Mono(libgdiplus)は PageUnit が mm だと文字を描かず、pt のフォントを画面の解像度で換算するので、
+        ''' 位置も文字の大きさもピクセルで指定する(mm と pt は Graphics の解像度で換算)。
         ''' 印刷時は画像(PRINT_DPI)に描く。
         ''' </summary>
         Friend Sub DrawPage(ByVal g As Graphics)
@@ -188,7 +196,7 @@ Namespace AmsPrint
                 If strAlign = "V" Then
                     ' 1 文字の高さは文字サイズ(pt)のピクセル換算。縦に入りきらなければ縮める
                     Dim sngStep As Single = Math.Min(sngSize * g.DpiY / 72.0F, rc.Height / strText.Length)
-                    Using fnt As New Font(strFont, Math.Min(sngSize, sngStep * 72.0F / g.DpiY), GraphicsUnit.Point)
+                    Using fnt As New Font(strFont, Math.Min(sngSize * g.DpiY / 72.0F, sngStep), GraphicsUnit.Pixel)
                         For i As Integer = 0 To strText.Length - 1
                             g.DrawString(strText.Substring(i, 1), fnt, br, New RectangleF(rc.X, rc.Y + i * sngStep, rc.Width, sngStep), sf)
                         Next
@@ -199,7 +207,7 @@ Namespace AmsPrint
                 ' 枠線に付かないよう左右を 0.4mm 空ける
                 rc.Inflate(-0.4F * g.DpiX / 25.4F, 0)
                 Do
-                    Using fnt As New Font(strFont, sngSize, GraphicsUnit.Point)
+                    Using fnt As New Font(strFont, sngSize * g.DpiY / 72.0F, GraphicsUnit.Pixel)
                         Dim sz As SizeF = g.MeasureString(strText, fnt, New SizeF(rc.Width, 10000), sf)
                         If sngSize <= 3 OrElse (sz.Width <= rc.Width + 0.01 AndAlso sz.Height <= rc.Height + 0.01) Then
                             g.DrawString(strText, fnt, br, rc, sf)

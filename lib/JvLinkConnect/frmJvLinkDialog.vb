@@ -31,7 +31,7 @@ Namespace JvLinkConnect
             StartPosition = FormStartPosition.CenterParent
             ClientSize = New Size(360, 150)
             lblTitle.Text = VstrTitle
-            Controls.AddRange({lblTitle, lblProgress, btnClose})
+            Controls.AddRange(New Control() {lblTitle, lblProgress, btnClose})
             AddHandler btnClose.Click, AddressOf btnClose_Click
 
             ' JV-Link が無ければここで例外になる (mdlMain はそれでインストールを案内する)

@@ -37,7 +37,7 @@ Namespace JvLinkConnect
         Public Sub New()
             Text = "速報データ受信"
             FormBorderStyle = FormBorderStyle.FixedDialog
-            MaximizeBox = False
+            ControlBox = False
             ShowInTaskbar = False
             ClientSize = New Size(320, 44)
             Controls.Add(lblStatus)
@@ -117,9 +117,9 @@ Namespace JvLinkConnect
             RaiseEvent JvRealTimeWaitFormCloseEvent(Me, EventArgs.Empty, VstrEventName)
         End Sub
 
-        Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
-            GfnReceiveEnd()
-            MyBase.OnFormClosed(e)
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then GfnReceiveEnd()
+            MyBase.Dispose(disposing)
         End Sub
 
     End Class

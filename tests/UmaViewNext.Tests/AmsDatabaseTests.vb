@@ -48,7 +48,7 @@ Public Class AmsDatabaseTests
         ' A blank key reads the whole table.
         Assert.Equal({"01", "02", "03", "04"}, ReadAll(db, 0, Key("Code", ""), COMPPARE.prefix, 0, 2))
         Dim strRec As String = ""
-        Assert.Equal(DB_DATA_NOTHING, db.GfnDataSelect("T", 0, Key("Code", "09"), COMPPARE.EQUAL, READMODE.READ_KEY_EQUAL, strRec))
+        Assert.Equal(DB_KEY_NOTHING, db.GfnDataSelect("T", 0, Key("Code", "09"), COMPPARE.EQUAL, READMODE.READ_KEY_EQUAL, strRec))
     End Sub
 
     <Fact>

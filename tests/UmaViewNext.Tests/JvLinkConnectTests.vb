@@ -79,10 +79,13 @@ Public Class JvLinkConnectTests
         Dim intErr As Integer = -99
         Assert.True(clsDb.GfnCheckDBInfo("馬見Next", intErr))
         Assert.Equal(0, intErr)
-        Dim fld() As AmsDb.AmsDb.FieldInfo = Nothing
-        UmaJVData.JV_SE_RACE_UMA_INDEX_1.SetFieldInfo(fld)
-        Assert.Equal(0, clsDb.GfnTableAddIndex("JV_SE_RACE_UMA", 1, fld))
-        Assert.Equal(AmsDb.AmsDb.DB_DATA_NOTHING, clsDb.GfnDataSelect("JV_HC_HANRO", 1, {}, AmsDb.AmsDb.COMPPARE.EQUAL, 0, ""))
+        ' a table with its added index (training by horse)
+        Assert.Equal(0, clsDb.GfnDataWrite("JV_HC_HANRO", Rec(60, 1, "HC1", 12, "0", 13, "20261120", 21, "0600", 25, "2023100001"), True))
+        Dim stcIndex As New UmaJVData.JV_HC_HANRO_INDEX_1
+        stcIndex.Initialize()
+        stcIndex.KettoNum = "2023100001"
+        stcIndex.SetIndex()
+        Assert.Equal(0, clsDb.GfnDataSelect("JV_HC_HANRO", 1, stcIndex.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQUAL, 0, ""))
     End Sub
 
     <Fact>
