@@ -95,6 +95,7 @@ Partial Public Class frmWNF0020
         stcIndex.Kaiji = VstcRACE_ID.Kaiji
         stcIndex.Nichiji = VstcRACE_ID.Nichiji
         stcIndex.RaceNum = VstcRACE_ID.RaceNum
+        stcIndex.Umaban = VstrUmaban
         stcIndex.SetIndex()
 
         Using objJvAms As New AMSDatabase.AMSDatabase(clsJvnDb)

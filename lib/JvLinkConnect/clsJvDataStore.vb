@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Runtime.InteropServices
 Imports UmaJVData
 
 Namespace JvLinkConnect
@@ -27,6 +28,20 @@ Namespace JvLinkConnect
         Public Progress As Action
         ''' <summary>When set, only records for which it gives True are stored.</summary>
         Public Filter As Func(Of String, Boolean)
+
+        ''' <summary>
+        ''' JV-Link, late-bound as the COM object it is. When it can't be made (not installed) a
+        ''' COMException tells it, as the program's start-up expects.
+        ''' </summary>
+        Public Shared Function GfnCreateJvLink() As Object
+            Try
+                Return CreateObject("JVDTLab.JVLink")
+            Catch ex As COMException
+                Throw
+            Catch ex As Exception
+                Throw New COMException("JV-Link can't be created: " & ex.Message, ex)
+            End Try
+        End Function
 
         Public Sub New(ByVal VobjJvLink As Object, ByVal VstrDbPath As String)
             MobjJvLink = VobjJvLink

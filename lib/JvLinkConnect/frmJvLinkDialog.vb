@@ -35,7 +35,7 @@ Namespace JvLinkConnect
             AddHandler btnClose.Click, AddressOf btnClose_Click
 
             ' JV-Link が無ければここで例外になる (mdlMain はそれでインストールを案内する)
-            MobjJvLink = CreateObject("JVDTLab.JVLink")
+            MobjJvLink = clsJvDataStore.GfnCreateJvLink()
         End Sub
 
         ''' <summary>The fetch itself (JVInit is done); True when everything asked for was stored.</summary>

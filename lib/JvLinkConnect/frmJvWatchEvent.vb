@@ -41,7 +41,7 @@ Namespace JvLinkConnect
             ShowInTaskbar = False
             ClientSize = New Size(320, 44)
             Controls.Add(lblStatus)
-            MobjJvLink = CreateObject("JVDTLab.JVLink")
+            MobjJvLink = clsJvDataStore.GfnCreateJvLink()
         End Sub
 
         ''' <summary>Makes the database when there is none; False when it can't be used.</summary>
