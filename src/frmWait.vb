@@ -70,14 +70,14 @@ Public Class frmWait
 #End Region
 
     ''' <summary>
-    ''' Any close reported as UserClosing, such as Alt+F4, is refused, so the cancel button is how
-    ''' the user stops the job.
+    ''' A close reported as UserClosing, such as Alt+F4, is refused while the job runs, so the
+    ''' cancel button is how the user stops it; once the job is done its completion closes the form.
     ''' </summary>
     Private Sub frmWait_FormClosing(ByVal sender As Object, _
                                      ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         '終了の種類が、ユーザーによる保存終了(xボタン)検知
-        If e.CloseReason = CloseReason.UserClosing Then
+        If e.CloseReason = CloseReason.UserClosing AndAlso (MobjBackgroundWorker Is Nothing OrElse MobjBackgroundWorker.IsBusy) Then
 
 
             'ユーザーが保存終了を選択した場合、終了処理をキャンセル
