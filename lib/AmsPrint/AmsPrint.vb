@@ -17,20 +17,20 @@ Namespace AmsPrint
     ''' 1 ページの帳票印刷。レイアウト(PrintFormatPageInfo と PrintFormatItemInfo)の各項目へ
     ''' PrintData(ControlName, Data)の値と色を当てはめ、既定のプリンタへ印刷する。
     '''
-    ''' レイアウトの書式(1 行 1 定義、カンマ区切り、' で始まる行は注釈):
+    ''' レイアウトの書式(1 行 1 定義、改行は CR・LF どちらでもよい、カンマ区切り、' で始まる行は注釈):
     '''   ページ行: 用紙,向き,フォント            例) A4,Landscape,ＭＳ ゴシック
     '''   項目行  : 名前,種類,X,Y,幅,高さ,文字サイズ,配置,枠,固定文字
     '''     種類 text    : 名前のデータ(無ければ固定文字)を枠内に書く。配置 L/C/R(横書き)、V(縦書き)
     '''          line    : (X,Y)から(X+幅,Y+高さ)へ線を引く。文字サイズ欄は線の太さ(mm、0 は 0.2)
     '''          picture : 名前の画像(BitmapData)を縦横比を保って枠内に描く
-    '''     位置と大きさは用紙の左上からの mm。枠 1 で外枠を描く。
+    '''     位置と大きさは用紙の左上からの mm。枠 1 で外枠を描く。後ろの空欄は省略してよい。
     '''   色: FontColorData は文字色、FillColorData は塗り色、LineColorData は枠と線の色
     '''   (AAARRRGGGBBB の 12 桁)。不透明度 000 の色は指定無しとみなす。
     ''' </summary>
     Public Class AmsPrint
 
-        Public Const ERR_NO_PRINTER As Integer = 1
-        Public Const ERR_PRINT As Integer = 2
+        Private Const ERR_NO_PRINTER As Integer = 1
+        Private Const ERR_PRINT As Integer = 2
         Private Const PRINT_DPI As Integer = 300
 
         Public Property DocumentName As String = ""
@@ -60,8 +60,10 @@ Namespace AmsPrint
             Exception = Nothing
             Try
                 doc = New PrintDocument
-                If PrinterName <> "" Then doc.PrinterSettings.PrinterName = PrinterName
-                If PrinterSettings.InstalledPrinters.Count = 0 OrElse Not doc.PrinterSettings.IsValid Then
+                ' Mono は存在しないプリンタ名を設定すると例外になるので、一覧にある名前だけ設定する
+                Dim blnFound As Boolean = PrinterName = "" OrElse PrinterSettings.InstalledPrinters.Cast(Of String).Contains(PrinterName)
+                If blnFound AndAlso PrinterName <> "" Then doc.PrinterSettings.PrinterName = PrinterName
+                If PrinterSettings.InstalledPrinters.Count = 0 OrElse Not blnFound OrElse Not doc.PrinterSettings.IsValid Then
                     ErrCode = ERR_NO_PRINTER
                     ErrMessage = "プリンタがインストールされていません。"
                     Exit Sub
