@@ -102,7 +102,8 @@ Namespace AMSDatabase
 
         Private Function Store() As DbStore
             If MstrFolderPath = "" Then Throw New InvalidOperationException("FolderPath is not set.")
-            Dim strKey As String = Path.GetFullPath(MstrFolderPath.Replace("\"c, Path.DirectorySeparatorChar))
+            ' One store per folder, however its path is written.
+            Dim strKey As String = Path.GetFullPath(MstrFolderPath.Replace("\"c, Path.DirectorySeparatorChar)).TrimEnd(Path.DirectorySeparatorChar)
             SyncLock MdicStores
                 Dim clsStore As DbStore = Nothing
                 If Not MdicStores.TryGetValue(strKey, clsStore) Then

@@ -25,7 +25,8 @@ Public Class ProgramFixture
         clsUMA_CONFIG.GfnGetFields()
         mdlUmaCmn.clsUmaDb.GfnTableCreate(clsUMA_CONFIG.TBL_NAME, clsUMA_CONFIG.AllFld)
         ' JRA-VAN data folder with the stand-in's sample data.
-        mdlUmaCmn.JRAVANDBFolder = Path.Combine(Folder, "JVDataDb")
+        ' Stored as the settings dialog stores it, ending with a separator.
+        mdlUmaCmn.JRAVANDBFolder = Path.Combine(Folder, "JVDataDb") & Path.DirectorySeparatorChar
         clsUMA_CONFIG.GfnSetData(mdlUmaCmn.clsUmaDb, "環境設定", "JRA-VAN用データベース", "格納フォルダ", mdlUmaCmn.JRAVANDBFolder)
         Environment.SetEnvironmentVariable("JVLINK_DATA_DIR", SampleData())
         LoadData()
@@ -78,9 +79,10 @@ Public Class ProgramFixture
         Return VfncDone()
     End Function
 
-    ''' <summary>The open page of the main window of type T (the last opened), or Nothing.</summary>
+    ''' <summary>The open page of the main window of type T, or else an open form of type T, or Nothing.</summary>
     Public Function Page(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T).LastOrDefault
+        Dim frmPage As T = Main.SpcMain.Panel2.Controls.OfType(Of T).Where(Function(f) Not f.IsDisposed).LastOrDefault
+        Return If(frmPage, Application.OpenForms.OfType(Of T).LastOrDefault)
     End Function
 
     Private Shared Sub StartAnswering()
@@ -89,9 +91,14 @@ Public Class ProgramFixture
         MobjTimer.Start()
     End Sub
 
-    ''' <summary>Answers Mono's message box forms (they run their own modal loop) with Answer.</summary>
+    ''' <summary>
+    ''' Answers Mono's message box forms (they run their own modal loop) with Answer, and closes
+    ''' the JV-Link dialogs once their fetch is done, as the user would.
+    ''' </summary>
     Private Shared Sub MobjTimer_Tick(sender As Object, e As EventArgs) Handles MobjTimer.Tick
         For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToArray
+            Dim dlgJvLink = TryCast(frmOpen, JvLinkConnect.frmJvLinkDialog)
+            If dlgJvLink IsNot Nothing AndAlso dlgJvLink.Modal AndAlso dlgJvLink.DownLoadExecuteResult Then dlgJvLink.Close()
             If frmOpen.GetType.Name = "MessageBoxForm" AndAlso frmOpen.Visible Then
                 Dim fldText = frmOpen.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(If(fldText Is Nothing, frmOpen.Text, CStr(fldText.GetValue(frmOpen))))
