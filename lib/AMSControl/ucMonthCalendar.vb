@@ -12,10 +12,9 @@ Namespace AMSControl
     ''' - click on a day of the focused calendar: ucMonthCalendar_DayChange
     ''' - the calendar gets the focus (a click on one of its days, or Select() while NowDays lies in
     '''   this month): ucMonthCalendar_DayEnter, NextDays = that day
-    ''' - an arrow key (left/right one day, up/down seven) within the month: DayChange; past the end
-    '''   of the month: ucMonthCalendar_DayLeave, and when the owner has taken the new day, the
-    '''   calendar of that month among the siblings gets the focus (and raises DayEnter). A move to
-    '''   a month that no sibling shows is dropped.
+    ''' - an arrow key: the owner's KeyDown (KeyPreview) moves NowDays; when the key is released the
+    '''   calendar hands that day on: DayChange when it lies in this month, else the calendar of
+    '''   its month among the siblings gets the focus (and raises DayEnter). DayLeave is not raised.
     ''' - double click on a day: ucMonthCalendar_DayDoubleClick (after the first click's DayChange)
     ''' </summary>
     Public Class ucMonthCalendar
@@ -271,29 +270,15 @@ Namespace AMSControl
             Return MyBase.IsInputKey(keyData)
         End Function
 
-        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-            MyBase.OnKeyDown(e)
-            If e.Handled OrElse Not MfnInMonth(MdtmNowDays) Then Return
-            Dim intMove As Integer
-            Select Case e.KeyCode
-                Case Keys.Up : intMove = -7
-                Case Keys.Down : intMove = 7
-                Case Keys.Left : intMove = -1
-                Case Keys.Right : intMove = 1
-                Case Else : Return
-            End Select
-            e.Handled = True
-            Dim dtmDay As Date = MdtmNowDays.Date.AddDays(intMove)
-            If MfnInMonth(dtmDay) Then
-                MdtmNextDays = dtmDay
+        Protected Overrides Sub OnKeyUp(ByVal e As KeyEventArgs)
+            MyBase.OnKeyUp(e)
+            If e.KeyCode < Keys.Left OrElse e.KeyCode > Keys.Down Then Return
+            If MfnInMonth(MdtmNowDays) Then
+                MdtmNextDays = MdtmNowDays.Date
                 RaiseEvent ucMonthCalendar_DayChange(Me, EventArgs.Empty)
-                Return
+            ElseIf MfnSibling(MdtmNowDays) IsNot Nothing Then
+                MfnSibling(MdtmNowDays).Select()
             End If
-            Dim ucNext As ucMonthCalendar = MfnSibling(dtmDay)
-            If ucNext Is Nothing Then Return
-            MdtmNextDays = dtmDay
-            RaiseEvent ucMonthCalendar_DayLeave(Me, EventArgs.Empty)
-            If ucNext.NowDays.Date = dtmDay Then ucNext.Select()
         End Sub
 
         ''' <summary>The calendar beside this one (same parent) that shows the month of a day.</summary>

@@ -37,8 +37,8 @@ Public Class AmsControlTests
             OnMouseUp(MfnArgs(dtmDay, 1))
         End Sub
 
-        Public Sub PressKey(k As Keys)
-            OnKeyDown(New KeyEventArgs(k))
+        Public Sub ReleaseKey(k As Keys)
+            OnKeyUp(New KeyEventArgs(k))
         End Sub
 
         ''' <summary>Colour of a day cell as painted (a pixel inside its border).</summary>
@@ -119,7 +119,9 @@ Public Class AmsControlTests
     End Sub
 
     <Fact>
-    Public Sub ArrowKeysMoveTheDayAcrossTheTwelveMonths()
+    Public Sub ArrowKeyHandsOnTheDayTheOwnerMovedTo()
+        ' The owner's KeyDown (frmSDL0010, KeyPreview) moves NowDays of every calendar; the key's
+        ' release makes the calendar hand that day on.
         Dim lst = MfnCalendars("202401", "202402", "202403", "202404", "202405", "202406",
                                "202407", "202408", "202409", "202410", "202411", "202412")
         Using frm As New Form
@@ -130,29 +132,24 @@ Public Class AmsControlTests
             Next
             frm.Show()
             Application.DoEvents()
-            Dim ucMar As TestCalendar = lst(2), ucApr As TestCalendar = lst(3), ucDec As TestCalendar = lst(11)
+            Dim ucMar As TestCalendar = lst(2), ucApr As TestCalendar = lst(3)
 
             For Each uc In lst : uc.NowDays = #3/31/2024# : Next
             ucMar.Select()
             Assert.Equal({"Enter 202403 2024-03-31"}, MlstLog.ToArray)
 
+            ' Into another month: the calendar of that month gets the focus.
             MlstLog.Clear()
-            ucMar.PressKey(Keys.Right)
-            Assert.Equal({"Leave 202403 2024-04-01", "Enter 202404 2024-04-01"}, MlstLog.ToArray)
+            For Each uc In lst : uc.NowDays = #4/1/2024# : Next
+            ucMar.ReleaseKey(Keys.Right)
+            Assert.Equal({"Enter 202404 2024-04-01"}, MlstLog.ToArray)
             Assert.True(ucApr.Focused)
 
             MlstLog.Clear()
-            ucApr.PressKey(Keys.Down)
+            For Each uc In lst : uc.NowDays = #4/8/2024# : Next
+            ucApr.ReleaseKey(Keys.Down)
+            ucApr.ReleaseKey(Keys.A)
             Assert.Equal({"Change 202404 2024-04-08"}, MlstLog.ToArray)
-            Assert.Equal(#4/8/2024#, lst(0).NowDays)
-
-            ' No calendar shows January of the next year: the move is dropped.
-            For Each uc In lst : uc.NowDays = #12/31/2024# : Next
-            ucDec.Select()
-            MlstLog.Clear()
-            ucDec.PressKey(Keys.Right)
-            Assert.Empty(MlstLog)
-            Assert.Equal(#12/31/2024#, ucDec.NowDays)
         End Using
     End Sub
 
