@@ -12,9 +12,8 @@ Namespace AMSControl
     ''' - click on a day of the focused calendar: ucMonthCalendar_DayChange
     ''' - the calendar gets the focus (a click on one of its days, or Select() while NowDays lies in
     '''   this month): ucMonthCalendar_DayEnter, NextDays = that day
-    ''' - an arrow key: the owner's KeyDown (KeyPreview) moves NowDays; when the key is released the
-    '''   calendar hands that day on: DayChange when it lies in this month, else the calendar of
-    '''   its month among the siblings gets the focus (and raises DayEnter). DayLeave is not raised.
+    ''' - an arrow key: the owner's KeyDown (KeyPreview) sets NowDays and calls Refresh; the calendar
+    '''   whose month holds the new day hands it on as DayChange. DayLeave is not raised.
     ''' - double click on a day: ucMonthCalendar_DayDoubleClick (after the first click's DayChange)
     ''' </summary>
     Public Class ucMonthCalendar
@@ -270,26 +269,14 @@ Namespace AMSControl
             Return MyBase.IsInputKey(keyData)
         End Function
 
-        Protected Overrides Sub OnKeyUp(ByVal e As KeyEventArgs)
-            MyBase.OnKeyUp(e)
-            If e.KeyCode < Keys.Left OrElse e.KeyCode > Keys.Down Then Return
-            If MfnInMonth(MdtmNowDays) Then
+        ''' <summary>Redraws; a NowDays of this month that is not NextDays is handed on as DayChange.</summary>
+        Public Overrides Sub Refresh()
+            MyBase.Refresh()
+            If MfnInMonth(MdtmNowDays) AndAlso MdtmNowDays.Date <> MdtmNextDays Then
                 MdtmNextDays = MdtmNowDays.Date
                 RaiseEvent ucMonthCalendar_DayChange(Me, EventArgs.Empty)
-            ElseIf MfnSibling(MdtmNowDays) IsNot Nothing Then
-                MfnSibling(MdtmNowDays).Select()
             End If
         End Sub
-
-        ''' <summary>The calendar beside this one (same parent) that shows the month of a day.</summary>
-        Private Function MfnSibling(ByVal dtmDay As Date) As ucMonthCalendar
-            If Parent Is Nothing Then Return Nothing
-            For Each ctl As Control In Parent.Controls
-                Dim uc As ucMonthCalendar = TryCast(ctl, ucMonthCalendar)
-                If uc IsNot Nothing AndAlso uc IsNot Me AndAlso uc.MfnInMonth(dtmDay) Then Return uc
-            Next
-            Return Nothing
-        End Function
 
     End Class
 

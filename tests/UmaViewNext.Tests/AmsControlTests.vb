@@ -37,10 +37,6 @@ Public Class AmsControlTests
             OnMouseUp(MfnArgs(dtmDay, 1))
         End Sub
 
-        Public Sub ReleaseKey(k As Keys)
-            OnKeyUp(New KeyEventArgs(k))
-        End Sub
-
         ''' <summary>Colour of a day cell as painted (a pixel inside its border).</summary>
         Public Function DayColor(dtmDay As Date) As Integer
             Using bmp As New Bitmap(Width, Height)
@@ -119,38 +115,15 @@ Public Class AmsControlTests
     End Sub
 
     <Fact>
-    Public Sub ArrowKeyHandsOnTheDayTheOwnerMovedTo()
-        ' The owner's KeyDown (frmSDL0010, KeyPreview) moves NowDays of every calendar; the key's
-        ' release makes the calendar hand that day on.
-        Dim lst = MfnCalendars("202401", "202402", "202403", "202404", "202405", "202406",
-                               "202407", "202408", "202409", "202410", "202411", "202412")
-        Using frm As New Form
-            Dim pnl As New Panel With {.Dock = DockStyle.Fill}
-            frm.Controls.Add(pnl)
-            For Each uc In lst
-                pnl.Controls.Add(uc)
-            Next
-            frm.Show()
-            Application.DoEvents()
-            Dim ucMar As TestCalendar = lst(2), ucApr As TestCalendar = lst(3)
+    Public Sub RefreshHandsOnTheDayTheOwnerMovedTo()
+        ' frmSDL0010's arrow keys (its KeyDown) set NowDays of every calendar and refresh them.
+        Dim lst = MfnCalendars("202403", "202404")
+        For Each uc In lst : uc.NowDays = #4/1/2024# : uc.Refresh() : Next
+        Assert.Equal({"Change 202404 2024-04-01"}, MlstLog.ToArray)
 
-            For Each uc In lst : uc.NowDays = #3/31/2024# : Next
-            ucMar.Select()
-            Assert.Equal({"Enter 202403 2024-03-31"}, MlstLog.ToArray)
-
-            ' Into another month: the calendar of that month gets the focus.
-            MlstLog.Clear()
-            For Each uc In lst : uc.NowDays = #4/1/2024# : Next
-            ucMar.ReleaseKey(Keys.Right)
-            Assert.Equal({"Enter 202404 2024-04-01"}, MlstLog.ToArray)
-            Assert.True(ucApr.Focused)
-
-            MlstLog.Clear()
-            For Each uc In lst : uc.NowDays = #4/8/2024# : Next
-            ucApr.ReleaseKey(Keys.Down)
-            ucApr.ReleaseKey(Keys.A)
-            Assert.Equal({"Change 202404 2024-04-08"}, MlstLog.ToArray)
-        End Using
+        MlstLog.Clear()
+        For Each uc In lst : uc.Refresh() : Next
+        Assert.Empty(MlstLog)
     End Sub
 
 End Class

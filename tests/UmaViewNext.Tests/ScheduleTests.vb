@@ -78,11 +78,9 @@ Public Class ScheduleTests
         Raise(ucCal, "OnMouseUp", AtDay(ucCal, VdteDay, 1))
     End Sub
 
-    ''' <summary>An arrow key: the form sees it first (KeyPreview), the focused calendar gets its release.</summary>
+    ''' <summary>An arrow key, which the form gets first (KeyPreview).</summary>
     Private Shared Sub Arrow(ByVal VfrmSdl As frmSDL0010, ByVal VenmKey As Keys)
-        Dim ucFocused As Control = VfrmSdl.pnlCalendar.Controls.OfType(Of ucMonthCalendar).First(Function(c) c.Focused)
         Raise(VfrmSdl, "OnKeyDown", New KeyEventArgs(VenmKey))
-        Raise(ucFocused, "OnKeyUp", New KeyEventArgs(VenmKey))
     End Sub
 
     ''' <summary>The grid's rows as "value|value|…" of the given columns.</summary>
@@ -151,7 +149,6 @@ Public Class ScheduleTests
         Arrow(frmSdl, Keys.Up)
         Arrow(frmSdl, Keys.Up)
         Assert.Equal(New Date(2026, 11, 28), frmSdl.mclnMonth12.NowDays)
-        Assert.True(frmSdl.mclnMonth11.Focused)
         Assert.Equal(0, frmSdl.dgvList.Rows.Count)
 
         Arrow(frmSdl, Keys.Down)
