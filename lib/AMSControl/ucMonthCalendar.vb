@@ -12,10 +12,8 @@ Namespace AMSControl
     ''' - click on a day of the focused calendar: ucMonthCalendar_DayChange
     ''' - the calendar gets the focus (a click on one of its days, or Select() while NowDays lies in
     '''   this month): ucMonthCalendar_DayEnter, NextDays = that day
-    ''' - an arrow key (left/right one day, up/down seven) within the month: DayChange; past the end
-    '''   of the month: ucMonthCalendar_DayLeave, and when the owner has taken the new day, the
-    '''   calendar of that month among the siblings gets the focus (and raises DayEnter). A move to
-    '''   a month that no sibling shows is dropped.
+    ''' - an arrow key: the owner's KeyDown (KeyPreview) sets NowDays and calls Refresh; the calendar
+    '''   whose month holds the new day hands it on as DayChange. DayLeave is not raised.
     ''' - double click on a day: ucMonthCalendar_DayDoubleClick (after the first click's DayChange)
     ''' </summary>
     Public Class ucMonthCalendar
@@ -271,40 +269,14 @@ Namespace AMSControl
             Return MyBase.IsInputKey(keyData)
         End Function
 
-        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-            MyBase.OnKeyDown(e)
-            If e.Handled OrElse Not MfnInMonth(MdtmNowDays) Then Return
-            Dim intMove As Integer
-            Select Case e.KeyCode
-                Case Keys.Up : intMove = -7
-                Case Keys.Down : intMove = 7
-                Case Keys.Left : intMove = -1
-                Case Keys.Right : intMove = 1
-                Case Else : Return
-            End Select
-            e.Handled = True
-            Dim dtmDay As Date = MdtmNowDays.Date.AddDays(intMove)
-            If MfnInMonth(dtmDay) Then
-                MdtmNextDays = dtmDay
+        ''' <summary>Redraws; a NowDays of this month that is not NextDays is handed on as DayChange.</summary>
+        Public Overrides Sub Refresh()
+            MyBase.Refresh()
+            If MfnInMonth(MdtmNowDays) AndAlso MdtmNowDays.Date <> MdtmNextDays Then
+                MdtmNextDays = MdtmNowDays.Date
                 RaiseEvent ucMonthCalendar_DayChange(Me, EventArgs.Empty)
-                Return
             End If
-            Dim ucNext As ucMonthCalendar = MfnSibling(dtmDay)
-            If ucNext Is Nothing Then Return
-            MdtmNextDays = dtmDay
-            RaiseEvent ucMonthCalendar_DayLeave(Me, EventArgs.Empty)
-            If ucNext.NowDays.Date = dtmDay Then ucNext.Select()
         End Sub
-
-        ''' <summary>The calendar beside this one (same parent) that shows the month of a day.</summary>
-        Private Function MfnSibling(ByVal dtmDay As Date) As ucMonthCalendar
-            If Parent Is Nothing Then Return Nothing
-            For Each ctl As Control In Parent.Controls
-                Dim uc As ucMonthCalendar = TryCast(ctl, ucMonthCalendar)
-                If uc IsNot Nothing AndAlso uc IsNot Me AndAlso uc.MfnInMonth(dtmDay) Then Return uc
-            Next
-            Return Nothing
-        End Function
 
     End Class
 
