@@ -663,6 +663,11 @@ Partial Public Class frmSBH0020
                 Call ChangeBottomPanel(pnlTateKekka)
             End If
 
+            ' The columns are put in the order of the horse columns first: Mono's DisplayIndex (set
+            ' below) does not move a column between the others as .NET does.
+            For Each dcKekka As DataColumn In MdtKekka.Columns.Cast(Of DataColumn).OrderBy(Function(c) pnlTateShutsubahyoSub.Controls("pnlUmaban" & c.ColumnName.Substring(3)).Left).ToArray
+                dcKekka.SetOrdinal(MdtKekka.Columns.Count - 1)
+            Next
             dgvTateKekka.DataSource = MdtKekka
 
             dgvTateHedKekka.DataSource = MdtHedKekka

@@ -70,8 +70,11 @@ Partial Public Class frmSBH0020
     ''' フォームロード時の処理
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub frmSBH0020_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmSBH0020_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
+            MobjForm = New frmCRS0010
+            MPoint = New Point(0, Me.pnlTateShutsubahyo.Top)
+            MSize = New Size(Me.pnlTateShutsubahyoBase.Width, Me.pnlTateShutsubahyo.Height)
             '親フォームへ自分のフォーム情報を渡す
 
             Dim strShisetsuCD As String
@@ -144,7 +147,7 @@ Partial Public Class frmSBH0020
     ''' フォームクローズ後の処理
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub frmSBH0020_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSBH0020_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             'フォーム毎のクリア処理を行ってください
             MPoint = Nothing
@@ -185,7 +188,7 @@ Partial Public Class frmSBH0020
     End Sub
 #End Region
 
-    Private Sub frmSBH0020_Shown(sender As Object, e As EventArgs)
+    Private Sub frmSBH0020_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         Try
             ' The check keeps ColumnCount - 1 from becoming -1. The cell lookup still needs row 0

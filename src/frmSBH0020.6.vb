@@ -825,15 +825,15 @@ Partial Public Class frmSBH0020
 
             Loop
 
-            'ソートの実行
-            ChkData = MMainDtlData.AsDataView
+            'ソートの実行 (New DataView: AsDataView throws PlatformNotSupportedException under Mono)
+            ChkData = New DataView(MMainDtlData)
             ' Puts the newest MakeDate first, then the highest DataKubun, so the filter below can
             ' take its reference value from row 0.
             ChkData.Sort = "MakeDate DESC, DataKubun DESC, UmabanSort DESC"
             MMainDtlData = ChkData.ToTable
 
 
-            ChkData = MMainDtlData.AsDataView
+            ChkData = New DataView(MMainDtlData)
             ' Keeps the rows whose DataKubun equals the first row's, plus every row whose
             ' DataKubun compares above '1' as text. After the sort above, the first row has the
             ' newest MakeDate and the highest DataKubun among those. The comparison is on strings,
@@ -859,7 +859,7 @@ Partial Public Class frmSBH0020
                 strPrevKSCode = Cmn.GfnCStr(MMainDtlData.Rows(i).Item("KettoNum"))
             Next
 
-            ChkData = MMainDtlData.AsDataView
+            ChkData = New DataView(MMainDtlData)
             ChkData.Sort = "UmabanSort"
             MMainDtlData = ChkData.ToTable
 

@@ -69,46 +69,45 @@ Partial Public Class frmSBH0020
     Private MTrackCD As String
 
     ''' <summary>
-    ''' Every DataTable field below stays Nothing until it is assigned. A member access on one
-    ''' before its data is set throws a NullReferenceException.
+    ''' Every DataTable field below is created with the form; the loaders clear and refill them.
     ''' </summary>
-    Private MMainRaceData As DataTable
+    Private MMainRaceData As New DataTable
     ''' <summary>
     ''' This flag is a separate field from MMainDtlData. A True value here does not by itself make
     ''' the table non-Nothing, so the two must be kept in step.
     ''' </summary>
     Private MMainDtlDataSetFlg As Boolean
-    Private MMainDtlData As DataTable
+    Private MMainDtlData As New DataTable
 
     ''' <summary>
     ''' Each Hed table here has a body table of the same suffix below, with Zenso pairing with
     ''' MdtZenso. This matches the dgvTateHed grids and their dgvTate partners.
     ''' </summary>
-    Private MdtHedShutsubahyo As DataTable
-    Private MdtHedChakudosu As DataTable
-    Private MdtHedZenso As DataTable
-    Private MdtHedKekka As DataTable
-    Private MdtHedYoso As DataTable
+    Private MdtHedShutsubahyo As New DataTable
+    Private MdtHedChakudosu As New DataTable
+    Private MdtHedZenso As New DataTable
+    Private MdtHedKekka As New DataTable
+    Private MdtHedYoso As New DataTable
 
-    Private MdtShutsubahyo As DataTable
+    Private MdtShutsubahyo As New DataTable
     Private MdtOdds As DataTable
-    Private MdtChakudosu As DataTable
-    Private MdtZenso As DataTable
-    Private MdtZensoRaceKey As DataTable
-    Private MdtGradeColor As DataTable
-    Private MdtKekka As DataTable
-    Private MdtYoso As DataTable
+    Private MdtChakudosu As New DataTable
+    Private MdtZenso As New DataTable
+    Private MdtZensoRaceKey As New DataTable
+    Private MdtGradeColor As New DataTable
+    Private MdtKekka As New DataTable
+    Private MdtYoso As New DataTable
 
     ''' <summary>
     ''' There is one table per odds kind, seven in all, matching the seven dgvTateOdds grids.
     ''' </summary>
-    Private MdtOddsTanFuku As DataTable
-    Private MdtOddsWakuren As DataTable
-    Private MdtOddsUmaren As DataTable
-    Private MdtOddsWide As DataTable
-    Private MdtOddsUmatan As DataTable
-    Private MdtOdds3Renfuku As DataTable
-    Private MdtOdds3Rentan As DataTable
+    Private MdtOddsTanFuku As New DataTable
+    Private MdtOddsWakuren As New DataTable
+    Private MdtOddsUmaren As New DataTable
+    Private MdtOddsWide As New DataTable
+    Private MdtOddsUmatan As New DataTable
+    Private MdtOdds3Renfuku As New DataTable
+    Private MdtOdds3Rentan As New DataTable
 
     Private MTateJotai As Boolean
     Private MKekkaDispFlag As Boolean

@@ -36,6 +36,17 @@ Namespace AMSControl
             MyBase.New()
             If container IsNot Nothing Then container.Add(Me)
         End Sub
+        ''' <summary>CellClick also for a header click (RowIndex -1), as .NET raises it; Mono raises none, and its
+        ''' OnCellClick takes no header cell, so the event is this class's own.</summary>
+        Public Shadows Event CellClick As DataGridViewCellEventHandler
+        Protected Overrides Sub OnCellClick(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnCellClick(e)
+            RaiseEvent CellClick(Me, e)
+        End Sub
+        Protected Overrides Sub OnColumnHeaderMouseClick(ByVal e As DataGridViewCellMouseEventArgs)
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then RaiseEvent CellClick(Me, New DataGridViewCellEventArgs(e.ColumnIndex, -1))
+            MyBase.OnColumnHeaderMouseClick(e)
+        End Sub
     End Class
 
     Public Class AMSComboBox
