@@ -6,6 +6,8 @@ Partial Class frmUmaBase
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
+            ' Mono leaves a hosted page that has an Owner in its panel's controls when it is disposed.
+            If disposing AndAlso Parent IsNot Nothing Then Parent.Controls.Remove(Me)
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
