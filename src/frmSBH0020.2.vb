@@ -72,6 +72,7 @@ Partial Public Class frmSBH0020
     ''' <remarks></remarks>
     Private Sub frmSBH0020_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
+            ' The course dialog the header and コース情報 use; the one place and size of the section panels
             MobjForm = New frmCRS0010
             MPoint = New Point(0, Me.pnlTateShutsubahyo.Top)
             MSize = New Size(Me.pnlTateShutsubahyoBase.Width, Me.pnlTateShutsubahyo.Height)

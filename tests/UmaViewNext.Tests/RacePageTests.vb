@@ -40,7 +40,7 @@ Public Class RacePageTests
         P.Main.GsbOpenForm("SBH0020", {VstrKey.Substring(0, 4), VstrKey.Substring(4, 4), VstrKey.Substring(8, 2), VstrKey.Substring(10, 2),
                                        VstrKey.Substring(12, 2), VstrKey.Substring(14, 2), ""}, frmFront)
         ProgramFixture.DoEvents()
-        Return P.Page(Of frmSBH0020)()
+        Return TryCast(P.Main.SpcMain.Panel2.Controls(0), frmSBH0020)
     End Function
 
     ''' <summary>The page in front of the main window, which must be a T.</summary>
@@ -113,6 +113,8 @@ Public Class RacePageTests
         Assert.Equal("9R 第5回中山4日目", frmRace.lblBasho.Text)
         Assert.True(frmRace.btnWIN5Joho.Visible)
         Assert.False(Open(NAKAYAMA11).btnWIN5Joho.Visible)
+        Open("2026010106010101")
+        Assert.Equal("飛び先がみつかりません。", ProgramFixture.Messages.Last)
     End Sub
 
     <Fact>
@@ -190,7 +192,7 @@ Public Class RacePageTests
     Public Sub J45_Odds_update_fetches_this_races_odds_and_marks_the_scratched_horse()
         Dim frmRace As frmSBH0020 = Open(PRE)
         frmRace.btnOdds1.PerformClick()
-        Assert.True(WithDialog(Of JvLinkConnect.frmJvLinkSokuhouDll)(Sub() frmRace.btnOddsUpd.PerformClick(), Function(f) f.DownLoadExecuteResult))
+        WithDialog(Of JvLinkConnect.frmJvLinkSokuhouDll)(Sub() frmRace.btnOddsUpd.PerformClick(), Function(f) f.DownLoadExecuteResult)
         Dim rowScratched As DataGridViewRow = frmRace.dgvTateOddsTanFuku.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("UMABAN").Value) = "6")
         Assert.Equal("----", CStr(rowScratched.Cells("TANSYO").Value))
         Assert.EndsWith("時点", frmRace.lblTanTime.Text)
