@@ -22,14 +22,14 @@ Public Class DatabaseTests
         ProgramFixture.Messages.Clear()
         MstrLineage = Nothing
         MlstBefore = P.Main.SpcMain.Panel2.Controls.Cast(Of Control).Select(Function(c) c.Name).ToList
-        If MobjDialogs Is Nothing Then
-            MobjDialogs = New Timer With {.Interval = 50}
-            MobjDialogs.Start()
-        End If
+        If MobjDialogs Is Nothing Then MobjDialogs = New Timer With {.Interval = 50}
+        MobjDialogs.Start()
     End Sub
 
     ''' <summary>Closes the pages the test opened (menu 閉じる on the front page).</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The dialogs of other test classes are theirs to answer.
+        MobjDialogs.Stop()
         Do While P.Main.SpcMain.Panel2.Controls.Count > 0 AndAlso Not MlstBefore.Contains(P.Main.SpcMain.Panel2.Controls(0).Name)
             Dim ctlFront As Control = P.Main.SpcMain.Panel2.Controls(0)
             P.Main.TlStrpLblExitMenu.PerformClick()
