@@ -79,7 +79,7 @@ Public Class ProgramFixture
         Return VfncDone()
     End Function
 
-    ''' <summary>The open page of the main window of type T, or else an open form of type T, or Nothing.</summary>
+    ''' <summary>The front open page of the main window of type T, or else an open form of type T, or Nothing.</summary>
     Public Function Page(Of T As Form)() As T
         Dim frmPage As T = Main.SpcMain.Panel2.Controls.OfType(Of T).Where(Function(f) Not f.IsDisposed).FirstOrDefault
         Return If(frmPage, Application.OpenForms.OfType(Of T).LastOrDefault)
