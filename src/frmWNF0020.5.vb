@@ -149,6 +149,14 @@ Partial Public Class frmWNF0020
             intCnt += 1
         Next
 
+        '的中無で組番がない場合は、各レースの1着馬の組番（払戻金・的中票数0）とする
+        If MstcPAY_INF Is Nothing AndAlso RstcJV_WF_INFO.TekichunashiFlag = "1" Then
+            If MfnGetTochuKachiUmaReceInf(RstcJV_WF_INFO) = False Then Return False
+            MstcPAY_INF(0).Kumiban = String.Concat(MstcPAY_INF(0).KachiUmaInf.Select(Function(k) k.Umaban))
+            MstcPAY_INF(0).Pay = "0"
+            MstcPAY_INF(0).Hyo = "0"
+        End If
+
         Return MstcPAY_INF IsNot Nothing
     End Function
 
