@@ -608,7 +608,7 @@ Public Class frmSRH0020
             ElseIf strJoken2 = "" Then
                 dv.RowFilter = strJoken1
             Else
-                dv.RowFilter = strJoken1 & " AND " & strJoken2
+                dv.RowFilter = strJoken1 & " AND (" & strJoken2 & ")"
             End If
 
             ' Career wins break ties in the place counts, then fewer out-of-place finishes come
