@@ -22,16 +22,6 @@ Public Class JvLinkConnectTests
         If Directory.Exists(MstrDb) Then Directory.Delete(MstrDb, True)
     End Sub
 
-    ''' <summary>A record of VintLen bytes: spaces, with the values placed at 1-based byte positions.</summary>
-    Private Shared Function Rec(ByVal VintLen As Integer, ByVal ParamArray VobjFields() As Object) As String
-        Dim bytRec() As Byte = Enumerable.Repeat(CByte(32), VintLen).ToArray
-        For i As Integer = 0 To VobjFields.Length - 1 Step 2
-            Dim bytVal() As Byte = SJIS.GetBytes(CStr(VobjFields(i + 1)))
-            Array.Copy(bytVal, 0, bytRec, CInt(VobjFields(i)) - 1, bytVal.Length)
-        Next
-        Return SJIS.GetString(bytRec)
-    End Function
-
     Private Shared Function RA(ByVal VstrRace As String) As String
         Return Rec(1272, 1, "RA7", 4, "20261201", 12, VstrRace)
     End Function

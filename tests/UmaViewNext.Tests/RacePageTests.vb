@@ -90,16 +90,6 @@ Public Class RacePageTests
         Return File.ReadAllLines(Path.Combine(ProgramFixture.SampleData(), VstrFile))
     End Function
 
-    ''' <summary>A record of VintLen bytes: spaces, with the values placed at 1-based byte positions.</summary>
-    Private Shared Function Rec(ByVal VintLen As Integer, ByVal ParamArray VobjFields() As Object) As String
-        Dim bytRec() As Byte = Enumerable.Repeat(CByte(32), VintLen).ToArray
-        For i As Integer = 0 To VobjFields.Length - 1 Step 2
-            Dim bytVal() As Byte = SJIS.GetBytes(CStr(VobjFields(i + 1)))
-            Array.Copy(bytVal, 0, bytRec, CInt(VobjFields(i)) - 1, bytVal.Length)
-        Next
-        Return SJIS.GetString(bytRec)
-    End Function
-
     ''' <summary>The text of a grid cell in the column of a horse (1 = the first runner).</summary>
     Private Shared Function Cell(ByVal VdgvGrid As DataGridView, ByVal VintUma As Integer, ByVal VintRow As Integer) As String
         Return Convert.ToString(VdgvGrid("Uma" & VintUma, VintRow).Value)

@@ -8,19 +8,6 @@ Public Class UmaJVDataTestsB
 
     Private Shared ReadOnly SJIS As Text.Encoding = Text.Encoding.GetEncoding(932)
 
-    ''' <summary>A record of VintLen bytes: spaces, with each value placed at its 1-based byte position.</summary>
-    Private Shared Function Rec(ByVal VintLen As Integer, ByVal ParamArray VobjParts() As Object) As String
-        Dim bytRec(VintLen - 1) As Byte
-        For i As Integer = 0 To VintLen - 1
-            bytRec(i) = 32
-        Next
-        For i As Integer = 0 To VobjParts.Length - 1 Step 2
-            Dim bytValue() As Byte = SJIS.GetBytes(CStr(VobjParts(i + 1)))
-            Array.Copy(bytValue, 0, bytRec, CInt(VobjParts(i)) - 1, bytValue.Length)
-        Next
-        Return SJIS.GetString(bytRec)
-    End Function
-
     Private Shared Function NewDb() As AMSDatabase.AMSDatabase
         Dim db As New AMSDatabase.AMSDatabase With {.FolderPath = Path.Combine(Path.GetTempPath, "umajvb_" & Guid.NewGuid.ToString("N"))}
         db.GfnDBCreate("TestDB")

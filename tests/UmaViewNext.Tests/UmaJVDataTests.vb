@@ -10,16 +10,6 @@ Public Class UmaJVDataTests
     Private Shared ReadOnly SJIS As Text.Encoding = Text.Encoding.GetEncoding(932)
     Private Const RACE As String = "2024052605021011"   '2024/05/26 東京 2回10日 11R
 
-    ''' <summary>A record of VintLen bytes: spaces, with each value placed at its 1-based byte position.</summary>
-    Private Shared Function Rec(ByVal VintLen As Integer, ByVal ParamArray VobjParts() As Object) As String
-        Dim bytRec() As Byte = Enumerable.Repeat(CByte(32), VintLen).ToArray
-        For i As Integer = 0 To VobjParts.Length - 1 Step 2
-            Dim bytValue() As Byte = SJIS.GetBytes(CStr(VobjParts(i + 1)))
-            Array.Copy(bytValue, 0, bytRec, CInt(VobjParts(i)) - 1, bytValue.Length)
-        Next
-        Return SJIS.GetString(bytRec)
-    End Function
-
     ''' <summary>A new database in a temp folder with the table and its added indexes.</summary>
     Private Shared Function NewTable(ByVal VstrTable As String, ByVal VstcFields() As DataFieldInfo,
                                      ByVal ParamArray VstcIndexes()() As FieldInfo) As AMSDatabase.AMSDatabase
