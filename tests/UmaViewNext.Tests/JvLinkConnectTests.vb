@@ -7,7 +7,6 @@ Imports Xunit
 Public Class JvLinkConnectTests
     Implements IDisposable
 
-    Private Shared ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
     Private ReadOnly MstrData As String = Path.Combine(Path.GetTempPath(), "jvdata_" & Guid.NewGuid.ToString("N"))
     Private ReadOnly MstrDb As String = Path.Combine(Path.GetTempPath(), "jvdb_" & Guid.NewGuid.ToString("N"))
 

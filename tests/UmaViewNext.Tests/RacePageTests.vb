@@ -14,7 +14,6 @@ Public Class RacePageTests
     Private Const PRE As String = "2026121309050409"
     Private Const WIN5LEG As String = "2026121306050409"
     Private Const PAST As String = "2026112909040805"
-    Private Shared ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
     Private Shared ReadOnly Tables As New Dictionary(Of String, String) From {
         {"RA", "JV_RA_RACE"}, {"SE", "JV_SE_RACE_UMA"}, {"HR", "JV_HR_PAY"}, {"AV", "JV_AV_INFO"}, {"JC", "JV_JC_INFO"},
         {"TC", "JV_TC_INFO"}, {"CC", "JV_CC_INFO"}, {"WE", "JV_WE_WEATHER"}, {"WH", "JV_WH_BATAIJYU"}}

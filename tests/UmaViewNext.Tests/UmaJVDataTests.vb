@@ -7,7 +7,6 @@ Imports UmaJVData
 ' indexes read the way the screens read them.
 Public Class UmaJVDataTests
 
-    Private Shared ReadOnly SJIS As Text.Encoding = Text.Encoding.GetEncoding(932)
     Private Const RACE As String = "2024052605021011"   '2024/05/26 東京 2回10日 11R
 
     ''' <summary>A new database in a temp folder with the table and its added indexes.</summary>
