@@ -13,15 +13,7 @@ Namespace AMSBase
         Public DebugModeFlag As Boolean
         Public clsLog As AMSLog.AMSLog
 
-        Friend ReadOnly SJIS As Encoding = CreateShiftJis()
-
-        Private Function CreateShiftJis() As Encoding
-            Try
-                Return Encoding.GetEncoding(932)
-            Catch ex As Exception
-                Return Encoding.GetEncoding("shift_jis")
-            End Try
-        End Function
+        Friend ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
 
         ''' <summary>Converts to Decimal; Nothing, DBNull, blanks and non-numbers give 0.</summary>
         Public Function GfnCDec(ByVal VobjValue As Object) As Decimal

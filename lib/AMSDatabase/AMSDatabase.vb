@@ -16,7 +16,7 @@ Namespace AMSDatabase
         Private Const INFO_FILE As String = "AMSDB.inf"
         Private Const FORMAT_VERSION As Integer = 1
 
-        Friend Shared ReadOnly SJIS As Encoding = CreateShiftJis()
+        Friend Shared ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
         Private Shared ReadOnly MdicStores As New Dictionary(Of String, DbStore)(StringComparer.OrdinalIgnoreCase)
 
         Private MstrFolderPath As String = ""
@@ -44,14 +44,6 @@ Namespace AMSDatabase
                 MclsCursor = Nothing
             End Set
         End Property
-
-        Private Shared Function CreateShiftJis() As Encoding
-            Try
-                Return Encoding.GetEncoding(932)
-            Catch ex As Exception
-                Return Encoding.GetEncoding("shift_jis")
-            End Try
-        End Function
 
 #Region "Shared helpers"
 

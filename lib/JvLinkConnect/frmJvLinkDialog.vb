@@ -79,13 +79,6 @@ Namespace JvLinkConnect
             Application.DoEvents()
         End Sub
 
-        ''' <summary>True once 中止 was pressed.</summary>
-        Friend ReadOnly Property Cancelled As Boolean
-            Get
-                Return MblnCancel
-            End Get
-        End Property
-
         Private Sub MsbCancel()
             MblnCancel = True
             If MclsStore IsNot Nothing Then MclsStore.Cancel = True

@@ -14,15 +14,11 @@ Public Class AnalysisTests
     Public Sub New(ByVal VclsFixture As ProgramFixture)
         P = VclsFixture
         ProgramFixture.Messages.Clear()
-        MlstBefore = P.Main.SpcMain.Panel2.Controls.Cast(Of Control).Select(Function(c) c.Name).ToList
+        MlstBefore = P.PageNames()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Do While P.Main.SpcMain.Panel2.Controls.Count > 0 AndAlso Not MlstBefore.Contains(P.Main.SpcMain.Panel2.Controls(0).Name)
-            Dim ctlFront As Control = P.Main.SpcMain.Panel2.Controls(0)
-            P.Main.TlStrpLblExitMenu.PerformClick()
-            If P.Main.SpcMain.Panel2.Controls.Contains(ctlFront) Then Exit Do
-        Loop
+        P.ClosePages(MlstBefore)
     End Sub
 
     ''' <summary>Runs the 分析 handler (the item stays hidden: its Click is raised as the tool strip would) and
@@ -64,8 +60,6 @@ Public Class AnalysisTests
         Assert.Empty(ProgramFixture.Messages)
     End Sub
 
-    Private Shared ReadOnly SJIS As Text.Encoding = Text.Encoding.GetEncoding(932)
-
     ''' <summary>Replaces sample jockey records (KS, found by name) with patched copies (1-based byte position,
     ''' text, ...) while VsubRun runs, then writes the originals back.</summary>
     Private Sub WithJockeys(ByVal VdicPatch As Dictionary(Of String, Object()), ByVal VsubRun As Action)
@@ -82,10 +76,7 @@ Public Class AnalysisTests
             For Each strOld As String In lstOld
                 Dim bytRec() As Byte = SJIS.GetBytes(strOld)
                 Dim objFields() As Object = VdicPatch(SJIS.GetString(bytRec, 41, 34).Trim)
-                For i As Integer = 0 To objFields.Length - 1 Step 2
-                    Dim bytVal() As Byte = SJIS.GetBytes(CStr(objFields(i + 1)))
-                    Array.Copy(bytVal, 0, bytRec, CInt(objFields(i)) - 1, bytVal.Length)
-                Next
+                Put(bytRec, objFields)
                 Assert.Equal(0, clsDb.GfnDataWrite("JV_KS_KISYU", SJIS.GetString(bytRec), True))
             Next
             VsubRun()

@@ -21,7 +21,7 @@ Public Class DatabaseTests
         P = VclsFixture
         ProgramFixture.Messages.Clear()
         MstrLineage = Nothing
-        MlstBefore = P.Main.SpcMain.Panel2.Controls.Cast(Of Control).Select(Function(c) c.Name).ToList
+        MlstBefore = P.PageNames()
         If MobjDialogs Is Nothing Then MobjDialogs = New Timer With {.Interval = 50}
         MobjDialogs.Start()
     End Sub
@@ -30,11 +30,7 @@ Public Class DatabaseTests
     Public Sub Dispose() Implements IDisposable.Dispose
         ' The dialogs of other test classes are theirs to answer.
         MobjDialogs.Stop()
-        Do While P.Main.SpcMain.Panel2.Controls.Count > 0 AndAlso Not MlstBefore.Contains(P.Main.SpcMain.Panel2.Controls(0).Name)
-            Dim ctlFront As Control = P.Main.SpcMain.Panel2.Controls(0)
-            P.Main.TlStrpLblExitMenu.PerformClick()
-            If P.Main.SpcMain.Panel2.Controls.Contains(ctlFront) Then Exit Do
-        Loop
+        P.ClosePages(MlstBefore)
     End Sub
 
     <Fact>

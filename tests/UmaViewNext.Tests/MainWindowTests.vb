@@ -59,9 +59,7 @@ Public Class MainWindowTests
     Public Sub Download_menu_stores_the_newer_files_of_JV_Link()
         Dim strData As String = Path.Combine(P.Folder, "newdata")
         Directory.CreateDirectory(strData)
-        Dim bytRec() As Byte = Enumerable.Repeat(CByte(32), 1272).ToArray
-        Encoding.GetEncoding(932).GetBytes("RA7" & "20261219" & "2026121906010111").CopyTo(bytRec, 0)
-        File.WriteAllText(Path.Combine(strData, "RACE_20991231000000.txt"), Encoding.GetEncoding(932).GetString(bytRec) & vbCrLf, New UTF8Encoding(False))
+        File.WriteAllText(Path.Combine(strData, "RACE_20991231000000.txt"), Rec(1272, 1, "RA7" & "20261219" & "2026121906010111") & vbCrLf, New UTF8Encoding(False))
         Environment.SetEnvironmentVariable("JVLINK_DATA_DIR", strData)
         Try
             P.Main.TlStrpLblDownload.PerformClick()

@@ -85,6 +85,20 @@ Public Class ProgramFixture
         Return If(frmPage, Application.OpenForms.OfType(Of T).LastOrDefault)
     End Function
 
+    ''' <summary>The names of the pages open in the main window.</summary>
+    Public Function PageNames() As List(Of String)
+        Return Main.SpcMain.Panel2.Controls.Cast(Of Control).Select(Function(c) c.Name).ToList
+    End Function
+
+    ''' <summary>Closes the front pages (menu 閉じる) down to the first one named in VlstBefore.</summary>
+    Public Sub ClosePages(ByVal VlstBefore As List(Of String))
+        Do While Main.SpcMain.Panel2.Controls.Count > 0 AndAlso Not VlstBefore.Contains(Main.SpcMain.Panel2.Controls(0).Name)
+            Dim ctlFront As Control = Main.SpcMain.Panel2.Controls(0)
+            Main.TlStrpLblExitMenu.PerformClick()
+            If Main.SpcMain.Panel2.Controls.Contains(ctlFront) Then Exit Do
+        Loop
+    End Sub
+
     Private Shared Sub StartAnswering()
         If MobjTimer IsNot Nothing Then Return
         MobjTimer = New Timer With {.Interval = 50}

@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Text
 Imports UmaViewNext
 
 ''' <summary>
@@ -12,7 +11,6 @@ Imports UmaViewNext
 Public Class RaceDialogsTests
 
     Private ReadOnly P As ProgramFixture
-    Private Shared ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
     Private Shared ReadOnly DBL As New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)
 
     Public Sub New(ByVal VclsFixture As ProgramFixture)
@@ -21,12 +19,7 @@ Public Class RaceDialogsTests
 
     ''' <summary>A record of VintLen bytes with the values at their (1-based) byte positions, written to VstrTable.</summary>
     Private Shared Sub Write(ByVal VstrTable As String, ByVal VintLen As Integer, ByVal ParamArray VobjFields() As Object)
-        Dim bytRec() As Byte = Enumerable.Repeat(CByte(32), VintLen).ToArray
-        For i As Integer = 0 To VobjFields.Length - 1 Step 2
-            Dim bytVal() As Byte = SJIS.GetBytes(CStr(VobjFields(i + 1)))
-            Array.Copy(bytVal, 0, bytRec, CInt(VobjFields(i)) - 1, bytVal.Length)
-        Next
-        Assert.Equal(0, mdlUmaCmn.clsJvnDb.GfnDataWrite(VstrTable, bytRec, True))
+        Assert.Equal(0, mdlUmaCmn.clsJvnDb.GfnDataWrite(VstrTable, Rec(VintLen, VobjFields), True))
     End Sub
 
     ''' <summary>Calls a control's protected On... method, as the user's input would.</summary>
@@ -136,13 +129,6 @@ Public Class RaceDialogsTests
             mdlUmaCmn.clsJvnDb.GfnDataWrite("JV_WF_INFO", bytSample, True)
         End Try
     End Function
-
-    ''' <summary>Puts the values at their (1-based) byte positions of the record.</summary>
-    Private Shared Sub Put(ByVal RbytRec() As Byte, ByVal ParamArray VobjFields() As Object)
-        For i As Integer = 0 To VobjFields.Length - 1 Step 2
-            SJIS.GetBytes(CStr(VobjFields(i + 1))).CopyTo(RbytRec, CInt(VobjFields(i)) - 1)
-        Next
-    End Sub
 
     ''' <summary>The result labels: leg winners, popularity of leg 1, combination, payout, hits, carry-over, notices.</summary>
     Private Shared Function Shown(ByVal VfrmWin5 As frmWNF0020) As String

@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Text
 Imports AMSControl
 Imports UmaViewNext
 
@@ -12,7 +11,6 @@ Imports UmaViewNext
 Public Class ScheduleTests
 
     Private ReadOnly P As ProgramFixture
-    Private Shared ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
     Private Shared MblnWritten As Boolean
     Private Shared ReadOnly SAT As New Date(2026, 12, 12), SUN As New Date(2026, 12, 13)
 
@@ -40,15 +38,9 @@ Public Class ScheduleTests
 
     ''' <summary>An RA record (layout lib/UmaJVData JV_RA_RACE) of 1回1日, 3歳以上 3勝クラス, 1600m turf.</summary>
     Private Shared Sub WriteRA(ByVal VstrKubun As String, ByVal VdteDay As Date, ByVal VstrJyo As String, ByVal VintRace As Integer, ByVal VstrGrade As String, ByVal VstrName As String)
-        Dim bytRec() As Byte = Enumerable.Repeat(CByte(32), 1272).ToArray
-        Dim Put = Sub(intPos As Integer, strVal As String)
-                      Dim bytVal() As Byte = SJIS.GetBytes(strVal)
-                      Array.Copy(bytVal, 0, bytRec, intPos - 1, bytVal.Length)
-                  End Sub
-        Put(1, "RA" & VstrKubun & "20300101" & VdteDay.ToString("yyyyMMdd") & VstrJyo & "0101" & VintRace.ToString("00"))
-        Put(28, "10000" & VstrName) : Put(611, "0000")
-        Put(615, VstrGrade & " 13A001000016016016016") : Put(698, "1600") : Put(706, "17")
-        Assert.Equal(0, mdlUmaCmn.clsJvnDb.GfnDataWrite("JV_RA_RACE", bytRec, True))
+        Assert.Equal(0, mdlUmaCmn.clsJvnDb.GfnDataWrite("JV_RA_RACE", Rec(1272,
+            1, "RA" & VstrKubun & "20300101" & VdteDay.ToString("yyyyMMdd") & VstrJyo & "0101" & VintRace.ToString("00"),
+            28, "10000" & VstrName, 611, "0000", 615, VstrGrade & " 13A001000016016016016", 698, "1600", 706, "17"), True))
     End Sub
 
     ''' <summary>Calls a control's protected On... method, as the input the user gives would.</summary>

@@ -1,4 +1,3 @@
-Imports System.Text
 Imports UmaViewNext
 
 ''' <summary>
@@ -10,7 +9,6 @@ Imports UmaViewNext
 Public Class TokuumaTests
 
     Private ReadOnly P As ProgramFixture
-    Private Shared ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
 
     Public Sub New(ByVal VclsFixture As ProgramFixture)
         P = VclsFixture
@@ -24,18 +22,13 @@ Public Class TokuumaTests
     ''' <summary>A TK record (layout lib/UmaJVData JV_TK_TOKUUMA) for 東京 5回1日, with VintHorses nominees.</summary>
     Private Shared Sub WriteTK(ByVal VdteDay As Date, ByVal VstrRace As String, ByVal VstrGrade As String, ByVal VstrName As String, ByVal VintHorses As Integer)
         Dim bytRec() As Byte = Enumerable.Repeat(CByte(32), 21657).ToArray
-        Dim Put = Sub(intPos As Integer, strVal As String)
-                      Dim bytVal() As Byte = SJIS.GetBytes(strVal)
-                      Array.Copy(bytVal, 0, bytRec, intPos - 1, bytVal.Length)
-                  End Sub
-        Put(1, "TK2" & Today.ToString("yyyyMMdd") & VdteDay.ToString("yyyyMMdd") & "050501" & VstrRace)
-        Put(28, "10000") : Put(33, VstrName) : Put(611, "0000")
-        Put(615, VstrGrade & "13A001000000000000000") : Put(637, "160017")
-        Put(653, VintHorses.ToString("000"))
+        Put(bytRec, 1, "TK2" & Today.ToString("yyyyMMdd") & VdteDay.ToString("yyyyMMdd") & "050501" & VstrRace,
+            28, "10000", 33, VstrName, 611, "0000", 615, VstrGrade & "13A001000000000000000", 637, "160017",
+            653, VintHorses.ToString("000"))
         Dim strHorses() As String = {"0012024100001テストホース", "0022024100002チホウホース"}
         Dim strRest() As String = {"001102001アサクラ5700", "002209999架空    5501"}
         For i As Integer = 0 To VintHorses - 1
-            Put(656 + 70 * i, strHorses(i)) : Put(656 + 70 * i + 49, strRest(i))
+            Put(bytRec, 656 + 70 * i, strHorses(i), 656 + 70 * i + 49, strRest(i))
         Next
         Assert.Equal(0, mdlUmaCmn.clsJvnDb.GfnDataWrite("JV_TK_TOKUUMA", bytRec, True))
     End Sub

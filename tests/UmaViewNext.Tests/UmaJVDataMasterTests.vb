@@ -6,7 +6,6 @@ Imports UmaJVData
 ' positions, and their tables and indexes read the way the screens read them.
 Public Class UmaJVDataTestsB
 
-    Private Shared ReadOnly SJIS As Text.Encoding = Text.Encoding.GetEncoding(932)
 
     Private Shared Function NewDb() As AMSDatabase.AMSDatabase
         Dim db As New AMSDatabase.AMSDatabase With {.FolderPath = Path.Combine(Path.GetTempPath, "umajvb_" & Guid.NewGuid.ToString("N"))}
