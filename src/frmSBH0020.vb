@@ -158,7 +158,7 @@ Partial Public Class frmSBH0020
     ''' This is declared apart from MTateJotai. Nothing in the declarations links the two, so each
     ''' has to be set on its own.
     ''' </summary>
-    Private MblnTate As Boolean                         '縦：True　横：False (縦表示？フラグ)
+    Private MblnTate As Boolean = True                  '縦：True　横：False (縦表示？フラグ)
     Private MblnHanroDownLoadFlg As Boolean             '番路図ダウンロード済フラグ
 
 #End Region

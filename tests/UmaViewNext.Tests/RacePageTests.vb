@@ -270,6 +270,11 @@ Public Class RacePageTests
         Assert.Equal("380円", frmRace.lblTanPay1.Text)
         Assert.Equal("不成立", frmRace.lblWakurenTokusyu.Text)
         Assert.Equal("馬番 6 枠番 6", frmRace.lblHenkan.Text.Trim)
+        ' the shown 縦 panel gets its 506 and holds the 返還 row, its last, in the designer's units (font 6×12):
+        ' Mono scales the designer layout by its substitute font, not the 506 set in code
+        Dim rctHenkan As Rectangle = frmRace.pnlTateShutsubahyoBase.RectangleToClient(frmRace.lblHenkan.RectangleToScreen(frmRace.lblHenkan.ClientRectangle))
+        Assert.Equal(506, frmRace.pnlTateShutsubahyoBase.Height)
+        Assert.InRange(rctHenkan.Bottom * 12 / frmRace.CurrentAutoScaleDimensions.Height, 1, 506)
     End Sub
 
     <Fact>
