@@ -2129,6 +2129,8 @@ Public Class clsMasterCom
                                    RstrRaceName:=strDispRaceNm,
                                    RstrRaceJoho:=RstrRaceJoho,
                                    RstrToolTip:=RstrToolTip)
+
+                blnRet = True
             End If
 
         Catch ex As Exception
