@@ -748,7 +748,9 @@ Public Class frmCFG0010
             End If
 
         Catch ex As Exception
-            ' Any exception is reported to the caller only as False.
+            ' Any exception is logged, reported to the user and returned to the caller as False.
+            GsbError(ex.ToString)
+            MsgBox("データベースの作成に失敗したため" & vbCrLf & "保存できません。", MsgBoxStyle.Critical, "エラー")
             MfnInitDB_JRAVAN = False
         Finally
             JRAVANDBFolder = MstrSaveFolder
@@ -788,9 +790,8 @@ Public Class frmCFG0010
                                                      Handles BackgroundWorker1.RunWorkerCompleted
         Try
             ' Closing the progress form ends the ShowDialog in cmdSave_Click. That call cannot
-            ' return until this handler returns, so cmdSave_Click sees the False set below for a
-            ' failed move.
-            MblnBgwSuccess = True
+            ' return until this handler returns, so cmdSave_Click sees the flag set below. It
+            ' becomes True only when the move completed and this handler ran to the end.
 
             MfrmCFG0000.Close()
             MfrmCFG0000.Dispose()
@@ -805,6 +806,8 @@ Public Class frmCFG0010
                 MblnBgwSuccess = False
                 MfnDeleteFile(MstrFolder)
 
+            Else
+                MblnBgwSuccess = True
             End If
 
         Catch ex As Exception
