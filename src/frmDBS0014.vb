@@ -106,7 +106,7 @@ Public Class frmDBS0014 : Inherits frmUmaBase
             strKyoriChakuKaiTitle(4) = "ダート2200ｍ以下"
             strKyoriChakuKaiTitle(5) = "ダート2200ｍ超"
             Call clsMasterCom.GsbSetAMSGrid_Chakukai(MstcKyoriChakuKai, dgvKyoriChakukai, strKyoriChakuKaiTitle, MdtKyoriChakukai)
-            Call clsMasterCom.GsbSetAMSGrid_Shoritsu(MstcKyoriChakuKai, dgvSyoritsu, MdtKyoriShoritsu)
+            Call clsMasterCom.GsbSetAMSGrid_Shoritsu(MstcKyoriChakuKai, dgvKyoriSyoritsu, MdtKyoriShoritsu)
 
             Call MsbSetKyakushitsu()
 
