@@ -261,7 +261,10 @@ NEXT_DATA:
                 index = 2
             Loop
 
-            If Me.RetryFlag = True Then Exit Function
+            If Me.RetryFlag = True Then
+                MfnSetJV_SE_RACE_UMA = False
+                Exit Function
+            End If
             MfnSetJV_SE_RACE_UMA = True
 
         Catch ex As Exception
