@@ -56,6 +56,8 @@ Partial Public Class frmDBS0030
         Catch ex As Exception
             ' エラー時処理
             Call mdlMain.GsbError(ex.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
 
     End Sub
@@ -89,6 +91,8 @@ Partial Public Class frmDBS0030
         Catch ex As Exception
             ' エラー時処理
             Call mdlMain.GsbError(ex.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
 
     End Sub
@@ -121,6 +125,8 @@ Partial Public Class frmDBS0030
         Catch ex As Exception
             ' エラー時処理
             Call mdlMain.GsbError(ex.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
 
     End Sub
@@ -155,6 +161,8 @@ Partial Public Class frmDBS0030
         Catch ex As Exception
             ' エラー時処理
             Call mdlMain.GsbError(ex.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
 
     End Sub
@@ -188,6 +196,8 @@ Partial Public Class frmDBS0030
         Catch ex As Exception
             ' エラー時処理
             Call mdlMain.GsbError(ex.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
 
     End Sub
@@ -220,6 +230,8 @@ Partial Public Class frmDBS0030
         Catch ex As Exception
             ' エラー時処理
             Call mdlMain.GsbError(ex.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
 
     End Sub
