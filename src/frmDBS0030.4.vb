@@ -79,6 +79,7 @@ Partial Public Class frmDBS0030
     Private Sub MsbSendLinkFrom(ByVal VintKbn As Integer, ByVal VintIndex As Integer)
 
         Dim frm As frmJumpList = My.Forms.frmJumpList
+        Dim blnNewFrm As Boolean = False
 
         'レース情報
         Dim strRace_Id As String
@@ -106,6 +107,7 @@ Partial Public Class frmDBS0030
             ' only one present, that screen opens directly.
             If strRaceName <> "" AndAlso strBamei <> "" Then
                 frm = New frmJumpList
+                blnNewFrm = True
 
                 'ジャンプ先のリストから選択する画面を表示
                 frm.GsbListDataAdd(clsMasterCom.eSyubetsu.RACE, strRaceName, strRace_Id, MstcRACE_INF(VintIndex).DataKubun, MstcRACE_INF(VintIndex).MstcRACE_ID)
@@ -137,6 +139,9 @@ Partial Public Class frmDBS0030
         Catch ex As Exception
             Call GsbError(ex.ToString) 'エラー処理
         Finally
+            If blnNewFrm AndAlso frm IsNot Nothing Then
+                frm.Dispose()
+            End If
             frm = Nothing
 
         End Try
