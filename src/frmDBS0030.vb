@@ -248,6 +248,8 @@ Partial Public Class frmDBS0030
             End If
         Catch oExcept As Exception
             GsbError(oExcept.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
     End Sub
 
@@ -265,6 +267,8 @@ Partial Public Class frmDBS0030
             End If
         Catch oExcept As Exception
             GsbError(oExcept.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
     End Sub
 
@@ -281,6 +285,8 @@ Partial Public Class frmDBS0030
             End If
         Catch oExcept As Exception
             GsbError(oExcept.ToString)
+        Finally
+            Me.ResumeLayout()
         End Try
 
     End Sub
