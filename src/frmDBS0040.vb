@@ -1047,6 +1047,7 @@ Public Class frmDBS0040
                     CType(Me.ParentForm, frmUmaMain).GsbOpenFromJumpList(0, frmJump.MasterCode, Me, frmJump.RaceDataKbn, frmJump.RACE_ID)
 
                 End If
+                frmJump.Dispose()
                 '各情報が一件のみの場合はジャンプリストを表示せず処理を行う
 
             ElseIf strRaceName <> "" Then
