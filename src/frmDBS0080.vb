@@ -95,7 +95,7 @@ End Sub
                     ' sentences ending in "｡" get no line break.
                     udtJV_BT_KEITO.KeitoEx = udtJV_BT_KEITO.KeitoEx.Replace("｡", "。")
                     udtJV_BT_KEITO.KeitoEx = udtJV_BT_KEITO.KeitoEx.Replace("。", "。" & Environment.NewLine)
-                    txtSetsumei.Text = Regex.Replace(udtJV_BT_KEITO.KeitoEx, "\n$", "")
+                    txtSetsumei.Text = Regex.Replace(udtJV_BT_KEITO.KeitoEx, "\r?\n$", "")
                     MfnSelectJV_BT_KEITO = True
                 End If
 
