@@ -160,6 +160,7 @@ Public Class frmHNR0010
                         If RetryFlag Then
                             Return False
                         End If
+                        Exit Do
                 End Select
 
 JUMP_JVDat_Read:
@@ -224,6 +225,8 @@ JUMP_JVDat_Read:
                         arystcHanro(lngFor_2) = arystcHanro(lngFor)
 
                         arystcHanro(lngFor) = stcHanro
+
+                        strVal = strVal_2
 
                     End If
 
