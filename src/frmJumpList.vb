@@ -98,7 +98,7 @@ Public Class frmJumpList
                 ' With only one entry, zero opacity keeps the form from showing while that row
                 ' goes through the same path as the Select button.
                 Me.Opacity = 0
-                Me.cmdSentaku.PerformClick()
+                Call cmdSentaku_Click(Me.cmdSentaku, EventArgs.Empty)
                 Me.Close()
             End If
 
