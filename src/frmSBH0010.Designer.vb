@@ -304,6 +304,7 @@ Partial Class frmSBH0010
         Me.colDATA_KBN.Name = "colDATA_KBN"
         Me.colDATA_KBN.ReadOnly = True
         Me.colDATA_KBN.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colDATA_KBN.Visible = False
         '
         'colGRADE_CD
         '
