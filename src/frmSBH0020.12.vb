@@ -281,6 +281,7 @@ Partial Public Class frmSBH0020
                                 Return lbRet
                             End If
 
+                            utRA.Initialize()
                             lsGradeCD = ""
                             lsShubetsu = ""
                             lsBaba = ""
@@ -315,8 +316,8 @@ Partial Public Class frmSBH0020
                         MdtGradeColor.Rows(llRowzIndex - 1).Item("Uma" + llColCnt.ToString) = utRA.GradeCD + "/" & Cmn.GfnCDec(utSE.KakuteiJyuni)
 
                         ' MonthDay "0405" is shown as "4.5", followed by the course name.
-                        MdtZenso.Rows(llRowzIndex - 1).Item("Uma" + llColCnt.ToString) = Cmn.GfnCInt(utRA.id.MonthDay.Substring(0, 2)).ToString + "." + Cmn.GfnCInt(utRA.id.MonthDay.Substring(2, 2)).ToString
-                        MdtZenso.Rows(llRowzIndex - 1).Item("Uma" + llColCnt.ToString) += JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(utRA.id.JyoCD)
+                        MdtZenso.Rows(llRowzIndex - 1).Item("Uma" + llColCnt.ToString) = Cmn.GfnCInt(utSE.id.MonthDay.Substring(0, 2)).ToString + "." + Cmn.GfnCInt(utSE.id.MonthDay.Substring(2, 2)).ToString
+                        MdtZenso.Rows(llRowzIndex - 1).Item("Uma" + llColCnt.ToString) += JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(utSE.id.JyoCD)
                         MdtZenso.Rows(llRowzIndex - 1).Item("Uma" + llColCnt.ToString) += System.Environment.NewLine
                         MdtZenso.Rows(llRowzIndex - 1).Item("Uma" + llColCnt.ToString) += lsBamei
                         MdtZenso.Rows(llRowzIndex - 1).Item("Uma" + llColCnt.ToString) += " " + lsGradeCD
