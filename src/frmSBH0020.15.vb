@@ -409,6 +409,7 @@ Partial Public Class frmSBH0020
             Throw ex
         Finally
             ' Runs on every exit, including the early False returns.
+            MdgvEditFlg = False
             DBDM.Dispose()
             DBSK.Dispose()
         End Try
