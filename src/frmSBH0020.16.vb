@@ -13,6 +13,8 @@ Imports AMSBase
 Partial Public Class frmSBH0020
     Inherits frmUmaBase
 
+    Private MttKekka As ToolTip
+
     ''' <summary>
     ''' Fills the vertical results sheet with one column per row of MMainDtlData, padded to 18
     ''' columns. Columns are ordered right to left by finishing place, with unplaced horses after.
@@ -56,6 +58,12 @@ Partial Public Class frmSBH0020
             ' Stays True while the tables are rebuilt, and is set back to False only on the
             ' success path.
             MdgvEditFlg = True
+
+            If MttKekka Is Nothing Then
+                MttKekka = New ToolTip(Me.components)
+            Else
+                MttKekka.RemoveAll()
+            End If
 
             ''初期化
             MdtHedKekka.Rows.Clear()
@@ -135,7 +143,7 @@ Partial Public Class frmSBH0020
 
                 lbl1crnrJuni.Text = MMainRaceData.Rows(0).Item("Jyuni1")
                 If (GfnLenB(lbl1crnrJuni.Text) > iLen) Then
-                    Dim tt1 As ToolTip = New ToolTip(Me.components)
+                    Dim tt1 As ToolTip = MttKekka
                     tt1.SetToolTip(lbl1crnrJuni, lbl1crnrJuni.Text)
                     lbl1crnrJuni.Text = GfnLeftB(lbl1crnrJuni.Text, iLen) & "…"
                 End If
@@ -152,7 +160,7 @@ Partial Public Class frmSBH0020
 
                 lbl2crnrJuni.Text = MMainRaceData.Rows(0).Item("Jyuni2")
                 If (GfnLenB(lbl2crnrJuni.Text) > iLen) Then
-                    Dim tt2 As ToolTip = New ToolTip(Me.components)
+                    Dim tt2 As ToolTip = MttKekka
                     tt2.SetToolTip(lbl2crnrJuni, lbl2crnrJuni.Text)
                     lbl2crnrJuni.Text = GfnLeftB(lbl2crnrJuni.Text, iLen) & "…"
                 End If
@@ -169,7 +177,7 @@ Partial Public Class frmSBH0020
 
                 lbl3crnrJuni.Text = MMainRaceData.Rows(0).Item("Jyuni3")
                 If (GfnLenB(lbl3crnrJuni.Text) > iLen) Then
-                    Dim tt3 As ToolTip = New ToolTip(Me.components)
+                    Dim tt3 As ToolTip = MttKekka
                     tt3.SetToolTip(lbl3crnrJuni, lbl3crnrJuni.Text)
                     lbl3crnrJuni.Text = GfnLeftB(lbl3crnrJuni.Text, iLen) & "…"
                 End If
@@ -187,7 +195,7 @@ Partial Public Class frmSBH0020
 
                 lbl4crnrJuni.Text = MMainRaceData.Rows(0).Item("Jyuni4")
                 If (GfnLenB(lbl4crnrJuni.Text) > iLen) Then
-                    Dim tt4 As ToolTip = New ToolTip(Me.components)
+                    Dim tt4 As ToolTip = MttKekka
                     tt4.SetToolTip(lbl4crnrJuni, lbl4crnrJuni.Text)
                     lbl4crnrJuni.Text = GfnLeftB(lbl4crnrJuni.Text, iLen) & "…"
                 End If
@@ -198,7 +206,10 @@ Partial Public Class frmSBH0020
 
                 If (GfnCStr(MMainDtlData.Rows.Item(i).Item("KettoNum").ToString.Trim)) = "" Then
                     ' A row with an empty KettoNum still takes a column number and a column. It
-                    ' gets no data and joins no ordering group.
+                    ' gets no data and joins the last ordering group.
+                    ReDim Preserve BacyuSimpleHidden(BacyuSimulationCnt)
+                    BacyuSimpleHidden(BacyuSimulationCnt) = GfnCStr(SetCnt)
+                    BacyuSimulationCnt += 1
                     Call sbMakeBacyuCtrlTate(SetCnt, pnlTateShutsubahyoSub)
 
                     MdtKekka.Columns.Add("Uma" & SetCnt.ToString)
@@ -210,6 +221,8 @@ Partial Public Class frmSBH0020
                     SetCnt = SetCnt + 1
 
                 Else
+                    RetBuff = Nothing
+                    _FukuImg_Data = New FUKU_IMG()
                     _FukuImg_Index.Initialize()
                     _FukuImg_Index.Fukusyoku = CStr(MMainDtlData.Rows.Item(i).Item("Fukusyoku"))
                     _FukuImg_Index.SetIndex()
@@ -291,8 +304,7 @@ Partial Public Class frmSBH0020
                     Else
                         ' Horses without a place are grouped by IJyoCD so each group can be laid
                         ' out after the placed horses in a fixed order. Codes not listed here join
-                        ' no group. They are laid out only by the trailing loop, which uses the
-                        ' column number as the position.
+                        ' the last group, with "", "0" and "1".
                         Select Case MMainDtlData.Rows.Item(i).Item("IJyoCD")
                             Case "", "0", "1"
                                 ReDim Preserve BacyuSimpleHidden(BacyuSimulationCnt)
@@ -319,6 +331,11 @@ Partial Public Class frmSBH0020
                                 CyakusaCodeHidden(Nagaredashi) = GfnCStr(SetCnt)
                                 Nagaredashi = Nagaredashi + 1
 
+                            Case Else
+                                ReDim Preserve BacyuSimpleHidden(BacyuSimulationCnt)
+                                BacyuSimpleHidden(BacyuSimulationCnt) = GfnCStr(SetCnt)
+                                BacyuSimulationCnt += 1
+
                         End Select
                     End If
 
@@ -343,7 +360,7 @@ Partial Public Class frmSBH0020
                     ' Measured after fnCnvTategaki. A name longer than 13 is cut to 12 characters
                     ' plus "…", and the tooltip keeps the unconverted full name.
                     If strBamei.Length > 13 Then
-                        Dim ttUmaMei As New ToolTip(Me.components)
+                        Dim ttUmaMei As ToolTip = MttKekka
                         ttUmaMei.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & SetCnt.ToString).Controls("txtUmaMei" & SetCnt.ToString), CStr(MMainDtlData.Rows.Item(i).Item("Bamei")))
                         strBamei = strBamei.Substring(0, 12) & "…"
 
@@ -361,7 +378,7 @@ Partial Public Class frmSBH0020
 
                     ' ChichiMei and HahaMei are cut at 11 characters: 10 plus "…".
                     If strBamei.Length > 11 Then
-                        Dim ttUmaMei As New ToolTip(Me.components)
+                        Dim ttUmaMei As ToolTip = MttKekka
                         ttUmaMei.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & SetCnt.ToString).Controls("txtChichiMei" & SetCnt.ToString), CStr(MMainDtlData.Rows.Item(i).Item("ChichiMei")))
                         strBamei = strBamei.Substring(0, 10) & "…"
 
@@ -372,7 +389,7 @@ Partial Public Class frmSBH0020
                     strBamei = pnlTateShutsubahyoSub.Controls("pnlUmaban" & SetCnt.ToString).Controls("txtHahaMei" & SetCnt.ToString).Text
 
                     If strBamei.Length > 11 Then
-                        Dim ttUmaMei As New ToolTip(Me.components)
+                        Dim ttUmaMei As ToolTip = MttKekka
                         ttUmaMei.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & SetCnt.ToString).Controls("txtHahaMei" & SetCnt.ToString), CStr(MMainDtlData.Rows.Item(i).Item("HahaMei")))
                         strBamei = strBamei.Substring(0, 10) & "…"
 
@@ -639,7 +656,7 @@ Partial Public Class frmSBH0020
                 End If
             Next
 
-            ' Whatever is left, including blank and padding columns, is placed by its own column
+            ' Whatever is left, the padding columns, is placed by its own column
             ' number, starting at the next free position.
             For i As Integer = SyutsubaCnt To SyonichiCount
                 If pnlTateShutsubahyoSub.Controls("lblWakuban" & i.ToString()) IsNot Nothing Then
