@@ -422,52 +422,52 @@ Partial Public Class frmSBH0020
                         End If
                     Next
 
-                    ' Each header follows the Text of its first row, not its Visible state. Text
-                    ' is blanked only in the DataKubun branch above; a first row that converts to
-                    ' 0 is hidden but keeps any earlier text.
-                    If Me.lblTanKumi1.Text.Trim = "" Then
+                    ' Each header follows its first row, not its Visible state. Text is blanked
+                    ' only in the DataKubun branch above, so the header is also hidden when the
+                    ' first row's field converts to 0.
+                    If Me.lblTanKumi1.Text.Trim = "" OrElse GfnCDec(.PayTansyo(0).Umaban.Trim) = 0 Then
                         lblTanHeader.Visible = False
                     Else
                         lblTanHeader.Visible = True
                     End If
 
-                    If Me.lblFukuKumi1.Text.Trim = "" Then
+                    If Me.lblFukuKumi1.Text.Trim = "" OrElse GfnCDec(.PayFukusyo(0).Umaban.Trim) = 0 Then
                         lblFukuHeader.Visible = False
                     Else
                         lblFukuHeader.Visible = True
                     End If
 
-                    If Me.lblWakurenKumi1.Text.Trim = "" Then
+                    If Me.lblWakurenKumi1.Text.Trim = "" OrElse GfnCDec(.PayWakuren(0).Umaban.Trim) = 0 Then
                         lblWakurenHeader.Visible = False
                     Else
                         lblWakurenHeader.Visible = True
                     End If
 
-                    If Me.lblUmarenKumi1.Text.Trim = "" Then
+                    If Me.lblUmarenKumi1.Text.Trim = "" OrElse GfnCDec(.PayUmaren(0).Kumi.Trim) = 0 Then
                         lblUmarenHeader.Visible = False
                     Else
                         lblUmarenHeader.Visible = True
                     End If
 
-                    If Me.lblWideKumi1.Text.Trim = "" Then
+                    If Me.lblWideKumi1.Text.Trim = "" OrElse GfnCDec(.PayWide(0).Kumi.Trim) = 0 Then
                         lblWideHeader.Visible = False
                     Else
                         lblWideHeader.Visible = True
                     End If
 
-                    If Me.lblUmatanKumi1.Text.Trim = "" Then
+                    If Me.lblUmatanKumi1.Text.Trim = "" OrElse GfnCDec(.PayUmatan(0).Kumi.Trim) = 0 Then
                         lblUmatanHeader.Visible = False
                     Else
                         lblUmatanHeader.Visible = True
                     End If
 
-                    If Me.lbl3RenFukuKumi1.Text.Trim = "" Then
+                    If Me.lbl3RenFukuKumi1.Text.Trim = "" OrElse GfnCDec(.PaySanrenpuku(0).Kumi.Trim) = 0 Then
                         lbl3RenFukuHeader.Visible = False
                     Else
                         lbl3RenFukuHeader.Visible = True
                     End If
 
-                    If Me.lbl3RenTanKumi1.Text.Trim = "" Then
+                    If Me.lbl3RenTanKumi1.Text.Trim = "" OrElse GfnCDec(.PaySanrentan(0).Kumi.Trim) = 0 Then
                         lbl3RenTanHeader.Visible = False
                     Else
                         lbl3RenTanHeader.Visible = True
@@ -577,12 +577,11 @@ Partial Public Class frmSBH0020
                         lblHenkan.Text &= IIf(strHenkanDoWaku = "", "", strHenkanDoWaku) & " "
                     End If
 
-                    If lblTanHeader.Visible = False Then
+                    If Me.lblTanKumi1.Text.Trim = "" OrElse GfnCDec(.PayTansyo(0).Umaban.Trim) = 0 Then
                         lblHaraiJohoNashi.Visible = True
                     Else
                         lblHaraiJohoNashi.Visible = False
                     End If
-                    lblHaraiJohoNashi.Visible = False
                 End With
             Else
                 'データ無し
