@@ -240,7 +240,7 @@ Partial Public Class frmSBH0020
             MblnOdd1LoadFlag = True
             MblnOdd2LoadFlag = True
             MblnChakudoLoadFlag = True
-            MblnZensoLoadFlag = False
+            MblnZensoLoadFlag = True
             MblnYosoLoadFlag = True
             MblnShutsubahyoLoadFlag = True
             MKekkaDispFlag = False
