@@ -230,6 +230,7 @@ Partial Public Class frmSBH0020
                 dtPrnDataColorH.Rows.Clear()
                 dtPrnDataColorV.Rows.Clear()
                 dtPrnDataColorLine.Rows.Clear()
+                sbDisposeBitmaps(ab)
                 ab = Nothing
                 intBitmapCnt = 0 'ビットマップカウンタ
 
@@ -348,12 +349,24 @@ Partial Public Class frmSBH0020
             ' Finally runs on every exit, including the early exits before the feed was switched
             ' off, so watching is always switched back on here.
             GsbSwitchWatchEvent(True)
+            sbDisposeBitmaps(ab)
+            ab = Nothing
             al = Nothing
             dtPrnData = Nothing
             Me.Cursor = Cursors.Default
 
         End Try
 
+    End Sub
+
+    ''' <summary>印刷用ビットマップの解放</summary>
+    ''' <param name="ab">ビットマップ集合体</param>
+    ''' <remarks></remarks>
+    Private Sub sbDisposeBitmaps(ByVal ab() As AmsBitmapFile)
+        If ab Is Nothing Then Exit Sub
+        For Each abf As AmsBitmapFile In ab
+            If abf.BitmapImage IsNot Nothing Then abf.BitmapImage.Dispose()
+        Next
     End Sub
 
     ''' <summary>前走影像データグリッドビュー　セルエンター時にフォーカスを移す</summary>
