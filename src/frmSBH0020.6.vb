@@ -482,6 +482,7 @@ Partial Public Class frmSBH0020
                         MMainDtlData.Rows(MMainDtlData.Rows.Count - 1).Item("KyakusituKubun") = stcSE.KyakusituKubun                            ''脚質区分
                         MMainDtlData.Rows(MMainDtlData.Rows.Count - 1).Item("IJyoCD") = stcSE.IJyoCD
 
+                        stcCK = Nothing
                         stcUMIndex.Initialize()
                         stcUMIndex.KettoNum = stcSE.KettoNum
                         stcUMIndex.SetIndex()
@@ -883,31 +884,33 @@ Partial Public Class frmSBH0020
 
                     If ret = 0 Then
                         stcWH.SetData(strWH)
-                        ' Rows are matched to BataijyuInfo by position, not by horse number: row i
-                        ' takes entry i, and at most 18 entries (0 to 17) are read. This relies on
-                        ' the UmabanSort order set just above and on the rows left after duplicate
-                        ' removal.
+                        ' Each row takes the BataijyuInfo entry whose Umaban equals the row's
+                        ' UmabanSort; at most 18 entries (0 to 17) are read.
                         For i = 0 To MMainDtlData.Rows.Count - 1
                             If i > 17 Then Exit For
-                            ' For rows with these DataKubun values, a weight is filled only when
-                            ' the current one converts to zero; other rows always take the weight
-                            ' record. Entries whose Umaban is "00" are skipped.
-                            Select Case MMainDtlData.Rows(i).Item("DataKubun")
-                                Case "3", "4", "5", "6", "7", "A", "B", "0"
-                                    If stcWH.BataijyuInfo(i).Umaban <> "00" Then
-                                        If Cmn.GfnCInt(MMainDtlData.Rows(i).Item("BaTaijyu").trim) = 0 Then
-                                            MMainDtlData.Rows(i).Item("BaTaijyu") = stcWH.BataijyuInfo(i).BaTaijyu
-                                            MMainDtlData.Rows(i).Item("ZogenFugo") = stcWH.BataijyuInfo(i).ZogenFugo.Trim
-                                            MMainDtlData.Rows(i).Item("ZogenSa") = stcWH.BataijyuInfo(i).ZogenSa
+                            For k As Integer = 0 To 17
+                                If stcWH.BataijyuInfo(k).Umaban <> Cmn.GfnCStr(MMainDtlData.Rows(i).Item("UmabanSort")) Then Continue For
+                                ' For rows with these DataKubun values, a weight is filled only when
+                                ' the current one converts to zero; other rows always take the weight
+                                ' record. Entries whose Umaban is "00" are skipped.
+                                Select Case MMainDtlData.Rows(i).Item("DataKubun")
+                                    Case "3", "4", "5", "6", "7", "A", "B", "0"
+                                        If stcWH.BataijyuInfo(k).Umaban <> "00" Then
+                                            If Cmn.GfnCInt(MMainDtlData.Rows(i).Item("BaTaijyu").trim) = 0 Then
+                                                MMainDtlData.Rows(i).Item("BaTaijyu") = stcWH.BataijyuInfo(k).BaTaijyu
+                                                MMainDtlData.Rows(i).Item("ZogenFugo") = stcWH.BataijyuInfo(k).ZogenFugo.Trim
+                                                MMainDtlData.Rows(i).Item("ZogenSa") = stcWH.BataijyuInfo(k).ZogenSa
+                                            End If
                                         End If
-                                    End If
-                                Case Else
-                                    If stcWH.BataijyuInfo(i).Umaban <> "00" Then
-                                        MMainDtlData.Rows(i).Item("BaTaijyu") = stcWH.BataijyuInfo(i).BaTaijyu
-                                        MMainDtlData.Rows(i).Item("ZogenFugo") = stcWH.BataijyuInfo(i).ZogenFugo.Trim
-                                        MMainDtlData.Rows(i).Item("ZogenSa") = stcWH.BataijyuInfo(i).ZogenSa
-                                    End If
-                            End Select
+                                    Case Else
+                                        If stcWH.BataijyuInfo(k).Umaban <> "00" Then
+                                            MMainDtlData.Rows(i).Item("BaTaijyu") = stcWH.BataijyuInfo(k).BaTaijyu
+                                            MMainDtlData.Rows(i).Item("ZogenFugo") = stcWH.BataijyuInfo(k).ZogenFugo.Trim
+                                            MMainDtlData.Rows(i).Item("ZogenSa") = stcWH.BataijyuInfo(k).ZogenSa
+                                        End If
+                                End Select
+                                Exit For
+                            Next k
                         Next i
                     Else
                         'Select失敗時のエラーダイアログ表示
