@@ -25,6 +25,9 @@ Imports UmaViewNext.mdlMain
 Partial Public Class frmSBH0020
 	Inherits frmUmaBase
 
+	' 出馬表の名前省略表示用ツールチップ
+	Private MtoolTipShutsubahyo As ToolTip = Nothing
+
 	'出馬表設定
 	Private Function fnSetShutsubahyo(Optional ByVal VBackGroundMode As Boolean = False) As Boolean
 
@@ -49,6 +52,12 @@ Partial Public Class frmSBH0020
 		Try
 
 			MdgvEditFlg = True
+
+			If MtoolTipShutsubahyo Is Nothing Then
+				MtoolTipShutsubahyo = New ToolTip(components)
+			Else
+				MtoolTipShutsubahyo.RemoveAll()
+			End If
 
 			'見出し部データテーブル
 			MdtHedShutsubahyo.Rows.Clear()
@@ -111,6 +120,8 @@ Partial Public Class frmSBH0020
 				End If
 
 				' 勝負服情報構造体作成
+				Data_Renamed = Nothing
+				FukuImg = New JVLink_Stluct.FUKU_IMG
 				FukuImgIdx.Initialize()
 				FukuImgIdx.Fukusyoku = CType(Me.MMainDtlData.Rows(intCnt)("Fukusyoku"), String)
 				FukuImgIdx.SetIndex()
@@ -194,7 +205,7 @@ Partial Public Class frmSBH0020
 				' name in a tooltip. A 15-character name shows as its first 12 characters followed
 				' by "…". The length checked is the fnCnvTategaki output.
 				If UmaBame.Length > 13 Then
-					Dim toolTip1 As New ToolTip(components)
+					Dim toolTip1 As ToolTip = MtoolTipShutsubahyo
 					toolTip1.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtUmaMei" & iCntUma.ToString), CType(Me.MMainDtlData.Rows(intCnt)("Bamei"), String))
 					UmaBame = UmaBame.Substring(0, 12) + "…"
 					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtUmaMei" & iCntUma.ToString).Text = UmaBame
@@ -210,7 +221,7 @@ Partial Public Class frmSBH0020
 				UmaBame = pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString).Text
 				' Sire and dam names use a limit of 11, cut to 10 plus "…".
 				If UmaBame.Length > 11 Then
-					Dim toolTip2 As New ToolTip(components)
+					Dim toolTip2 As ToolTip = MtoolTipShutsubahyo
 					toolTip2.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString), CType(Me.MMainDtlData.Rows(intCnt)("ChichiMei"), String))
 					UmaBame = UmaBame.Substring(0, 10) + "…"
 					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString).Text = UmaBame
@@ -221,7 +232,7 @@ Partial Public Class frmSBH0020
 				UmaBame = pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString).Text
 
 				If UmaBame.Length > 11 Then
-					Dim toolTip3 As New ToolTip(components)
+					Dim toolTip3 As ToolTip = MtoolTipShutsubahyo
 					toolTip3.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString), CType(Me.MMainDtlData.Rows(intCnt)("HahaMei"), String))
 					UmaBame = UmaBame.Substring(0, 10) + "…"
 					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString).Text = UmaBame
