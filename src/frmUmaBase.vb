@@ -68,8 +68,8 @@ DORETRY:
         Try
             If InvokeRequired = True Then
                 ' Runs this method again on the interface thread and waits for it to finish; its
-                ' result is ignored, so this call returns True.
-                Invoke(New GsbReloadDelegate(AddressOf GfnReload))
+                ' result is returned by this call.
+                Return CBool(Invoke(New Func(Of Boolean)(AddressOf GfnReload)))
             Else
                 ' The reload runs only when ReloadFlag is set; otherwise both flags are just
                 ' cleared.
