@@ -1561,8 +1561,8 @@ Public Class frmUmaMain
                     If CType(clsForm, frmDBS0080).GfnShowForm() Then
 
                         clsForm.ShowDialog(VclsForm)
-                        clsForm.Dispose()
                     End If
+                    clsForm.Dispose()
                     Exit Sub
                 Case Else
                     Exit Sub
