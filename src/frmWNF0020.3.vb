@@ -191,6 +191,7 @@ Partial Public Class frmWNF0020
             dtUma.Columns.Add("CODE", GetType(System.String))
             dtUma.Columns.Add("NAME", GetType(System.String))
             '前に設定されていたデータをクリアする。
+            RcmbUma.DataSource = Nothing
             RcmbUma.Items.Clear()
             '取得したデータをコンボに設定する
             RcmbUma.DataSource = dtUma
