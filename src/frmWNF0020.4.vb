@@ -39,7 +39,7 @@ Partial Public Class frmWNF0020
             MstcRACE_ID.RaceNum = ""
             RaceName = ""
             KettoNum = ""
-            UmaName = "                             '馬名"
+            UmaName = ""
         End Sub
     End Structure
 
