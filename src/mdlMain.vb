@@ -126,7 +126,7 @@ Public Module mdlMain
 		Finally
 			' Runs even when the reload throws, so the wait form opened by the open event is
 			' closed and the flag is reset.
-			If GsbDispFrmWait(GblnRealMsgDispFlag) = True Then				 ' 確認中を指定している場合は非表示（既に画面を表示していた場合は表示しない）
+			If GblnRealMsgDispFlag AndAlso GsbDispFrmWait(GblnRealMsgDispFlag) = True Then				 ' 確認中を指定している場合は非表示（既に画面を表示していた場合は表示しない）
 				GblnRealMsgDispFlag = False
 			End If
 		End Try
