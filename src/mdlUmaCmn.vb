@@ -908,8 +908,7 @@ Public Module mdlUmaCmn
 
             VstrHansyokuMochiKubun = VstrHansyokuMochiKubun.Trim.ToString
 
-            ' "0" and "1" are matched as strings. Cases 2, 3 and 9 are numeric, so other codes
-            ' must be numeric text such as "2" or "02". An unlisted code returns "".
+            ' All codes are matched as strings. An unlisted code returns "".
             Select Case VstrHansyokuMochiKubun
                 Case "0" : GfnGetHansyokuMochiNm = "内国産"
                 Case "1"
@@ -922,7 +921,7 @@ Public Module mdlUmaCmn
                             GfnGetHansyokuMochiNm = GfnGetHansyokuMochiNm & "（" & intImportYear.ToString() & "年）"
                         End If
                     End If
-                Case 2
+                Case "2"
                     GfnGetHansyokuMochiNm = "内国産扱い"
                     If Int32.TryParse(VstrImportYear, intImportYear) Then
                         '変換した結果が０より大きい場合
@@ -931,7 +930,7 @@ Public Module mdlUmaCmn
                         End If
                     End If
 
-                Case 3
+                Case "3"
                     If Int32.TryParse(VstrImportYear, intImportYear) Then
                         '変換した結果が０より大きい場合
                         If intImportYear > 0 Then
@@ -940,7 +939,7 @@ Public Module mdlUmaCmn
                     End If
                     ' Code 3 always ends in 輸入. A zero or unparsable year leaves just that word.
                     GfnGetHansyokuMochiNm = GfnGetHansyokuMochiNm & "輸入"
-                Case 9 : GfnGetHansyokuMochiNm = "その他"
+                Case "9" : GfnGetHansyokuMochiNm = "その他"
             End Select
 
         Catch ex As Exception
@@ -1625,8 +1624,10 @@ Public Module mdlUmaCmn
                 ' A Nothing or empty byte array fails in this block. The method then returns False
                 ' and leaves RimgDestData as Nothing.
                 flsSource.Write(VbytImageData, 0, VbytImageData.Length)
+                flsSource.Position = 0
                 objBitMap = New Bitmap(flsSource)
-                RimgDestData = Image.FromStream(flsSource)
+                RimgDestData = New Bitmap(objBitMap)
+                objBitMap.Dispose()
             End Using
             GfnCovImagData = True
 
