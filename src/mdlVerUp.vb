@@ -268,7 +268,7 @@ Module mdlVerUp
     ''' <summary>
     ''' Checks the databases. The first conversion runs only when the check fails with the
     ''' convert-data-file code. Two more conversions follow in order, each only if the step before
-    ''' it returned True. Finally 1.5.0 is recorded.
+    ''' it returned True. Finally 1.5.0 is recorded when every step succeeded.
     ''' </summary>
     Public Function GfnSetVerUp150(ByRef RintMajorPart As Integer, ByRef RintMinorPart As Integer, ByRef RintBuildPart As Integer) As Boolean
 
@@ -350,7 +350,7 @@ Module mdlVerUp
             End If
 
             'バージョン情報書き込み
-            If MfnSetConfigDataVerInf(1, 5, 0) = True Then
+            If GfnSetVerUp150 = True AndAlso MfnSetConfigDataVerInf(1, 5, 0) = True Then
                 RintMajorPart = 1
                 RintMinorPart = 5
                 RintBuildPart = 0
@@ -362,7 +362,10 @@ Module mdlVerUp
             GfnSetVerUp150 = False
             Throw Exc
         Finally
-            ' Drops only the reference held here.
+            ' Releases the form, then drops the reference held here.
+            If frmJvLinkCls IsNot Nothing Then
+                frmJvLinkCls.Dispose()
+            End If
             frmJvLinkCls = Nothing
         End Try
     End Function
