@@ -10,6 +10,9 @@ Partial Public Class frmSBH0020
 
 #Region "エリア・関数"
 
+    ' 馬柱再作成の名前省略表示用ツールチップ
+    Private MtoolTipBachu As ToolTip = Nothing
+
     ''' <summary>
     ''' フォームモードに合わせてレイアウト・出馬表再生成クラス
     ''' </summary>
@@ -34,6 +37,11 @@ Partial Public Class frmSBH0020
 
         ' One database object serves every silks lookup in this call.
         objJvn = New AMSDatabase.AMSDatabase(clsJvnDb)
+        If MtoolTipBachu Is Nothing Then
+            MtoolTipBachu = New ToolTip(components)
+        Else
+            MtoolTipBachu.RemoveAll()
+        End If
 
         With Me
 
@@ -107,12 +115,16 @@ Partial Public Class frmSBH0020
                             vSyussoTotal = vSyussoTotal + 1
 
                             ' A row without KettoNum still uses up a slot and counts toward
-                            ' vSyussoTotal. None of its controls are written here, and it joins no
-                            ' ordering list.
+                            ' vSyussoTotal. None of its controls are written here, and it joins the
+                            ' last ordering list, with "", "0" and "1".
+                            ReDim Preserve vTorisukiArray(vCnt_Torisuki)
+                            vTorisukiArray(vCnt_Torisuki) = GfnCStr(vRecActive)
+                            vCnt_Torisuki = vCnt_Torisuki + 1
                             vRecActive = vRecActive + 1
                         Else
                             '競走馬名が設定されている場合
 
+                            vImgData = New JVLink_Stluct.FUKU_IMG
                             '画像用インデックス設定
                             vFuku_ImgIndex.Initialize()
                             ' Initialize above clears the key left by the previous row. The
@@ -258,10 +270,14 @@ Partial Public Class frmSBH0020
                                         '同着馬領域を用意
                                         ReDim Preserve vDoutyakuArray(vCnt_Doutyaku)
                                         vDoutyakuArray(vCnt_Doutyaku) = GfnCStr(vRecActive)
-                                        ' A runner with no position and an IJyoCD not listed in
-                                        ' this Select joins no list, so none of the ordering loops
-                                        ' moves its column.
                                         vCnt_Doutyaku = vCnt_Doutyaku + 1
+
+                                        ' A runner with no position and an IJyoCD not listed in
+                                        ' this Select joins the last list, with "", "0" and "1".
+                                    Case Else
+                                        ReDim Preserve vTorisukiArray(vCnt_Torisuki)
+                                        vTorisukiArray(vCnt_Torisuki) = GfnCStr(vRecActive)
+                                        vCnt_Torisuki = vCnt_Torisuki + 1
                                 End Select
                             Else
                                 '  順位ありの場合
@@ -316,7 +332,7 @@ Partial Public Class frmSBH0020
                             ' Bamei. The ToolTip is added to components, so it is disposed with
                             ' that container.
                             If vUmaMeiBuff.Length > 13 Then
-                                Dim toolTip1 As New ToolTip(components)
+                                Dim toolTip1 As ToolTip = MtoolTipBachu
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("Bamei"))
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 12) & "…"
                                 .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive).Text = vUmaMeiBuff
@@ -344,7 +360,7 @@ Partial Public Class frmSBH0020
                             If vUmaMeiBuff.Length > 11 Then
                                 ' Sire names longer than 11 characters keep 10 plus an ellipsis,
                                 ' and the tooltip holds the full ChichiMei.
-                                Dim toolTip1 As New ToolTip(components)
+                                Dim toolTip1 As ToolTip = MtoolTipBachu
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtChichiMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("ChichiMei"))
 
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 10) & "…"
@@ -363,7 +379,7 @@ Partial Public Class frmSBH0020
                             If vUmaMeiBuff.Length > 11 Then
                                 ' Dam names follow the same rule, 10 characters plus an ellipsis
                                 ' above 11, with the full HahaMei in the tooltip.
-                                Dim toolTip1 As New ToolTip(components)
+                                Dim toolTip1 As ToolTip = MtoolTipBachu
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtHahaMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("HahaMei"))
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 10) & "…"
                                 .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtHahaMei" & vRecActive).Text = vUmaMeiBuff
@@ -654,6 +670,7 @@ Partial Public Class frmSBH0020
 
                             '競走馬名が設定されている場合
 
+                            vImgData = New JVLink_Stluct.FUKU_IMG
                             '画像用インデックス設定
                             vFuku_ImgIndex.Initialize()
                             vFuku_ImgIndex.Fukusyoku = CStr(MMainDtlData.Rows(vLoopCnt1).Item("Fukusyoku"))
@@ -735,7 +752,7 @@ Partial Public Class frmSBH0020
                             '馬名テキスト書き換え
                             vUmaMeiBuff = .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive).Text
                             If vUmaMeiBuff.Length > 13 Then
-                                Dim toolTip1 As New ToolTip(components)
+                                Dim toolTip1 As ToolTip = MtoolTipBachu
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("Bamei"))
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 12) & "…"
                                 .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive).Text = vUmaMeiBuff
@@ -760,7 +777,7 @@ Partial Public Class frmSBH0020
                             '父馬名('10.8.3 Mod 長いときの処理を追加) 
                             '馬名テキスト書き換え
                             If vUmaMeiBuff.Length > 11 Then
-                                Dim toolTip1 As New ToolTip(components)
+                                Dim toolTip1 As ToolTip = MtoolTipBachu
 
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtChichiMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("ChichiMei"))
 
@@ -778,7 +795,7 @@ Partial Public Class frmSBH0020
                             '母馬名
                             '馬名テキスト書き換え
                             If vUmaMeiBuff.Length > 11 Then
-                                Dim toolTip1 As New ToolTip(components)
+                                Dim toolTip1 As ToolTip = MtoolTipBachu
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtHahaMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("HahaMei"))
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 10) & "…"
                                 .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtHahaMei" & vRecActive).Text = vUmaMeiBuff
