@@ -104,7 +104,6 @@ Partial Public Class frmSBH0020
             dgvTateZensoJoho(VintColumns - 1, 0).Selected = True
             dgvTateZensoJoho.Select()
 
-            ' Cleared only when the display completes.
             MdgvEditFlg = False
             Return True
 
@@ -114,7 +113,7 @@ Partial Public Class frmSBH0020
             ' failed.
             Throw ex
         Finally
-
+            MdgvEditFlg = False
         End Try
     End Function
 #End Region

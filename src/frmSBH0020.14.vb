@@ -66,6 +66,8 @@ Partial Public Class frmSBH0020
             '例外が発生した時の処理
             Call GsbError(ex.ToString)
             Throw ex
+        Finally
+            MdgvEditFlg = False
         End Try
     End Function
 #End Region

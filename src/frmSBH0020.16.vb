@@ -55,8 +55,7 @@ Partial Public Class frmSBH0020
         Dim MaxJyuni As Integer = 0
 
         Try
-            ' Stays True while the tables are rebuilt, and is set back to False only on the
-            ' success path.
+            ' Stays True while the tables are rebuilt, and is set back to False on every exit.
             MdgvEditFlg = True
 
             If MttKekka Is Nothing Then
@@ -770,6 +769,7 @@ Partial Public Class frmSBH0020
             GsbError(ex.ToString)
             Throw ex
         Finally
+            MdgvEditFlg = False
             RetArray = Nothing
             ' The accessor is disposed on both success and failure.
             accessor.Dispose()

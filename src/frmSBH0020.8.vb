@@ -454,6 +454,7 @@ Partial Public Class frmSBH0020
 			Call GsbError(ex.ToString())
 			Throw ex
 		Finally
+			MdgvEditFlg = False
 			' The database is disposed on every exit, including the early return and the rethrow.
 			db.Dispose()
 		End Try
