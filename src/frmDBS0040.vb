@@ -46,7 +46,7 @@ Public Class frmDBS0040
             MstcRACE_ID.Year = "" : MstcRACE_ID.MonthDay = "" : MstcRACE_ID.JyoCD = "" : MstcRACE_ID.Kaiji = "" : MstcRACE_ID.Nichiji = "" : MstcRACE_ID.RaceNum = ""
             RaceName = ""
             KettoNum = ""
-            UmaName = "                             '馬名"
+            UmaName = ""
         End Sub
     End Structure
 
@@ -979,10 +979,6 @@ Public Class frmDBS0040
         Try
             ' An empty text creates no tooltip at all.
             If VstrBuff <> "" Then
-                ' Every call creates a separate ToolTip in components, so tips set on earlier
-                ' labels stay active after TlpBtn is reassigned. All of them are disposed together
-                ' with the form's components.
-                TlpBtn = New ToolTip(Me.components)
                 TlpBtn.InitialDelay = VintReshowDelay
                 TlpBtn.ReshowDelay = VintReshowDelay
                 TlpBtn.AutoPopDelay = VintAutoPopDelay
