@@ -57,6 +57,8 @@ Public Class frmDBS0060
 
         Catch ex As Exception
             Throw ex
+        Finally
+            Me.ResumeLayout()
         End Try
     End Function
     ''' <summary>
