@@ -198,8 +198,8 @@ Module mdlVerUp
 
     ''' <summary>
     ''' Adds one index to JV_HC_HANRO and two to JV_RC_RECORD. The loop stops at the first nonzero
-    ''' result from GfnTableAddIndex; 1.1.0 is then recorded in the settings and in the caller's
-    ''' parts.
+    ''' result from GfnTableAddIndex. Only when every index was added is 1.1.0 recorded in the
+    ''' settings and in the caller's parts.
     ''' </summary>
     Public Function GfnVerUpAddIndex_JRAVAN110(ByRef RintMajorPart As Integer, ByRef RintMinorPart As Integer, ByRef RintBuildPart As Integer) As Boolean
 
@@ -249,7 +249,7 @@ Module mdlVerUp
             Next i
 
             'バージョン情報書き込み
-            If MfnSetConfigDataVerInf(1, 1, 0) = True Then
+            If VblnRtn AndAlso MfnSetConfigDataVerInf(1, 1, 0) = True Then
                 RintMajorPart = 1
                 RintMinorPart = 1
                 RintBuildPart = 0
