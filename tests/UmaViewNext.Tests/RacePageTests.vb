@@ -115,6 +115,16 @@ Public Class RacePageTests
         Assert.Equal("コハルヒメ", pnlUma1.Controls("txtUmaMei1").Text)
         Assert.Equal("☆夕凪", Cell(frmRace.dgvTateShutsubahyo, 1, 2))
         Assert.NotNull(CType(pnlUma1.Controls("picUniform1"), PictureBox).Image)
+        ' a card with runners 1, 2 and 4 only: each runner gets the body weight of its own horse number
+        Const GAP As String = "2026110105040109"
+        Store(Rec(1272, 1, "RA2", 4, "20261101", 12, GAP, 611, "0000", 698, "1600", 706, "11", 874, "1500", 882, "0303"),
+              Rec(847, 1, "WH1", 4, "20261101", 12, GAP, 36, "01", 74, "471", 81, "02", 119, "472", 126, "03", 164, "473", 171, "04", 209, "474"))
+        For Each i As Integer In {1, 2, 4}
+            Store(Rec(555, 1, "SE2", 4, "20261101", 12, GAP, 28, i.ToString, 29, i.ToString("00"), 31, "20258100" & i.ToString("00"), 41, "テストホース" & i))
+        Next
+        frmRace = Open(GAP)
+        frmRace.btnShutsubaHyo.PerformClick()
+        Assert.Equal("474(初出)", Cell(frmRace.dgvTateShutsubahyo, 3, 1))
     End Sub
 
     <Fact>
@@ -198,11 +208,15 @@ Public Class RacePageTests
 
     <Fact>
     Public Sub J47_Previous_runs_are_the_races_before_the_race_day_newest_first()
+        ' runner 2 also ran on 11/8 in a race whose race record is missing
+        Store(Sample("RACE_20261115180000.txt").Single(Function(l) l.StartsWith("SE") AndAlso l.Substring(30, 10) = "2024100074").Replace("2026111509040403", "2026110805040211"))
         Dim frmRace As frmSBH0020 = Open(PRE)
         frmRace.btnZensoJoho.PerformClick()
         Assert.StartsWith("11.29阪神", Cell(frmRace.dgvTateZensoJoho, 1, 0))
         Assert.StartsWith("11.15阪神", Cell(frmRace.dgvTateZensoJoho, 1, 1))
         Assert.Equal("", Cell(frmRace.dgvTateZensoJoho, 1, 2))
+        ' that run still shows its own date and course, not those of the run before it
+        Assert.StartsWith("11.8東京", Cell(frmRace.dgvTateZensoJoho, 2, 2))
     End Sub
 
     <Fact>
@@ -251,6 +265,22 @@ Public Class RacePageTests
             Select(Function(c) CStr(frmRace.dgvTateKekka(c.Index, 0).Value)).Take(8).ToList
         Assert.Equal(Enumerable.Range(1, 8).Select(Function(i) i.ToString.PadLeft(2)), lstPlaces.Select(Function(t) t.Substring(3)))
         Assert.Equal("1:36.1", CStr(frmRace.dgvTateKekka("Uma1", 4).Value))
+        ' five runners placed 1, -, 2, 3, 4: horse 2 has no place and abnormality code 6
+        Const UNPLACED As String = "2026110105040110"
+        Store(Rec(1272, 1, "RA7", 4, "20261101", 12, UNPLACED, 611, "0000", 698, "1600", 706, "11", 874, "1500", 882, "0505"))
+        For i As Integer = 1 To 5
+            Store(Rec(555, 1, "SE7", 4, "20261101", 12, UNPLACED, 28, i.ToString, 29, i.ToString("00"), 31, "20258000" & i.ToString("00"), 41, "テストホース" & i,
+                      289, "550", 332, If(i = 2, "6", "0"), 335, {"01", "00", "02", "03", "04"}(i - 1)))
+        Next
+        frmRace = Open(UNPLACED)
+        ' right to left in finishing order with horse 2 last, each in its own column (Left strictly falls),
+        ' also when the results are shown again after the entry table
+        Dim fncLefts As Func(Of Integer()) = Function() {1, 3, 4, 5, 2}.Select(Function(u) frmRace.pnlTateShutsubahyoSub.Controls("pnlUmaban" & u).Left).ToArray
+        frmRace.btnKekka.PerformClick()
+        Assert.Equal(fncLefts().Distinct.OrderByDescending(Function(l) l), fncLefts())
+        frmRace.btnShutsubaHyo.PerformClick()
+        frmRace.btnKekka.PerformClick()
+        Assert.Equal(fncLefts().Distinct.OrderByDescending(Function(l) l), fncLefts())
     End Sub
 
     <Fact>
@@ -275,6 +305,20 @@ Public Class RacePageTests
         Dim rctHenkan As Rectangle = frmRace.pnlTateShutsubahyoBase.RectangleToClient(frmRace.lblHenkan.RectangleToScreen(frmRace.lblHenkan.ClientRectangle))
         Assert.Equal(506, frmRace.pnlTateShutsubahyoBase.Height)
         Assert.InRange(rctHenkan.Bottom * 12 / frmRace.CurrentAutoScaleDimensions.Height, 1, 506)
+        ' read again after a reload from the results view, the payouts are there and the notice stays hidden
+        frmRace.btnKekka.PerformClick()
+        frmRace.ReloadFlag = True
+        frmRace.GfnReload()
+        frmRace.btnHarai.PerformClick()
+        Assert.False(frmRace.lblHaraiJohoNashi.Visible)
+        ' a payout record of a cancelled race (data kind 9) shows the no-payout notice
+        Const CANCELLED As String = "2026112209040611"
+        Store(Sample("RACE_20261129180000.txt").First(Function(l) l.StartsWith("RA")).Replace(PAST, CANCELLED),
+              Rec(555, 1, "SE7", 4, "20261122", 12, CANCELLED, 28, "1", 29, "01", 31, "2025820001", 41, "テストホース"),
+              "HR9" & Sample("0B12_" & PRE & ".txt").Last.Replace(PRE, CANCELLED).Substring(3))
+        frmRace = Open(CANCELLED)
+        frmRace.btnHarai.PerformClick()
+        Assert.True(frmRace.lblHaraiJohoNashi.Visible)
     End Sub
 
     <Fact>
