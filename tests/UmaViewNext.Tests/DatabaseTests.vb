@@ -16,11 +16,14 @@ Public Class DatabaseTests
     Private Shared MintPick As Integer
     ''' <summary>Name and description the last lineage dialog (frmDBS0080) showed.</summary>
     Private Shared MstrLineage As String
+    ''' <summary>The last jump list answered.</summary>
+    Private Shared MfrmJumped As frmJumpList
 
     Public Sub New(ByVal VclsFixture As ProgramFixture)
         P = VclsFixture
         ProgramFixture.Messages.Clear()
         MstrLineage = Nothing
+        MfrmJumped = Nothing
         MlstBefore = P.PageNames()
         If MobjDialogs Is Nothing Then MobjDialogs = New Timer With {.Interval = 50}
         MobjDialogs.Start()
@@ -170,6 +173,8 @@ Public Class DatabaseTests
         frm.btnRui.PerformClick()
         frm.btnRuiKyori.PerformClick()
         Assert.Equal("芝1600ｍ以下 184 185 185 186 186 1114", Cells(Child(Of frmDBS0012)(frm.spcRui).dgvChakukai, 0))
+        ' after the clicks the page still lays out its panels
+        AssertFollowsWiderWindow(frm, frm.pnlBody)
     End Sub
 
     <Fact>
@@ -178,6 +183,8 @@ Public Class DatabaseTests
         MintPick = clsMasterCom.eSyubetsu.UMA
         DoubleClick(frm.lblJushoShoriUma1)
         Assert.Equal("ツキカゲベル", Opened(Of frmDBS0020)("2024100095").lblName.Text.Trim)
+        ' the answered jump list is disposed
+        Assert.True(MfrmJumped.IsDisposed)
         DoubleClick(frm.lblChoukyoshi)
         Assert.Equal("千草　涼", Opened(Of frmDBS0040)("02007").lblName.Text)
     End Sub
@@ -193,6 +200,7 @@ Public Class DatabaseTests
         MintPick = clsMasterCom.eSyubetsu.UMA
         DoubleClick(frm.lblJushoShoriUma1)
         Assert.Equal("ホシフルキッド", Opened(Of frmDBS0020)("2021100072").lblName.Text.Trim)
+        Assert.True(MfrmJumped.IsDisposed)
     End Sub
 
     <Fact>
@@ -206,6 +214,7 @@ Public Class DatabaseTests
     Public Sub J97_breeder_profile()
         Dim frm As frmDBS0060 = Open(Of frmDBS0060)(5, "00040004")
         Assert.Equal({"あおば牧場", "(有)あおば牧場", "新ひだか町"}, {frm.lblName.Text, frm.lblName_Co.Text, frm.lblAddress.Text})
+        AssertFollowsWiderWindow(frm, frm.pnlBody)
     End Sub
 
     <Fact>
@@ -293,6 +302,19 @@ Public Class DatabaseTests
         Return String.Join(" ", VdgvGrid.Rows(VintRow).Cells.Cast(Of DataGridViewCell).Where(Function(c) c.Visible).Select(Function(c) CStr(c.FormattedValue).Trim))
     End Function
 
+    ''' <summary>Widens the main window a little: the page's docked panel must follow it. The width is restored.</summary>
+    Private Sub AssertFollowsWiderWindow(ByVal VfrmPage As Form, ByVal VpnlFill As Control)
+        Dim intWidth As Integer = P.Main.Width
+        Try
+            P.Main.Width += 40
+            ProgramFixture.DoEvents()
+            Assert.Equal(VfrmPage.ClientSize.Width, VpnlFill.Width)
+        Finally
+            P.Main.Width = intWidth
+            ProgramFixture.DoEvents()
+        End Try
+    End Sub
+
     ''' <summary>Raises a control's own On… event method, as the mouse would.</summary>
     Private Shared Sub Raise(ByVal VctlTarget As Control, ByVal VstrMethod As String, ByVal VobjArgs As EventArgs)
         VctlTarget.GetType.GetMethod(VstrMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(VctlTarget, {VobjArgs})
@@ -307,7 +329,8 @@ Public Class DatabaseTests
         For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToArray
             If Not frmOpen.Visible Then Continue For
             If TypeOf frmOpen Is frmJumpList Then
-                With CType(frmOpen, frmJumpList)
+                MfrmJumped = CType(frmOpen, frmJumpList)
+                With MfrmJumped
                     .dgvJumplist.CurrentCell = .dgvJumplist.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("SYUBETSUCODE").Value) = MintPick).Cells("SYUBETSU")
                     .cmdSentaku.PerformClick()
                 End With

@@ -53,6 +53,24 @@ Public Class MainWindowTests
         Dim strValue As String = ""
         clsUMA_CONFIG.GfnGetString(mdlUmaCmn.clsUmaDb, "環境設定", "起動時表示画面", "画面", "", strValue)
         Assert.Equal("2", strValue)
+        ' first save, no data folder on record yet: a folder that cannot be made is refused with a message
+        Dim strFolder As String = mdlUmaCmn.JRAVANDBFolder
+        Dim blnConverted As Boolean = mdlMain.GblnDBConverFlg
+        File.WriteAllText(Path.Combine(P.Folder, "NotAFolder"), "")
+        Try
+            mdlUmaCmn.JRAVANDBFolder = ""
+            Using frmCfg As New frmCFG0010 With {.LoadKbn = 1}
+                frmCfg.Show()
+                frmCfg.txtFolder.Text = Path.Combine(P.Folder, "NotAFolder", "JVDataDb")
+                frmCfg.cmdSave.PerformClick()
+            End Using
+            Assert.Equal("データベースの作成に失敗したため" & vbCrLf & "保存できません。", ProgramFixture.Messages.Last)
+        Finally
+            mdlUmaCmn.JRAVANDBFolder = strFolder
+            mdlMain.GblnDBConverFlg = blnConverted
+        End Try
+        Assert.True(mdlUmaCmn.GfnGetConfigData())
+        Assert.Equal(strFolder, mdlUmaCmn.JRAVANDBFolder)
     End Sub
 
     <Fact>
