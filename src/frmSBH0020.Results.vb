@@ -33,22 +33,22 @@ Partial Public Class frmSBH0020
         SetCnt = 1
         accessor = New AMSDatabase.AMSDatabase(clsJvnDb)
 
-        Dim SyonichiCount As Integer = 0
+        Dim SyussoTotal As Integer = 0
         Dim ShutsubaCnt As Integer = 0
         Dim SyutsubaCnt As Integer = 0
         Dim MaxKakuteiJyuni As Integer = 0
         Dim SyutsubahyoHidden() As Integer = Nothing
-        Dim BacyuSimulationCnt As Integer = 0
-        Dim BacyuSimpleHidden() As Integer = Nothing
-        Dim FukenCnt As Integer = 0
-        Dim FukenCodeHidden() As Integer = Nothing
-        Dim BayojiTehenmin_Masso As Integer = 0
-        Dim BacyuBayojiKyoSousa() As Integer = Nothing
-        Dim LastBacyu As Integer = 0
-        Dim BacyuHidden() As Integer = Nothing
-        Dim Nagaredashi As Integer = 0
-        Dim CyakusaCodeHidden() As Integer = Nothing
-        Dim RetArray As ArrayList = New ArrayList()
+        Dim TorisukiCnt As Integer = 0
+        Dim TorisukiHidden() As Integer = Nothing
+        Dim TyusiCnt As Integer = 0
+        Dim TyusiHidden() As Integer = Nothing
+        Dim JyogaiCnt As Integer = 0
+        Dim JyogaiHidden() As Integer = Nothing
+        Dim SikakuCnt As Integer = 0
+        Dim SikakuHidden() As Integer = Nothing
+        Dim DoutyakuCnt As Integer = 0
+        Dim DoutyakuHidden() As Integer = Nothing
+        Dim JyuniList As ArrayList = New ArrayList()
         ' yy is indexed by place - 1. Its upper bound is the row count, so places up to row count
         ' + 1 fit.
         Dim yy() As Integer = New Integer(MMainDtlData.Rows.Count) {}
@@ -206,9 +206,9 @@ Partial Public Class frmSBH0020
                 If (GfnCStr(MMainDtlData.Rows.Item(i).Item("KettoNum").ToString.Trim)) = "" Then
                     ' A row with an empty KettoNum still takes a column number and a column. It
                     ' gets no data and joins the last ordering group.
-                    ReDim Preserve BacyuSimpleHidden(BacyuSimulationCnt)
-                    BacyuSimpleHidden(BacyuSimulationCnt) = GfnCStr(SetCnt)
-                    BacyuSimulationCnt += 1
+                    ReDim Preserve TorisukiHidden(TorisukiCnt)
+                    TorisukiHidden(TorisukiCnt) = GfnCStr(SetCnt)
+                    TorisukiCnt += 1
                     Call sbMakeBacyuCtrlTate(SetCnt, pnlTateShutsubahyoSub)
 
                     MdtKekka.Columns.Add("Uma" & SetCnt.ToString)
@@ -216,7 +216,7 @@ Partial Public Class frmSBH0020
                     ' order of creation. The display order is set later through DisplayIndex.
                     MdtKekka.Columns("Uma" & SetCnt.ToString).SetOrdinal(0)
 
-                    SyonichiCount = SyonichiCount + 1
+                    SyussoTotal = SyussoTotal + 1
                     SetCnt = SetCnt + 1
 
                 Else
@@ -274,9 +274,9 @@ Partial Public Class frmSBH0020
                     SyutsubaCnt = GfnCInt(MMainDtlData.Rows.Item(i).Item("KakuteiJyuni"))
 
                     If SyutsubaCnt <> 0 Then
-                        ' RetArray holds each place already taken, so a repeat can be detected as
+                        ' JyuniList holds each place already taken, so a repeat can be detected as
                         ' a tie.
-                        If RetArray.Contains(SyutsubaCnt) = True Then
+                        If JyuniList.Contains(SyutsubaCnt) = True Then
                             ' Dead heat: a horse whose place is already taken is moved to the next
                             ' free slot. yy keeps, per place, how far the next tie at that place
                             ' must move. Example with three horses placed 3: the first takes slot
@@ -288,7 +288,7 @@ Partial Public Class frmSBH0020
                             ' later tie at that place reads the grown offset.
                             yy(MMainDtlData.Rows.Item(i).Item("KakuteiJyuni") - 1) = SyutsubaCnt - MMainDtlData.Rows.Item(i).Item("KakuteiJyuni") + 1
                         Else
-                            RetArray.Add(SyutsubaCnt)
+                            JyuniList.Add(SyutsubaCnt)
                         End If
 
                         If MaxKakuteiJyuni < SyutsubaCnt Then
@@ -306,34 +306,34 @@ Partial Public Class frmSBH0020
                         ' the last group, with "", "0" and "1".
                         Select Case MMainDtlData.Rows.Item(i).Item("IJyoCD")
                             Case "", "0", "1"
-                                ReDim Preserve BacyuSimpleHidden(BacyuSimulationCnt)
-                                BacyuSimpleHidden(BacyuSimulationCnt) = GfnCStr(SetCnt)
-                                BacyuSimulationCnt += 1
+                                ReDim Preserve TorisukiHidden(TorisukiCnt)
+                                TorisukiHidden(TorisukiCnt) = GfnCStr(SetCnt)
+                                TorisukiCnt += 1
 
                             Case "2"
-                                ReDim Preserve FukenCodeHidden(FukenCnt)
-                                FukenCodeHidden(FukenCnt) = GfnCStr(SetCnt)
-                                FukenCnt = FukenCnt + 1
+                                ReDim Preserve TyusiHidden(TyusiCnt)
+                                TyusiHidden(TyusiCnt) = GfnCStr(SetCnt)
+                                TyusiCnt = TyusiCnt + 1
 
                             Case "3"
-                                ReDim Preserve BacyuBayojiKyoSousa(BayojiTehenmin_Masso)
-                                BacyuBayojiKyoSousa(BayojiTehenmin_Masso) = GfnCStr(SetCnt)
-                                BayojiTehenmin_Masso = BayojiTehenmin_Masso + 1
+                                ReDim Preserve JyogaiHidden(JyogaiCnt)
+                                JyogaiHidden(JyogaiCnt) = GfnCStr(SetCnt)
+                                JyogaiCnt = JyogaiCnt + 1
 
                             Case "4"
-                                ReDim Preserve BacyuHidden(LastBacyu)
-                                BacyuHidden(LastBacyu) = GfnCStr(SetCnt)
-                                LastBacyu = LastBacyu + 1
+                                ReDim Preserve SikakuHidden(SikakuCnt)
+                                SikakuHidden(SikakuCnt) = GfnCStr(SetCnt)
+                                SikakuCnt = SikakuCnt + 1
 
                             Case "5"
-                                ReDim Preserve CyakusaCodeHidden(Nagaredashi)
-                                CyakusaCodeHidden(Nagaredashi) = GfnCStr(SetCnt)
-                                Nagaredashi = Nagaredashi + 1
+                                ReDim Preserve DoutyakuHidden(DoutyakuCnt)
+                                DoutyakuHidden(DoutyakuCnt) = GfnCStr(SetCnt)
+                                DoutyakuCnt = DoutyakuCnt + 1
 
                             Case Else
-                                ReDim Preserve BacyuSimpleHidden(BacyuSimulationCnt)
-                                BacyuSimpleHidden(BacyuSimulationCnt) = GfnCStr(SetCnt)
-                                BacyuSimulationCnt += 1
+                                ReDim Preserve TorisukiHidden(TorisukiCnt)
+                                TorisukiHidden(TorisukiCnt) = GfnCStr(SetCnt)
+                                TorisukiCnt += 1
 
                         End Select
                     End If
@@ -529,14 +529,14 @@ Partial Public Class frmSBH0020
                         ' "0123" becomes "012.3" before GfnCDec.
                         MdtKekka.Rows.Item(11).Item("Uma" & SetCnt.ToString) = GfnCDec(MMainDtlData.Rows.Item(i).Item("Odds").Insert(3, "."))
                     End If
-                    SyonichiCount = SyonichiCount + 1
+                    SyussoTotal = SyussoTotal + 1
                     SetCnt = SetCnt + 1
 
                 End If
             Next i
 
             ' Pads the sheet to 18 columns with empty ones. When there are already 18 or more, the
-            ' body never runs, so SyonichiCount is at least 18 after this.
+            ' body never runs, so SyussoTotal is at least 18 after this.
             For SetCnt = SetCnt To 18
                 Call sbMakeBacyuCtrlTate(SetCnt, pnlTateShutsubahyoSub)
 
@@ -568,7 +568,7 @@ Partial Public Class frmSBH0020
                 MdtKekka.Rows.Item(10).Item("Uma" & SetCnt.ToString) = ""
                 MdtKekka.Rows.Item(11).Item("Uma" & SetCnt.ToString) = ""
 
-                SyonichiCount = SyonichiCount + 1
+                SyussoTotal = SyussoTotal + 1
             Next
 
             ''パネルのすき間削除
@@ -577,24 +577,24 @@ Partial Public Class frmSBH0020
             Next
 
             ''パネルのサイズ制御
-            ShutsubaCnt = SyonichiCount
+            ShutsubaCnt = SyussoTotal
             ' The visible width is capped at 18 columns of 52 pixels (936). Because of the
             ' padding, ShutsubaCnt always ends up 18 here.
-            If SyonichiCount > 18 Then ShutsubaCnt = 18
+            If SyussoTotal > 18 Then ShutsubaCnt = 18
 
             pnlTateShutsubahyoMain.Width = 52 * ShutsubaCnt
             ' Places the visible area directly left of pnlUmabanHeader.
             pnlTateShutsubahyoMain.Left = pnlUmabanHeader.Left - (52 * ShutsubaCnt)
 
-            pnlTateShutsubahyoSub.Width = 52 * SyonichiCount
+            pnlTateShutsubahyoSub.Width = 52 * SyussoTotal
             ' The inner panel is as wide as all columns and is shifted left by the excess, so its
             ' right edge lines up with the outer panel. Example with 20 columns: outer 936, inner
             ' 1040, Left = -104, which leaves positions 1 to 18 in view.
-            pnlTateShutsubahyoSub.Left = pnlTateShutsubahyoMain.Width - (52 * SyonichiCount)
+            pnlTateShutsubahyoSub.Left = pnlTateShutsubahyoMain.Width - (52 * SyussoTotal)
 
             ''パネルのカウント初期化
             SyutsubaCnt = 1
-            ' Positions count from the right: position p gets Left = 52 * (SyonichiCount - p).
+            ' Positions count from the right: position p gets Left = 52 * (SyussoTotal - p).
             ' With 18 columns, position 1 sits at 52 * 17 = 884 and position 18 at 0. Placed
             ' horses come first, then the groups for IJyoCD 5, 4, 3 and 2, and last the group for
             ' "", 0 and 1.
@@ -603,65 +603,65 @@ Partial Public Class frmSBH0020
                 ' in "0". The lookup returns Nothing and the position counter is not advanced,
                 ' which keeps the placed horses packed together.
                 If pnlTateShutsubahyoSub.Controls("lblWakuban" & SyutsubahyoHidden(i - 1).ToString()) IsNot Nothing Then
-                    pnlTateShutsubahyoSub.Controls("lblWakuban" & SyutsubahyoHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("lblUmaban" & SyutsubahyoHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & SyutsubahyoHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("lblWakuban" & SyutsubahyoHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("lblUmaban" & SyutsubahyoHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & SyutsubahyoHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To Nagaredashi
-                If pnlTateShutsubahyoSub.Controls("lblWakuban" & CyakusaCodeHidden(i - 1).ToString()) IsNot Nothing Then
-                    pnlTateShutsubahyoSub.Controls("lblWakuban" & CyakusaCodeHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("lblUmaban" & CyakusaCodeHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & CyakusaCodeHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
+            For i As Integer = 1 To DoutyakuCnt
+                If pnlTateShutsubahyoSub.Controls("lblWakuban" & DoutyakuHidden(i - 1).ToString()) IsNot Nothing Then
+                    pnlTateShutsubahyoSub.Controls("lblWakuban" & DoutyakuHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("lblUmaban" & DoutyakuHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & DoutyakuHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To LastBacyu
-                If pnlTateShutsubahyoSub.Controls("lblWakuban" & BacyuHidden(i - 1).ToString()) IsNot Nothing Then
-                    pnlTateShutsubahyoSub.Controls("lblWakuban" & BacyuHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("lblUmaban" & BacyuHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & BacyuHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
+            For i As Integer = 1 To SikakuCnt
+                If pnlTateShutsubahyoSub.Controls("lblWakuban" & SikakuHidden(i - 1).ToString()) IsNot Nothing Then
+                    pnlTateShutsubahyoSub.Controls("lblWakuban" & SikakuHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("lblUmaban" & SikakuHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & SikakuHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To BayojiTehenmin_Masso
-                If pnlTateShutsubahyoSub.Controls("lblWakuban" & BacyuBayojiKyoSousa(i - 1).ToString()) IsNot Nothing Then
-                    pnlTateShutsubahyoSub.Controls("lblWakuban" & BacyuBayojiKyoSousa(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("lblUmaban" & BacyuBayojiKyoSousa(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & BacyuBayojiKyoSousa(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
+            For i As Integer = 1 To JyogaiCnt
+                If pnlTateShutsubahyoSub.Controls("lblWakuban" & JyogaiHidden(i - 1).ToString()) IsNot Nothing Then
+                    pnlTateShutsubahyoSub.Controls("lblWakuban" & JyogaiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("lblUmaban" & JyogaiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & JyogaiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To FukenCnt
-                If pnlTateShutsubahyoSub.Controls("lblWakuban" & FukenCodeHidden(i - 1).ToString()) IsNot Nothing Then
-                    pnlTateShutsubahyoSub.Controls("lblWakuban" & FukenCodeHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("lblUmaban" & FukenCodeHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & FukenCodeHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
+            For i As Integer = 1 To TyusiCnt
+                If pnlTateShutsubahyoSub.Controls("lblWakuban" & TyusiHidden(i - 1).ToString()) IsNot Nothing Then
+                    pnlTateShutsubahyoSub.Controls("lblWakuban" & TyusiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("lblUmaban" & TyusiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & TyusiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To BacyuSimulationCnt
-                If pnlTateShutsubahyoSub.Controls("lblWakuban" & BacyuSimpleHidden(i - 1).ToString()) IsNot Nothing Then
-                    pnlTateShutsubahyoSub.Controls("lblWakuban" & BacyuSimpleHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("lblUmaban" & BacyuSimpleHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
-                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & BacyuSimpleHidden(i - 1).ToString()).Left = (52 * (SyonichiCount - SyutsubaCnt))
+            For i As Integer = 1 To TorisukiCnt
+                If pnlTateShutsubahyoSub.Controls("lblWakuban" & TorisukiHidden(i - 1).ToString()) IsNot Nothing Then
+                    pnlTateShutsubahyoSub.Controls("lblWakuban" & TorisukiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("lblUmaban" & TorisukiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
+                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & TorisukiHidden(i - 1).ToString()).Left = (52 * (SyussoTotal - SyutsubaCnt))
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
             ' Whatever is left, the padding columns, is placed by its own column
             ' number, starting at the next free position.
-            For i As Integer = SyutsubaCnt To SyonichiCount
+            For i As Integer = SyutsubaCnt To SyussoTotal
                 If pnlTateShutsubahyoSub.Controls("lblWakuban" & i.ToString()) IsNot Nothing Then
-                    pnlTateShutsubahyoSub.Controls("lblWakuban" & i.ToString()).Left = (52 * (SyonichiCount - i))
-                    pnlTateShutsubahyoSub.Controls("lblUmaban" & i.ToString()).Left = (52 * (SyonichiCount - i))
-                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & i.ToString()).Left = (52 * (SyonichiCount - i))
+                    pnlTateShutsubahyoSub.Controls("lblWakuban" & i.ToString()).Left = (52 * (SyussoTotal - i))
+                    pnlTateShutsubahyoSub.Controls("lblUmaban" & i.ToString()).Left = (52 * (SyussoTotal - i))
+                    pnlTateShutsubahyoSub.Controls("pnlUmaban" & i.ToString()).Left = (52 * (SyussoTotal - i))
                 End If
             Next
 
@@ -699,61 +699,61 @@ Partial Public Class frmSBH0020
 
             SyutsubaCnt = 1
             ' Same order as the panel layout above, so each grid column sits under its horse's
-            ' panel. DisplayIndex = SyonichiCount - position puts position 1 at the right.
+            ' panel. DisplayIndex = SyussoTotal - position puts position 1 at the right.
             For i As Integer = 1 To MaxKakuteiJyuni
                 If dgvTateKekka.Columns("Uma" & SyutsubahyoHidden(i - 1).ToString()) IsNot Nothing Then
 
                     dgvTateKekka.Columns("Uma" & SyutsubahyoHidden(i - 1).ToString()).Width = 52
-                    dgvTateKekka.Columns("Uma" & SyutsubahyoHidden(i - 1).ToString()).DisplayIndex = (SyonichiCount - SyutsubaCnt)
+                    dgvTateKekka.Columns("Uma" & SyutsubahyoHidden(i - 1).ToString()).DisplayIndex = (SyussoTotal - SyutsubaCnt)
 
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To Nagaredashi
-                If dgvTateKekka.Columns("Uma" & CyakusaCodeHidden(i - 1).ToString()) IsNot Nothing Then
-                    dgvTateKekka.Columns("Uma" & CyakusaCodeHidden(i - 1).ToString()).Width = 52
-                    dgvTateKekka.Columns("Uma" & CyakusaCodeHidden(i - 1).ToString()).DisplayIndex = (SyonichiCount - SyutsubaCnt)
+            For i As Integer = 1 To DoutyakuCnt
+                If dgvTateKekka.Columns("Uma" & DoutyakuHidden(i - 1).ToString()) IsNot Nothing Then
+                    dgvTateKekka.Columns("Uma" & DoutyakuHidden(i - 1).ToString()).Width = 52
+                    dgvTateKekka.Columns("Uma" & DoutyakuHidden(i - 1).ToString()).DisplayIndex = (SyussoTotal - SyutsubaCnt)
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To LastBacyu
-                If dgvTateKekka.Columns("Uma" & BacyuHidden(i - 1).ToString()) IsNot Nothing Then
-                    dgvTateKekka.Columns("Uma" & BacyuHidden(i - 1).ToString()).Width = 52
-                    dgvTateKekka.Columns("Uma" & BacyuHidden(i - 1).ToString()).DisplayIndex = (SyonichiCount - SyutsubaCnt)
+            For i As Integer = 1 To SikakuCnt
+                If dgvTateKekka.Columns("Uma" & SikakuHidden(i - 1).ToString()) IsNot Nothing Then
+                    dgvTateKekka.Columns("Uma" & SikakuHidden(i - 1).ToString()).Width = 52
+                    dgvTateKekka.Columns("Uma" & SikakuHidden(i - 1).ToString()).DisplayIndex = (SyussoTotal - SyutsubaCnt)
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To BayojiTehenmin_Masso
-                If dgvTateKekka.Columns("Uma" & BacyuBayojiKyoSousa(i - 1).ToString()) IsNot Nothing Then
-                    dgvTateKekka.Columns("Uma" & BacyuBayojiKyoSousa(i - 1).ToString()).Width = 52
-                    dgvTateKekka.Columns("Uma" & BacyuBayojiKyoSousa(i - 1).ToString()).DisplayIndex = (SyonichiCount - SyutsubaCnt)
+            For i As Integer = 1 To JyogaiCnt
+                If dgvTateKekka.Columns("Uma" & JyogaiHidden(i - 1).ToString()) IsNot Nothing Then
+                    dgvTateKekka.Columns("Uma" & JyogaiHidden(i - 1).ToString()).Width = 52
+                    dgvTateKekka.Columns("Uma" & JyogaiHidden(i - 1).ToString()).DisplayIndex = (SyussoTotal - SyutsubaCnt)
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To FukenCnt
-                If dgvTateKekka.Columns("Uma" & FukenCodeHidden(i - 1).ToString()) IsNot Nothing Then
-                    dgvTateKekka.Columns("Uma" & FukenCodeHidden(i - 1).ToString()).Width = 52
-                    dgvTateKekka.Columns("Uma" & FukenCodeHidden(i - 1).ToString()).DisplayIndex = (SyonichiCount - SyutsubaCnt)
+            For i As Integer = 1 To TyusiCnt
+                If dgvTateKekka.Columns("Uma" & TyusiHidden(i - 1).ToString()) IsNot Nothing Then
+                    dgvTateKekka.Columns("Uma" & TyusiHidden(i - 1).ToString()).Width = 52
+                    dgvTateKekka.Columns("Uma" & TyusiHidden(i - 1).ToString()).DisplayIndex = (SyussoTotal - SyutsubaCnt)
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = 1 To BacyuSimulationCnt
-                If dgvTateKekka.Columns("Uma" & BacyuSimpleHidden(i - 1).ToString()) IsNot Nothing Then
-                    dgvTateKekka.Columns("Uma" & BacyuSimpleHidden(i - 1).ToString()).Width = 52
-                    dgvTateKekka.Columns("Uma" & BacyuSimpleHidden(i - 1).ToString()).DisplayIndex = SyonichiCount - SyutsubaCnt
+            For i As Integer = 1 To TorisukiCnt
+                If dgvTateKekka.Columns("Uma" & TorisukiHidden(i - 1).ToString()) IsNot Nothing Then
+                    dgvTateKekka.Columns("Uma" & TorisukiHidden(i - 1).ToString()).Width = 52
+                    dgvTateKekka.Columns("Uma" & TorisukiHidden(i - 1).ToString()).DisplayIndex = SyussoTotal - SyutsubaCnt
                     SyutsubaCnt = SyutsubaCnt + 1
                 End If
             Next
 
-            For i As Integer = SyutsubaCnt To SyonichiCount
+            For i As Integer = SyutsubaCnt To SyussoTotal
                 If dgvTateKekka.Columns("Uma" & i.ToString) IsNot Nothing Then
                     dgvTateKekka.Columns("Uma" & i.ToString).Width = 52
-                    dgvTateKekka.Columns("Uma" & i.ToString).DisplayIndex = (SyonichiCount - i)
+                    dgvTateKekka.Columns("Uma" & i.ToString).DisplayIndex = (SyussoTotal - i)
                 End If
             Next
 
@@ -770,7 +770,7 @@ Partial Public Class frmSBH0020
             Throw ex
         Finally
             MdgvEditFlg = False
-            RetArray = Nothing
+            JyuniList = Nothing
             ' The accessor is disposed on both success and failure.
             accessor.Dispose()
         End Try
