@@ -157,7 +157,7 @@ Public Class frmDBS0010
                 BackgroundWorker1.RunWorkerAsync()
                 objFrmWait = New frmWait
                 objFrmWait.Cancel = False
-                objFrmWait.BackWorkerl = BackgroundWorker1
+                objFrmWait.BackWorker = BackgroundWorker1
                 objFrmWait.ShowDialog(Me)
 
                 ' 一覧先頭にフォーカスを移す

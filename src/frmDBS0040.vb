@@ -747,17 +747,17 @@ Public Class frmDBS0040
                                            ByRef RlblUma As AMSControl.AMSLabel) As Boolean
 
         Dim stcRaceInf As clsMasterCom.MASTER_RACE_INF
-        Dim strChaku As String = ""
+        Dim strRaceJoho As String = ""
         Dim strRaceInfKbn As String = ""
         Dim strRace As String = ""
-        Dim strHontaiFlg As String = ""
+        Dim strToolTip As String = ""
 
         Try
             ' Clears the structure to default values before the shared lookup fills it.
             stcRaceInf = Nothing
 
             'レースIDセット
-            Call clsMasterCom.GfnSetDataJyushoShori(RstcSAIKIN_JYUSYO_INFO, stcRaceInf, strRaceInfKbn, strChaku, strRace, strHontaiFlg, RetryFlag, Me)
+            Call clsMasterCom.GfnSetDataJyushoShori(RstcSAIKIN_JYUSYO_INFO, stcRaceInf, strRaceInfKbn, strRaceJoho, strRace, strToolTip, RetryFlag, Me)
             ' When the shared lookup sets RetryFlag, the row is left blank. False then propagates
             ' through MfnSelectJV_CH_CHOKYOSI to GfnShowFormMain.
             If RetryFlag = True Then Return False
@@ -780,7 +780,7 @@ Public Class frmDBS0040
                 RlblGrade.ForeColor = stcRaceInf.GradeColor
                 RlblGrade.Tag = VintKbn.ToString
                 'レース名
-                RlblRece.Text = strChaku
+                RlblRece.Text = strRaceJoho
                 RlblRece.Tag = VintKbn.ToString
                 '出走頭数
                 RlblShussou.Text = stcRaceInf.Shussou
@@ -811,7 +811,7 @@ Public Class frmDBS0040
                 End If
 
                 'ツールチップ
-                Call MsbSetToolTip(RlblRece, 100, 100, 2000, strHontaiFlg)
+                Call MsbSetToolTip(RlblRece, 100, 100, 2000, strToolTip)
 
             Else
                 ' Only the first row shows the "none" text, so a trainer with no graded wins gets

@@ -106,7 +106,7 @@ Public Class frmHNR0010
     ''' <remarks></remarks>
     Public Function fnInit() As Boolean
 
-        Dim AdoDb As New AMSDatabase.AMSDatabase(clsJvnDb)  ''2011/01/15
+        Dim dbJvn As New AMSDatabase.AMSDatabase(clsJvnDb)  ''2011/01/15
 
         Dim stcHanro As New JV_HC_HANRO
         Dim arystcHanro() As JV_HC_HANRO = Nothing
@@ -147,7 +147,7 @@ Public Class frmHNR0010
             udtReadMode = 0
 
             Do
-                lngRet = GfnDataSelect(AdoDb, "JV_HC_HANRO", 1, stcHanroIndex1.stcIndexInfo, udtCmpFlg, udtReadMode, strRcvBuf, Nothing)
+                lngRet = GfnDataSelect(dbJvn, "JV_HC_HANRO", 1, stcHanroIndex1.stcIndexInfo, udtCmpFlg, udtReadMode, strRcvBuf, Nothing)
 
                 Select Case lngRet
                     Case 0

@@ -246,7 +246,7 @@ Public Class frmSBH0010
                 'ダイアログ
                 MobjFrmWait = New frmWait
                 MobjFrmWait.Cancel = False
-                MobjFrmWait.BackWorkerl = bgw
+                MobjFrmWait.BackWorker = bgw
                 ' The modal dialog blocks until it is closed. The completion handler closes it.
                 MobjFrmWait.ShowDialog(Me)
 

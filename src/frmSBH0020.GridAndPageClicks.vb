@@ -241,8 +241,8 @@ Partial Public Class frmSBH0020
             ' Columns with no runner behind them, on the empty side of the grid, end here.
             If MMainDtlData.Rows.Count - 1 < intClickIdx Then Exit Sub
 
-            Dim KTname As String = MMainDtlData.Rows(intClickIdx)("KettoNum").ToString.Trim
-            Dim TRname As String = MMainDtlData.Rows(intClickIdx)("Bamei").ToString.Trim
+            Dim strKettoNum As String = MMainDtlData.Rows(intClickIdx)("KettoNum").ToString.Trim
+            Dim strBamei As String = MMainDtlData.Rows(intClickIdx)("Bamei").ToString.Trim
             ' The race year and month-day are joined into one date string. It is the end of the
             ' range shown in the viewer.
             h_date = MMainRaceData.Rows(0)("Year") & MMainRaceData.Rows(0)("MonthDay")
@@ -258,7 +258,7 @@ Partial Public Class frmSBH0020
             Dim DownLoadFlg As Boolean = False
             ' When the check fails, RetryFlag decides whether to try again or leave. Leaving still
             ' re-enables events in Finally.
-            While fnHanroDataCheck(KTname, MHanroStartDate, MHanroEndDate, h_date, MHanroStartSkipKey, MHanroEndSkipKey, DataExistFlag, DownLoadFlg) = False
+            While fnHanroDataCheck(strKettoNum, MHanroStartDate, MHanroEndDate, h_date, MHanroStartSkipKey, MHanroEndSkipKey, DataExistFlag, DownLoadFlg) = False
                 If RetryFlag Then Continue While
                 Exit Sub
             End While
@@ -334,8 +334,8 @@ Partial Public Class frmSBH0020
 
                 pfrm.HanroStartDate = MHanroStartDate
                 pfrm.HanroEndDate = h_date
-                pfrm.KettoNum = KTname
-                pfrm.Bamei = TRname
+                pfrm.KettoNum = strKettoNum
+                pfrm.Bamei = strBamei
                 pfrm.ShowDialog(Me)
 
             End Using

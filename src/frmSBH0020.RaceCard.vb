@@ -37,7 +37,7 @@ Partial Public Class frmSBH0020
 
 		Dim Data_Renamed() As Byte = Nothing
 		Dim iCntUma As Integer = 1
-		Dim Retuen As Integer
+		Dim intRet As Integer
 
 		' 勝負服レコード検索用構造体の取得
 		Dim db As New AMSDatabase.Amsdatabase(clsJvnDb)
@@ -46,7 +46,7 @@ Partial Public Class frmSBH0020
 		Dim imgCov As New System.Drawing.ImageConverter
 		Dim iCntMax As Integer = 0
 
-		Dim UmaBame As String = ""
+		Dim strUmaMeiBuff As String = ""
 		Dim img2 As System.Drawing.Bitmap = Nothing
 
 		Try
@@ -127,13 +127,13 @@ Partial Public Class frmSBH0020
 				FukuImgIdx.SetIndex()
 
 				' 勝負服情報取得
-				Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
+				intRet = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
 				' 0 means a silks record was found and 16 means none was found. Both paths fall
 				' back to the "No_Image" record. Any other code is only logged.
-				Select Case Retuen
+				Select Case intRet
 					Case 0
 						'リトライフラグ
-						Call GfnSetRetryFlag(Me, Retuen)
+						Call GfnSetRetryFlag(Me, intRet)
 
 						' Returning here still disposes db in the Finally block.
 						If RetryFlag = True Then
@@ -152,12 +152,12 @@ Partial Public Class frmSBH0020
 							FukuImgIdx.Fukusyoku = "No_Image"
 							FukuImgIdx.SetIndex()
 							' 勝負服情報取得
-							Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
-							Select Case Retuen
+							intRet = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
+							Select Case intRet
 								Case 0
 								Case 16
 								Case Else
-									Cmn.GsbOutputLogError("勝負服画像取得エラー" & Retuen.ToString())
+									Cmn.GsbOutputLogError("勝負服画像取得エラー" & intRet.ToString())
 							End Select
 						End If
 					Case 16
@@ -165,15 +165,15 @@ Partial Public Class frmSBH0020
 						FukuImgIdx.Initialize()
 						FukuImgIdx.Fukusyoku = "No_Image"
 						FukuImgIdx.SetIndex()
-						Retuen = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
-						Select Case Retuen
+						intRet = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
+						Select Case intRet
 							Case 0
 							Case 16
 							Case Else
-								Cmn.GsbOutputLogError("勝負服画像取得エラー" & Retuen.ToString())
+								Cmn.GsbOutputLogError("勝負服画像取得エラー" & intRet.ToString())
 						End Select
 					Case Else
-						Cmn.GsbOutputLogError("勝負服画像取得エラー" & Retuen.ToString())
+						Cmn.GsbOutputLogError("勝負服画像取得エラー" & intRet.ToString())
 				End Select
 
 				' SetData runs only when more than one byte came back, whichever branch above
@@ -200,15 +200,15 @@ Partial Public Class frmSBH0020
 				pnlTateShutsubahyoSub.Controls("lblUmaban" & iCntUma.ToString).Text = CType(Me.MMainDtlData.Rows(intCnt)("Umaban"), String)
 				pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtUmaMei" & iCntUma.ToString).Text = fnCnvTategaki(CType(Me.MMainDtlData.Rows(intCnt)("Bamei"), String))
 
-				UmaBame = pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtUmaMei" & iCntUma.ToString).Text
+				strUmaMeiBuff = pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtUmaMei" & iCntUma.ToString).Text
 				' Names longer than 13 characters are cut to 12 plus "…", with the unconverted
 				' name in a tooltip. A 15-character name shows as its first 12 characters followed
 				' by "…". The length checked is the fnCnvTategaki output.
-				If UmaBame.Length > 13 Then
+				If strUmaMeiBuff.Length > 13 Then
 					Dim toolTip1 As ToolTip = MtoolTipShutsubahyo
 					toolTip1.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtUmaMei" & iCntUma.ToString), CType(Me.MMainDtlData.Rows(intCnt)("Bamei"), String))
-					UmaBame = UmaBame.Substring(0, 12) + "…"
-					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtUmaMei" & iCntUma.ToString).Text = UmaBame
+					strUmaMeiBuff = strUmaMeiBuff.Substring(0, 12) + "…"
+					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtUmaMei" & iCntUma.ToString).Text = strUmaMeiBuff
 				End If
 
 				pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtSeireishoku" & iCntUma.ToString).Text = GfnGetRyaku_Sex(CType(Me.MMainDtlData.Rows(intCnt)("SexCD"), String))
@@ -218,24 +218,24 @@ Partial Public Class frmSBH0020
 
 				pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString).Text = fnCnvTategaki(CType(Me.MMainDtlData.Rows(intCnt)("ChichiMei"), String))
 
-				UmaBame = pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString).Text
+				strUmaMeiBuff = pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString).Text
 				' Sire and dam names use a limit of 11, cut to 10 plus "…".
-				If UmaBame.Length > 11 Then
+				If strUmaMeiBuff.Length > 11 Then
 					Dim toolTip2 As ToolTip = MtoolTipShutsubahyo
 					toolTip2.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString), CType(Me.MMainDtlData.Rows(intCnt)("ChichiMei"), String))
-					UmaBame = UmaBame.Substring(0, 10) + "…"
-					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString).Text = UmaBame
+					strUmaMeiBuff = strUmaMeiBuff.Substring(0, 10) + "…"
+					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtChichiMei" & iCntUma.ToString).Text = strUmaMeiBuff
 				End If
 
 				pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString).Text = fnCnvTategaki(CType(Me.MMainDtlData.Rows(intCnt)("HahaMei"), String))
 
-				UmaBame = pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString).Text
+				strUmaMeiBuff = pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString).Text
 
-				If UmaBame.Length > 11 Then
+				If strUmaMeiBuff.Length > 11 Then
 					Dim toolTip3 As ToolTip = MtoolTipShutsubahyo
 					toolTip3.SetToolTip(pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString), CType(Me.MMainDtlData.Rows(intCnt)("HahaMei"), String))
-					UmaBame = UmaBame.Substring(0, 10) + "…"
-					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString).Text = UmaBame
+					strUmaMeiBuff = strUmaMeiBuff.Substring(0, 10) + "…"
+					pnlTateShutsubahyoSub.Controls("pnlUmaban" & iCntUma.ToString).Controls("txtHahaMei" & iCntUma.ToString).Text = strUmaMeiBuff
 				End If
 
 				'勝負服表示

@@ -74,7 +74,7 @@ Partial Public Class frmSBH0020
         Dim i, j As Integer
         Dim ret As Integer
         Dim strPrevKSCode As String = ""
-        Dim T1 As Integer = 0
+        Dim intKyakushitsuMax As Integer = 0
         Dim strID1 As String = ""
         Dim strID2 As String = ""
         Dim bolValue As Boolean = False
@@ -535,18 +535,18 @@ Partial Public Class frmSBH0020
 
                                 ''脚質 着回数の脚質:内で最も数が多い項目で判断
                                 If Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(0)) + Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(1)) + Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(2)) + Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(3)) <> 0 Then
-                                    T1 = Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(0))
+                                    intKyakushitsuMax = Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(0))
                                     strID1 = "1"
-                                    If T1 < Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(1)) Then
-                                        T1 = Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(1))
+                                    If intKyakushitsuMax < Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(1)) Then
+                                        intKyakushitsuMax = Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(1))
                                         strID1 = "2"
                                     End If
-                                    If T1 < Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(2)) Then
-                                        T1 = Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(2))
+                                    If intKyakushitsuMax < Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(2)) Then
+                                        intKyakushitsuMax = Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(2))
                                         strID1 = "3"
                                     End If
-                                    If T1 < Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(3)) Then
-                                        T1 = Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(3))
+                                    If intKyakushitsuMax < Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(3)) Then
+                                        intKyakushitsuMax = Cmn.GfnCInt(stcCK.UmaChaku.Kyakusitu(3))
                                         strID1 = "4"
                                     End If
                                     MMainDtlData.Rows(MMainDtlData.Rows.Count - 1).Item("Kyakusitu") = JVData_CodeInf.GfnGetName1_KyakushitsuKbn(strID1)            ''主場最高着回数の脚質:外

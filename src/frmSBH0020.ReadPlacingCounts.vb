@@ -23,7 +23,7 @@ Partial Public Class frmSBH0020
         Dim strWhere As String
         Dim sChakuDosu As String
         Dim strData As String
-        Dim dbJrdb As AMSDatabase.AMSDatabase
+        Dim dbJvn As AMSDatabase.AMSDatabase
         Dim i As Integer
         Dim intRowCnt As Integer
         Dim intDtlCnt As Integer
@@ -41,7 +41,7 @@ Partial Public Class frmSBH0020
         udtChakudoKey = New JVData_IndexInf.JV_CK_CHAKU_INDEX_0
         ' The connection is opened before the Try and is disposed in the Finally block on every
         ' path inside it, including the early Return False and a rethrown exception.
-        dbJrdb = New AMSDatabase.AMSDatabase(mdlUmaCmn.clsJvnDb)
+        dbJvn = New AMSDatabase.AMSDatabase(mdlUmaCmn.clsJvnDb)
         intChoCnt = 1
         intCnt = 0
 
@@ -118,7 +118,7 @@ Partial Public Class frmSBH0020
                 End With
 
                 '着度数テーブルからデータを取得
-                Dim retDataSelect As Integer = GfnDataSelect(dbJrdb, "JV_CK_CHAKU", 0, udtChakudoKey.stcIndexInfo, Nothing, Nothing, strData, Nothing)
+                Dim retDataSelect As Integer = GfnDataSelect(dbJvn, "JV_CK_CHAKU", 0, udtChakudoKey.stcIndexInfo, Nothing, Nothing, strData, Nothing)
                 If retDataSelect = 0 Then
                     ' The same structure is reused for every runner. SetData replaces its
                     ' contents, so no values from the previous runner are meant to carry over.
@@ -362,7 +362,7 @@ Partial Public Class frmSBH0020
             mdlMain.GsbError(exp.ToString)
             Throw exp
         Finally
-            dbJrdb.Dispose()
+            dbJvn.Dispose()
         End Try
 
     End Function

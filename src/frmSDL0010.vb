@@ -790,7 +790,7 @@ mclnMonth01.ucMonthCalendar_DayDoubleClick
             MobjFrmWait.Size = New Size(MobjFrmWait.Size.Width, 90)
             MobjFrmWait.Cancel = False 'キャンセルの可不可
             MobjFrmWait.CancelBtn = False 'キャンセルボタン有（True)無し(False)
-            MobjFrmWait.BackWorkerl = bgw
+            MobjFrmWait.BackWorker = bgw
             MobjFrmWait.ShowDialog(Me)
 
             ' Rebinding creates new grid rows, so the grey colouring of DATA_KBN "9" rows has to

@@ -263,8 +263,8 @@ Public Class frmTTB0010
     ''' <remarks></remarks>
     Private Function fnGetData() As Boolean
 
-        Dim MudtTokuUma As New JV_TK_TOKUUMA  '特別登録馬データ
-        Dim tikudtTokuUmaKye As New JV_TK_TOKUUMA_INDEX_0
+        Dim udtTokuUma As New JV_TK_TOKUUMA  '特別登録馬データ
+        Dim udtTokuUmaKey As New JV_TK_TOKUUMA_INDEX_0
         Dim nextFlg As Boolean
         Dim DbConnector As AMSDatabase.AMSDatabase = New AMSDatabase.AMSDatabase(clsJvnDb)
 
@@ -277,12 +277,12 @@ Public Class frmTTB0010
             '**********************************************
             '* 特別登録馬データ読み込み
             '**********************************************
-            tikudtTokuUmaKye.Initialize()
+            udtTokuUmaKey.Initialize()
             ' The key holds today's date and IN_AND_OVER, so only records from today onward are
             ' read.
-            tikudtTokuUmaKye.Year = Now.Year.ToString("0000")
-            tikudtTokuUmaKye.MonthDay = Now.Month.ToString("00") & Now.Day.ToString("00")
-            tikudtTokuUmaKye.SetIndex()
+            udtTokuUmaKey.Year = Now.Year.ToString("0000")
+            udtTokuUmaKey.MonthDay = Now.Month.ToString("00") & Now.Day.ToString("00")
+            udtTokuUmaKey.SetIndex()
 
             intMode = 0
             nextFlg = True
@@ -298,15 +298,15 @@ Public Class frmTTB0010
 
                 ' Mode 0 is passed only on the first read; 695 switches to 2 for every later read.
                 ' The loop ends only through a non-zero status.
-                lngStatus = GfnDataSelect(DbConnector, "JV_TK_TOKUUMA", 0, tikudtTokuUmaKye.stcIndexInfo, AmsDb.AmsDb.COMPPARE.IN_AND_OVER, intMode, strKey, Nothing)
+                lngStatus = GfnDataSelect(DbConnector, "JV_TK_TOKUUMA", 0, udtTokuUmaKey.stcIndexInfo, AmsDb.AmsDb.COMPPARE.IN_AND_OVER, intMode, strKey, Nothing)
 
                 If lngStatus = 0 Then
                     nextFlg = True
-                    MudtTokuUma.Initialize()
-                    MudtTokuUma.SetData(strKey)
+                    udtTokuUma.Initialize()
+                    udtTokuUma.SetData(strKey)
 
                     'データ区分が0の場合、取得対象外とする
-                    If MudtTokuUma.head.DataKubun = "0" Then
+                    If udtTokuUma.head.DataKubun = "0" Then
                         nextFlg = False
                     End If
                 Else
@@ -325,36 +325,36 @@ Public Class frmTTB0010
                     lngCnt = MdtData.Rows.Count - 1
                     ' The fixed-width, zero-padded YYYY/MM/DD text sorts as a string in date
                     ' order. The select button also depends on this exact layout.
-                    MdtData.Rows(lngCnt)("NICHIJI") = String.Concat(MudtTokuUma.id.Year, "/", MudtTokuUma.id.MonthDay.Insert(2, "/"))  '開催年月日
+                    MdtData.Rows(lngCnt)("NICHIJI") = String.Concat(udtTokuUma.id.Year, "/", udtTokuUma.id.MonthDay.Insert(2, "/"))  '開催年月日
                     ' This is a three-character key: a two-digit grade rank plus one data-kubun
                     ' digit. For example, grade "F" with kubun "B" gives "20" & "2" = "202". Every
                     ' key has the same width, so string order matches numeric order.
-                    MdtData.Rows(lngCnt)("GRADE_SORT") = fnstrGetGradeSort(MudtTokuUma.GradeCD, MudtTokuUma.head.DataKubun) '種別ソート順
-                    MdtData.Rows(lngCnt)("GRADE_CD") = MudtTokuUma.GradeCD    '種別CD
-                    MdtData.Rows(lngCnt)("GRADE_MEI") = GfnChkJapanGrade(MudtTokuUma.id.Year, MudtTokuUma.RaceInfo.TokuNum, MudtTokuUma.GradeCD, MudtTokuUma.RaceInfo.Hondai) '種別
-                    MdtData.Rows(lngCnt)("KEIBAJO_CD") = MudtTokuUma.id.JyoCD '競馬場CD
-                    MdtData.Rows(lngCnt)("KEIBAJO_MEI") = JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(MudtTokuUma.id.JyoCD)   '競馬場名
+                    MdtData.Rows(lngCnt)("GRADE_SORT") = fnstrGetGradeSort(udtTokuUma.GradeCD, udtTokuUma.head.DataKubun) '種別ソート順
+                    MdtData.Rows(lngCnt)("GRADE_CD") = udtTokuUma.GradeCD    '種別CD
+                    MdtData.Rows(lngCnt)("GRADE_MEI") = GfnChkJapanGrade(udtTokuUma.id.Year, udtTokuUma.RaceInfo.TokuNum, udtTokuUma.GradeCD, udtTokuUma.RaceInfo.Hondai) '種別
+                    MdtData.Rows(lngCnt)("KEIBAJO_CD") = udtTokuUma.id.JyoCD '競馬場CD
+                    MdtData.Rows(lngCnt)("KEIBAJO_MEI") = JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(udtTokuUma.id.JyoCD)   '競馬場名
                     ' A zero value gives an empty cell; otherwise the number is padded to width
                     ' two, e.g. 3 becomes " 3回". The select button trims and strips the suffix
                     ' again.
-                    MdtData.Rows(lngCnt)("KAISU") = IIf(MudtTokuUma.id.Kaiji = 0, "", GfnCDec(MudtTokuUma.id.Kaiji).ToString.PadLeft(2) & "回")  '回数
-                    MdtData.Rows(lngCnt)("NISSU") = IIf(MudtTokuUma.id.Nichiji = 0, "", GfnCDec(MudtTokuUma.id.Nichiji).ToString.PadLeft(2) & "日") '日目
-                    MdtData.Rows(lngCnt)("R") = IIf(GfnCDec(MudtTokuUma.id.RaceNum) = 0, "", GfnCDec(MudtTokuUma.id.RaceNum).ToString.PadLeft(2) & "R") 'Ｒ
-                    MdtData.Rows(lngCnt)("RACE_MEI") = GsbSetRaceName(MudtTokuUma.RaceInfo.Hondai, MudtTokuUma.RaceInfo.Fukudai, MudtTokuUma.RaceInfo.Kakko, CInt(MudtTokuUma.RaceInfo.Kubun), CInt(MudtTokuUma.RaceInfo.Nkai))
+                    MdtData.Rows(lngCnt)("KAISU") = IIf(udtTokuUma.id.Kaiji = 0, "", GfnCDec(udtTokuUma.id.Kaiji).ToString.PadLeft(2) & "回")  '回数
+                    MdtData.Rows(lngCnt)("NISSU") = IIf(udtTokuUma.id.Nichiji = 0, "", GfnCDec(udtTokuUma.id.Nichiji).ToString.PadLeft(2) & "日") '日目
+                    MdtData.Rows(lngCnt)("R") = IIf(GfnCDec(udtTokuUma.id.RaceNum) = 0, "", GfnCDec(udtTokuUma.id.RaceNum).ToString.PadLeft(2) & "R") 'Ｒ
+                    MdtData.Rows(lngCnt)("RACE_MEI") = GsbSetRaceName(udtTokuUma.RaceInfo.Hondai, udtTokuUma.RaceInfo.Fukudai, udtTokuUma.RaceInfo.Kakko, CInt(udtTokuUma.RaceInfo.Kubun), CInt(udtTokuUma.RaceInfo.Nkai))
 
-                    MdtData.Rows(lngCnt)("KYORI") = String.Concat(MudtTokuUma.Kyori, "ｍ") '距離
+                    MdtData.Rows(lngCnt)("KYORI") = String.Concat(udtTokuUma.Kyori, "ｍ") '距離
 
-                    MdtData.Rows(lngCnt)("BABA_CD") = MudtTokuUma.TrackCD '馬場CD
-                    MdtData.Rows(lngCnt)("BABA_MEI") = JVData_CodeInf.GfnGetRyaku3Name_Track(MudtTokuUma.TrackCD)  '馬場名
-                    MdtData.Rows(lngCnt)("DATA_KBN") = MudtTokuUma.head.DataKubun    'データ区分
+                    MdtData.Rows(lngCnt)("BABA_CD") = udtTokuUma.TrackCD '馬場CD
+                    MdtData.Rows(lngCnt)("BABA_MEI") = JVData_CodeInf.GfnGetRyaku3Name_Track(udtTokuUma.TrackCD)  '馬場名
+                    MdtData.Rows(lngCnt)("DATA_KBN") = udtTokuUma.head.DataKubun    'データ区分
 
                     '条件
-                    MdtData.Rows(lngCnt)("JOKEN") = GfnGetKyosoJoken(MudtTokuUma.head.DataKubun,
-                                                                    MudtTokuUma.JyokenInfo.SyubetuCD,
-                                                                    MudtTokuUma.JyokenInfo.JyokenCD,
-                                                                    MudtTokuUma.JyokenInfo.KigoCD,
-                                                                    MudtTokuUma.JyokenInfo.JyuryoCD,
-                                                                    "", MudtTokuUma.id.Year, MudtTokuUma.id.MonthDay)
+                    MdtData.Rows(lngCnt)("JOKEN") = GfnGetKyosoJoken(udtTokuUma.head.DataKubun,
+                                                                    udtTokuUma.JyokenInfo.SyubetuCD,
+                                                                    udtTokuUma.JyokenInfo.JyokenCD,
+                                                                    udtTokuUma.JyokenInfo.KigoCD,
+                                                                    udtTokuUma.JyokenInfo.JyuryoCD,
+                                                                    "", udtTokuUma.id.Year, udtTokuUma.id.MonthDay)
                 End If
 
                 intMode = 2
@@ -385,7 +385,7 @@ Public Class frmTTB0010
 
             'データベースの切断
             DbConnector.Dispose()
-            MudtTokuUma = Nothing
+            udtTokuUma = Nothing
 
             Me.Cursor = Cursors.Default
         End Try

@@ -246,7 +246,7 @@ Public Class frmTTB0020
         Dim dt As System.Data.DataTable
         Dim chokyoshi As UmaJVData.JVLink_Stluct.JV_CH_CHOKYOSI
         Dim chokyoshiKey As UmaJVData.JVData_IndexInf.JV_CH_CHOKYOSI_INDEX_0
-        Dim ToKuumaKey As UmaJVData.JVData_IndexInf.JV_TK_TOKUUMA_INDEX_0
+        Dim stcTokuUmaKey As UmaJVData.JVData_IndexInf.JV_TK_TOKUUMA_INDEX_0
         Dim intReadMode As Integer
 
         '初期化
@@ -285,7 +285,7 @@ Public Class frmTTB0020
             dt.Columns.Add("UMA_CD")
             dt.Columns.Add("CHOKYOSHI_CD")
 
-            With ToKuumaKey
+            With stcTokuUmaKey
                 .Initialize()
                 .Year = MYear
                 .MonthDay = MMonthDay
@@ -300,7 +300,7 @@ Public Class frmTTB0020
                 .SetIndex()
             End With
 
-            With ToKuumaKey
+            With stcTokuUmaKey
 
                 '特別登録馬テーブル取得処理
                 intReadMode = 0
@@ -311,45 +311,45 @@ Public Class frmTTB0020
             If RetStatus = 0 Then
 
                 '特別登録馬情報初期化 & 取得値セット
-                Dim tokuurma As UmaJVData.JVLink_Stluct.JV_TK_TOKUUMA
-                tokuurma = New UmaJVData.JVLink_Stluct.JV_TK_TOKUUMA
-                tokuurma.Initialize()
+                Dim stcTokuUma As UmaJVData.JVLink_Stluct.JV_TK_TOKUUMA
+                stcTokuUma = New UmaJVData.JVLink_Stluct.JV_TK_TOKUUMA
+                stcTokuUma.Initialize()
 
-                tokuurma.SetData(strStream)
+                stcTokuUma.SetData(strStream)
 
                 'タイトル取得
-                lblKikan.Text = tokuurma.id.Year & "/" & tokuurma.id.MonthDay.Insert(2, "/")
+                lblKikan.Text = stcTokuUma.id.Year & "/" & stcTokuUma.id.MonthDay.Insert(2, "/")
                 ' The weekday is appended only for a positive code.
-                If tokuurma.RaceInfo.YoubiCD > 0 Then
-                    lblKikan.Text = lblKikan.Text & "(" & UmaJVData.JVData_CodeInf.GfnGetRyaku1Name_Days(tokuurma.RaceInfo.YoubiCD) & ")"
+                If stcTokuUma.RaceInfo.YoubiCD > 0 Then
+                    lblKikan.Text = lblKikan.Text & "(" & UmaJVData.JVData_CodeInf.GfnGetRyaku1Name_Days(stcTokuUma.RaceInfo.YoubiCD) & ")"
                 End If
 
-                lblBasho.Text = GfnCDec(tokuurma.id.RaceNum) & "R "
+                lblBasho.Text = GfnCDec(stcTokuUma.id.RaceNum) & "R "
                 ' The round and day prefixes are left out when their value is zero.
-                lblBasho.Text += IIf(tokuurma.id.Kaiji = 0, "", "第" & GfnCDec(tokuurma.id.Kaiji) & "回")
-                lblBasho.Text = lblBasho.Text & UmaJVData.JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(tokuurma.id.JyoCD)
-                lblBasho.Text += IIf(tokuurma.id.Nichiji = 0, "", GfnCDec(tokuurma.id.Nichiji) & "日目")
+                lblBasho.Text += IIf(stcTokuUma.id.Kaiji = 0, "", "第" & GfnCDec(stcTokuUma.id.Kaiji) & "回")
+                lblBasho.Text = lblBasho.Text & UmaJVData.JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(stcTokuUma.id.JyoCD)
+                lblBasho.Text += IIf(stcTokuUma.id.Nichiji = 0, "", GfnCDec(stcTokuUma.id.Nichiji) & "日目")
 
-                MTrackCD = tokuurma.TrackCD
-                MKyoriCD = tokuurma.Kyori
+                MTrackCD = stcTokuUma.TrackCD
+                MKyoriCD = stcTokuUma.Kyori
 
-                lblKyori.Text = UmaJVData.JVData_CodeInf.GfnGetRyaku6Name_Track(tokuurma.TrackCD)
-                lblKyori.Text = lblKyori.Text & " " & GfnCDec(tokuurma.Kyori) & "m"
+                lblKyori.Text = UmaJVData.JVData_CodeInf.GfnGetRyaku6Name_Track(stcTokuUma.TrackCD)
+                lblKyori.Text = lblKyori.Text & " " & GfnCDec(stcTokuUma.Kyori) & "m"
 
 
                 ' Only these grade codes get a grade label. Any other code leaves it blank, while
                 ' the colour below is still taken from the code.
-                If tokuurma.GradeCD = "A" OrElse tokuurma.GradeCD = "B" OrElse tokuurma.GradeCD = "C" OrElse tokuurma.GradeCD = "D" OrElse
-                    tokuurma.GradeCD = "F" OrElse tokuurma.GradeCD = "G" OrElse tokuurma.GradeCD = "H" OrElse tokuurma.GradeCD = "L" Then
+                If stcTokuUma.GradeCD = "A" OrElse stcTokuUma.GradeCD = "B" OrElse stcTokuUma.GradeCD = "C" OrElse stcTokuUma.GradeCD = "D" OrElse
+                    stcTokuUma.GradeCD = "F" OrElse stcTokuUma.GradeCD = "G" OrElse stcTokuUma.GradeCD = "H" OrElse stcTokuUma.GradeCD = "L" Then
 
-                    strGrade = GfnChkJapanGrade(tokuurma.id.Year, tokuurma.RaceInfo.TokuNum, tokuurma.GradeCD, tokuurma.RaceInfo.Hondai)
+                    strGrade = GfnChkJapanGrade(stcTokuUma.id.Year, stcTokuUma.RaceInfo.TokuNum, stcTokuUma.GradeCD, stcTokuUma.RaceInfo.Hondai)
                 Else
                     strGrade = ""
                 End If
                 lblGrade.Text = strGrade
-                lblGrade.ForeColor = GfnGetGradeColor(tokuurma.GradeCD, False)
-                lblJoken.Text = GfnGetKyosoJoken(tokuurma.head.DataKubun, tokuurma.JyokenInfo.SyubetuCD, tokuurma.JyokenInfo.JyokenCD, tokuurma.JyokenInfo.KigoCD, tokuurma.JyokenInfo.JyuryoCD, "", tokuurma.id.Year, tokuurma.id.MonthDay)
-                lblCourse.Text = GsbSetRaceName(tokuurma.RaceInfo.Hondai, tokuurma.RaceInfo.Fukudai, tokuurma.RaceInfo.Kakko, tokuurma.RaceInfo.Kubun, tokuurma.RaceInfo.Nkai)
+                lblGrade.ForeColor = GfnGetGradeColor(stcTokuUma.GradeCD, False)
+                lblJoken.Text = GfnGetKyosoJoken(stcTokuUma.head.DataKubun, stcTokuUma.JyokenInfo.SyubetuCD, stcTokuUma.JyokenInfo.JyokenCD, stcTokuUma.JyokenInfo.KigoCD, stcTokuUma.JyokenInfo.JyuryoCD, "", stcTokuUma.id.Year, stcTokuUma.id.MonthDay)
+                lblCourse.Text = GsbSetRaceName(stcTokuUma.RaceInfo.Hondai, stcTokuUma.RaceInfo.Fukudai, stcTokuUma.RaceInfo.Kakko, stcTokuUma.RaceInfo.Kubun, stcTokuUma.RaceInfo.Nkai)
 
                 ' The unmerged name and conditions are kept here because the label text is
                 ' rewritten below and the tooltip needs the originals.
@@ -378,17 +378,17 @@ Public Class frmTTB0020
 
                 'ツールチップ
                 MTipText = lblKikan.Text
-                MTipText &= " " & UmaJVData.JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(tokuurma.id.JyoCD)
+                MTipText &= " " & UmaJVData.JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(stcTokuUma.id.JyoCD)
                 MTipText &= " " & strGrade
-                MTipText &= " " & IIf(tokuurma.id.RaceNum = "00", "", GfnCDec(tokuurma.id.RaceNum) & "R")
+                MTipText &= " " & IIf(stcTokuUma.id.RaceNum = "00", "", GfnCDec(stcTokuUma.id.RaceNum) & "R")
                 MTipText &= " " & IIf(strRowCourse = "", strRowGrade, strRowCourse)
 
                 ' Unlike lblBasho, the race number here keeps its stored two-digit form, e.g.
                 ' "05". Race "00" is left out.
-                MbtnText = "特 " & UmaJVData.JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(tokuurma.id.JyoCD) & IIf(tokuurma.id.RaceNum = "00", "", " " & tokuurma.id.RaceNum)
+                MbtnText = "特 " & UmaJVData.JVData_CodeInf.GfnGetWithoutJyoName_Keibajo(stcTokuUma.id.JyoCD) & IIf(stcTokuUma.id.RaceNum = "00", "", " " & stcTokuUma.id.RaceNum)
 
                 '特別登録馬情報を取得
-                Do While tokuurma.TokuUmaInfo(i).Bamei.Trim <> ""
+                Do While stcTokuUma.TokuUmaInfo(i).Bamei.Trim <> ""
                     '登録馬が存在した場合
                     'dtに値を代入
                     dt.Rows.Add()
@@ -397,15 +397,15 @@ Public Class frmTTB0020
                     ' Row i is filled from TokuUmaInfo(i) and shown as number i + 1. The loop ends
                     ' at the first entry whose horse name is blank.
                     dt.Rows(i)("NO") = i + 1
-                    dt.Rows(i)("BAMEI") = tokuurma.TokuUmaInfo(i).Bamei.Trim
-                    dt.Rows(i)("UMA_KIGO") = UmaJVData.JVData_CodeInf.GfnGetName_UmaKigo(tokuurma.TokuUmaInfo(i).UmaKigoCD)
-                    dt.Rows(i)("SEIBETSU") = UmaJVData.JVData_CodeInf.GfnGetName_Sex(tokuurma.TokuUmaInfo(i).SexCD)
-                    dt.Rows(i)("SHOZOKU") = UmaJVData.JVData_CodeInf.GfnGetName3_Tozai(tokuurma.TokuUmaInfo(i).TozaiCD)
+                    dt.Rows(i)("BAMEI") = stcTokuUma.TokuUmaInfo(i).Bamei.Trim
+                    dt.Rows(i)("UMA_KIGO") = UmaJVData.JVData_CodeInf.GfnGetName_UmaKigo(stcTokuUma.TokuUmaInfo(i).UmaKigoCD)
+                    dt.Rows(i)("SEIBETSU") = UmaJVData.JVData_CodeInf.GfnGetName_Sex(stcTokuUma.TokuUmaInfo(i).SexCD)
+                    dt.Rows(i)("SHOZOKU") = UmaJVData.JVData_CodeInf.GfnGetName3_Tozai(stcTokuUma.TokuUmaInfo(i).TozaiCD)
 
                     '調教師情報初期化 & Index
                     With chokyoshiKey
                         .Initialize()
-                        .ChokyosiCode = tokuurma.TokuUmaInfo(i).ChokyosiCode
+                        .ChokyosiCode = stcTokuUma.TokuUmaInfo(i).ChokyosiCode
 
                         .SetIndex()
                     End With
@@ -425,7 +425,7 @@ Public Class frmTTB0020
                                 ' not carry over.
                                 chokyoshi = New UmaJVData.JVLink_Stluct.JV_CH_CHOKYOSI
                                 chokyoshi.Initialize()
-                                strChokyoshi = tokuurma.TokuUmaInfo(i).ChokyosiRyakusyo
+                                strChokyoshi = stcTokuUma.TokuUmaInfo(i).ChokyosiRyakusyo
                             Else
                                 '-----------------------------------------------------------
                                 '専用処理
@@ -439,7 +439,7 @@ Public Class frmTTB0020
                                 If RetryFlag Then
                                     Return False
                                 Else
-                                    strChokyoshi = tokuurma.TokuUmaInfo(i).ChokyosiRyakusyo
+                                    strChokyoshi = stcTokuUma.TokuUmaInfo(i).ChokyosiRyakusyo
                                 End If
                                 '-----------------------------------------------------------
                             End If
@@ -452,11 +452,11 @@ Public Class frmTTB0020
                         dt.Rows(i)("CHOKYOSHI") = strChokyoshi
 
                         ' Futan is held in tenths of a kilogram, so 570 shows as "57.0kg".
-                        dt.Rows(i)("FUTAN") = Format(tokuurma.TokuUmaInfo(i).Futan / 10, "#,##0.0")
+                        dt.Rows(i)("FUTAN") = Format(stcTokuUma.TokuUmaInfo(i).Futan / 10, "#,##0.0")
                         If dt.Rows(i)("FUTAN").ToString.Trim <> "" Then
                             dt.Rows(i)("FUTAN") &= "kg"
                         End If
-                        strKoryu = tokuurma.TokuUmaInfo(i).Koryu
+                        strKoryu = stcTokuUma.TokuUmaInfo(i).Koryu
                         ' "1" marks a local-racing horse and "2" a foreign one. Any other value
                         ' shows blank.
                         If strKoryu = "1" Then
@@ -469,8 +469,8 @@ Public Class frmTTB0020
                         dt.Rows(i)("KORYU_KBN") = strKoryu_kbn
                         ' The hidden UMA_CD column carries KettoNum. The selection button uses it
                         ' and CHOKYOSHI_CD as keys for the jump list.
-                        dt.Rows(i)("UMA_CD") = tokuurma.TokuUmaInfo(i).KettoNum
-                        dt.Rows(i)("CHOKYOSHI_CD") = tokuurma.TokuUmaInfo(i).ChokyosiCode
+                        dt.Rows(i)("UMA_CD") = stcTokuUma.TokuUmaInfo(i).KettoNum
+                        dt.Rows(i)("CHOKYOSHI_CD") = stcTokuUma.TokuUmaInfo(i).ChokyosiCode
 
                         i += 1
                     End With

@@ -107,12 +107,12 @@ Partial Public Class frmWNF0020
         End If
 
         ' The cast only holds because this handler is attached to AMSLabel controls alone.
-        Dim blb As AMSLabel = DirectCast(sender, AMSLabel)
+        Dim lbl As AMSLabel = DirectCast(sender, AMSLabel)
 
         Dim index As Integer
         ' Every race label must have its Tag set. A Tag that is not a whole number is skipped, but
         ' a Tag of Nothing would throw here, and this handler has no Try block to catch it.
-        If Integer.TryParse(blb.Tag.ToString(), index) Then
+        If Integer.TryParse(lbl.Tag.ToString(), index) Then
             ' The Tag holds the race position 1 to 5, and index - 1 turns it into the zero-based
             ' slot in MstcRACE_INF. Any other number is ignored and the form stays open.
             If index > 0 AndAlso index >= 1 And index <= 5 Then
@@ -148,10 +148,10 @@ Partial Public Class frmWNF0020
                 Exit Sub
             End If
 
-            Dim bln As AMSLabel = DirectCast(sender, AMSLabel)
+            Dim lbl As AMSLabel = DirectCast(sender, AMSLabel)
 
             Dim index As Integer
-            If Integer.TryParse(bln.Tag.ToString(), index) Then
+            If Integer.TryParse(lbl.Tag.ToString(), index) Then
                 ' This is the same 1 to 5 Tag rule as the race labels. Position 3, for example,
                 ' reads MstcRACE_INF(2).
                 If index > 0 AndAlso index >= 1 And index <= 5 Then

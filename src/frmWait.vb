@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 
 ''' <summary>
-''' Set CancelBtn and BackWorkerl before showing this dialog.
+''' Set CancelBtn and BackWorker before showing this dialog.
 ''' </summary>
 Public Class frmWait
 
@@ -43,9 +43,9 @@ Public Class frmWait
    ''' <value></value>
    ''' <returns></returns>
    ''' <remarks></remarks>
-    Property BackWorkerl As System.ComponentModel.BackgroundWorker
+    Property BackWorker As System.ComponentModel.BackgroundWorker
         Get
-            BackWorkerl = MobjBackgroundWorker
+            BackWorker = MobjBackgroundWorker
         End Get
         Set(ByVal Value As System.ComponentModel.BackgroundWorker)
             MobjBackgroundWorker = Value

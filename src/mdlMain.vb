@@ -81,7 +81,7 @@ Public Module mdlMain
 	''' <param name="sender">[I/ ]イベント発生元</param>
 	''' <param name="e">[I/ ]イベントデータ</param>
 	''' <remarks></remarks>
-	''' <hisotry>1.5.0.0 2015.07.15</hisotry>
+	''' <history>1.5.0.0 2015.07.15</history>
 	Private Sub mfrmDL_RealTimeWaitFormOpenEvent(ByVal sender As Object, ByVal e As System.EventArgs, ByVal EventName As String) Handles GclsWatchEvent.JvRealTimeWaitFormOpenEvent
 
 		Try
@@ -1112,7 +1112,7 @@ GfnAddIndex_JRAVAN_Err:
 				GobjFrmWait.Size = New System.Drawing.Size(GobjFrmWait.Size.Width, 90)
                 GobjFrmWait.Cancel = False
                 GobjFrmWait.CancelBtn = False
-                GobjFrmWait.BackWorkerl = Nothing
+                GobjFrmWait.BackWorker = Nothing
 
 				GobjFrmWait.Text = "速報受信中"
 				GobjFrmWait.TopMost = True
