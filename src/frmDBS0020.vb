@@ -387,7 +387,7 @@ Public Class frmDBS0020
                 lblMakeDate.Text = GfnSetFormatMakeDate(RstcJV_UM_UMA.head.MakeDate)                 '作成タイトル
                 ' The trailing full-width space separates the name from the horse symbol in
                 ' lblName.
-                MstrName = CType(RstcJV_UM_UMA.Bamei.Trim.ToString & "　", String)              '馬名
+                MstrName = RstcJV_UM_UMA.Bamei.Trim & "　"              '馬名
                 lblName.Text = MstrName & GfnGetName_UmaKigo(RstcJV_UM_UMA.UmaKigoCD)
                 lblNameEng.Text = RstcJV_UM_UMA.BameiEng.Trim.ToString                               '馬名英字
                 lblIssueDate.Text = GfnSetSlashFormatDate(RstcJV_UM_UMA.RegDate)                     '競走馬登録日

@@ -236,7 +236,7 @@ Partial Public Class frmSBH0020
 
             ' With the default of 18 and 12 runners, column 17 gives row 0 and column 6 gives row
             ' 11. Columns 0 to 5 give 12 or more and are turned away below.
-            intClickIdx = intClickMaxKyakushitsuIdx - GfnCInt(e.ColumnIndex) - 1
+            intClickIdx = intClickMaxKyakushitsuIdx - e.ColumnIndex - 1
 
             ' Columns with no runner behind them, on the empty side of the grid, end here.
             If MMainDtlData.Rows.Count - 1 < intClickIdx Then Exit Sub

@@ -53,9 +53,6 @@ Partial Public Class frmSBH0020
         Dim Kumiban2 As Decimal
         Dim Kumiban3 As Decimal
 
-        Dim NinkiSort10 As String = "AA"
-        Dim NinkiSort100 As String = "BB"
-        Dim NinkiSort1000 As String = "CC"
 
         ' These are the popularity sort keys for special rows in the exacta and trio grids.
         ' Letters compare after digits, so scratched ("AAA"), unbet ("BBB") and demoted ("CCC")

@@ -31,7 +31,6 @@ Partial Public Class frmSBH0020
 
         Dim StrTokubaraiString As String = ""
 
-        Dim blnTKBRBN As Boolean = True
         Dim strHenkanHenkanUma As String = ""
         Dim strHenkanWaku As String = ""
         Dim strHenkanDoWaku As String = ""

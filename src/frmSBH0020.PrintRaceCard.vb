@@ -8,7 +8,7 @@ Partial Public Class frmSBH0020
                                          ByRef RdtLineColor As DataTable) As Boolean
 
         '出馬数保持用
-        Dim iUmaCnt As Integer = CInt(MMainDtlData.Rows.Count)
+        Dim iUmaCnt As Integer = MMainDtlData.Rows.Count
 
         '出馬表の先頭が何番から始まるか算出(開始枠番)
         Dim iWakuban As Integer = 18 - iUmaCnt

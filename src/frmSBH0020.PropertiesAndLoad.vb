@@ -87,7 +87,7 @@ Partial Public Class frmSBH0020
 
             strShisetsuName1 = GsbSetRaceName(CType(MMainRaceData.Rows(0)("Hondai"), String), CType(MMainRaceData.Rows(0)("Fukudai"), String), CType(MMainRaceData.Rows(0)("Kakko"), String), CType(MMainRaceData.Rows(0)("Kubun"), Integer), CType(MMainRaceData.Rows(0)("Nkai"), Integer))
 
-            strJyokenName = GfnGetKyosoJoken(CType(MDataKbn, String), MMainRaceData.Rows(0)("SyubetuCD"), _
+            strJyokenName = GfnGetKyosoJoken(MDataKbn, MMainRaceData.Rows(0)("SyubetuCD"), _
                                              New String() {MMainRaceData.Rows(0)("JyokenCD1"), _
                                                            MMainRaceData.Rows(0)("JyokenCD2"), _
                                                            MMainRaceData.Rows(0)("JyokenCD3"), _
@@ -380,8 +380,6 @@ Partial Public Class frmSBH0020
         Try
             If mdlMain.GfnIsCheckWatchEvent() = True Then Exit Sub
 
-            Dim strAtaimaeNewSpaceYear As String = ""
-            Dim strAtaimaeNewSpaceHasso As String = ""
 
             intGyo = 0
             ' Only a left click opens the jump list.

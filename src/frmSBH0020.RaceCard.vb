@@ -42,12 +42,9 @@ Partial Public Class frmSBH0020
 		' 勝負服レコード検索用構造体の取得
 		Dim db As New AMSDatabase.Amsdatabase(clsJvnDb)
 
-		Dim Img() As Byte = Nothing
-		Dim imgCov As New System.Drawing.ImageConverter
 		Dim iCntMax As Integer = 0
 
 		Dim strUmaMeiBuff As String = ""
-		Dim img2 As System.Drawing.Bitmap = Nothing
 
 		Try
 

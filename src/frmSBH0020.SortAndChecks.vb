@@ -290,11 +290,9 @@ Partial Public Class frmSBH0020
         '馬データインデックス
         Dim vIdx_SE_1 As JVData_IndexInf.JV_SE_RACE_UMA_INDEX_1
 
-        Dim intAuSeisanStartDateTime As Integer
+        Dim dtHanroStartDate As Date
 
-        Dim dtAuSeisanStartDateTime As Date
-
-        Dim strAuSeisanStartDate As String = ""
+        Dim strHanroStartDate As String = ""
 
         Dim strSDate As String
 
@@ -314,17 +312,17 @@ Partial Public Class frmSBH0020
             '開催年-1年設定
             intYear = Integer.Parse(MMainRaceData.Rows(0).Item("Year").ToString)
             intYear -= 1
-            strAuSeisanStartDate = intYear.ToString("0000") & MMainRaceData.Rows(0).Item("MonthDay")
+            strHanroStartDate = intYear.ToString("0000") & MMainRaceData.Rows(0).Item("MonthDay")
 
             '半労データ開始年の設定
             '開催年月日-6ヶ月設定
-            dtAuSeisanStartDateTime = DateTime.Parse(MMainRaceData.Rows(0).Item("Year").ToString & "/" & _
+            dtHanroStartDate = DateTime.Parse(MMainRaceData.Rows(0).Item("Year").ToString & "/" & _
                                                      MMainRaceData.Rows(0).Item("MonthDay").ToString.Substring(0, 2) & "/" & _
                                                      MMainRaceData.Rows(0).Item("MonthDay").ToString.Substring(2, 2))
             ' AddMonths keeps the day unless the target month is shorter, where it uses that
             ' month's last day. For example, 20120418 gives 20111018, and 20120831 gives 20120229.
-            dtAuSeisanStartDateTime = dtAuSeisanStartDateTime.AddMonths(-6)
-            strAuSeisanStartDate = dtAuSeisanStartDateTime.Year.ToString("0000") & dtAuSeisanStartDateTime.Month.ToString("00") & dtAuSeisanStartDateTime.Day.ToString("00")
+            dtHanroStartDate = dtHanroStartDate.AddMonths(-6)
+            strHanroStartDate = dtHanroStartDate.Year.ToString("0000") & dtHanroStartDate.Month.ToString("00") & dtHanroStartDate.Day.ToString("00")
 
             For intIdx = 0 To (MMainDtlData.Rows.Count - 1)
                 '繁用馬データ検索処理
@@ -352,7 +350,7 @@ Partial Public Class frmSBH0020
                         ' from an earlier runner.
                         If intRtn = 16 Then
                             If READFLG = AmsDb.AmsDb.READMODE.CURRENT Then
-                                strDataSakuseiYMD = strAuSeisanStartDate
+                                strDataSakuseiYMD = strHanroStartDate
                             End If
                             Exit Do
                         End If
@@ -418,7 +416,7 @@ Partial Public Class frmSBH0020
             ' With no runners in MMainDtlData, the start date falls back to the race date minus
             ' six months.
             If PstrStartDate.Trim = "" Then
-                PstrStartDate = strAuSeisanStartDate
+                PstrStartDate = strHanroStartDate
             End If
             ' The function always reports both flags False and returns True when it completes.
             PblnExistFlg = False
@@ -435,11 +433,11 @@ Partial Public Class frmSBH0020
             ' PstrStartDate is replaced by the six-months-earlier date, overriding whatever the
             ' caller passed in.
             If strDataSakuseiYMD.Trim = "" Then
-                PstrStartDate = strAuSeisanStartDate
+                PstrStartDate = strHanroStartDate
             End If
 
             If PstrStartDateKettouNum.Trim = "" Then
-                PstrStartDateKettouNum = strAuSeisanStartDate
+                PstrStartDateKettouNum = strHanroStartDate
             End If
 
         End Try

@@ -152,7 +152,7 @@ Public Class frmSRH0010
 
 
             If lstJoken2.Enabled = False Then
-                x = CType(lstJoken1.SelectedIndex, Integer)
+                x = lstJoken1.SelectedIndex
                 lstJoken2.Items.Clear()
                 lstJoken3.Items.Clear()
                 For i = 0 To MstrJoken2.GetUpperBound(1)
@@ -176,8 +176,8 @@ Public Class frmSRH0010
                 End If
 
             ElseIf lstJoken3.Enabled = False Then
-                x = CType(lstJoken1.SelectedIndex, Integer)
-                y = CType(lstJoken2.SelectedIndex, Integer)
+                x = lstJoken1.SelectedIndex
+                y = lstJoken2.SelectedIndex
                 lstJoken3.Items.Clear()
 
                 For i = 0 To MstrJoken3.GetUpperBound(1)

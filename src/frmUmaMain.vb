@@ -822,8 +822,7 @@ Public Class frmUmaMain
             swkCntrl = SpcMain.Panel2.Controls(RfrmSub.Name)
             Dim newObject As Object
             'コンストラクター
-            Dim newvar As Type = RfrmSub.GetType
-            newObject = newvar.InvokeMember(Nothing, _
+            newObject = RfrmSub.GetType.InvokeMember(Nothing, _
                 Reflection.BindingFlags.CreateInstance, _
                 Nothing, Nothing, Nothing)
 

@@ -442,7 +442,6 @@ Module mdlVerUp
         Dim i As Integer
         Dim VintRtn As Integer
         Dim VstrVer() As String
-        Dim tmpVersion As mdlVerUp.Version
 
         i = 0
 
@@ -451,29 +450,24 @@ Module mdlVerUp
         SetVerToInt.intMinorPart = 0
         SetVerToInt.intBuildPart = 0
 
-        ' Version is a class, so tmpVersion and the return value are the same object.
-        tmpVersion = SetVerToInt
-
         For Each Ver As String In VstrVersion.Split(New Char() {"."c})
             Integer.TryParse(Ver, VintRtn)
 
             Select Case i
 
                 Case 0
-                    tmpVersion.intMajorPart = VintRtn
+                    SetVerToInt.intMajorPart = VintRtn
 
                 Case 1
-                    tmpVersion.intMinorPart = VintRtn
+                    SetVerToInt.intMinorPart = VintRtn
 
                 Case 2
-                    tmpVersion.intBuildPart = VintRtn
+                    SetVerToInt.intBuildPart = VintRtn
 
             End Select
             i = i + 1
 
         Next
-
-        SetVerToInt = tmpVersion
 
     End Function
 
