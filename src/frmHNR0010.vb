@@ -152,7 +152,7 @@ Public Class frmHNR0010
                 Select Case lngRet
                     Case 0
                         GoTo JUMP_JVDat_Read
-                    Case 16
+                    Case AmsDb.AmsDb.DB_KEY_NOTHING
                         'EOF
                         Exit Do
                     Case Else

@@ -152,12 +152,12 @@ Partial Public Class frmSBH0020
 							intRet = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
 							Select Case intRet
 								Case 0
-								Case 16
+								Case AmsDb.AmsDb.DB_KEY_NOTHING
 								Case Else
 									Cmn.GsbOutputLogError("勝負服画像取得エラー" & intRet.ToString())
 							End Select
 						End If
-					Case 16
+					Case AmsDb.AmsDb.DB_KEY_NOTHING
 						'データ取得エラー(デフォルト勝負服取込)
 						FukuImgIdx.Initialize()
 						FukuImgIdx.Fukusyoku = "No_Image"
@@ -165,7 +165,7 @@ Partial Public Class frmSBH0020
 						intRet = mdlUmaCmn.GfnDataSelect(db, "FUKU_IMG", 0, FukuImgIdx.stcIndexInfo, AmsDb.AmsDb.COMPPARE.COMP_EQ, AmsDb.AmsDb.READMODE.READ_NORMAL, Data_Renamed)
 						Select Case intRet
 							Case 0
-							Case 16
+							Case AmsDb.AmsDb.DB_KEY_NOTHING
 							Case Else
 								Cmn.GsbOutputLogError("勝負服画像取得エラー" & intRet.ToString())
 						End Select

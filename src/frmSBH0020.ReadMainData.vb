@@ -400,7 +400,7 @@ Partial Public Class frmSBH0020
 
             ' On the first read, 16 means no runner records and the method returns False before
             ' GfnSetRetryFlag is called. Inside the loop the same code ends the list normally.
-            If ret = 16 Then
+            If ret = Global.AmsDb.AmsDb.DB_KEY_NOTHING Then
                 ''キー取得失敗
                 fnGetMainData = False
                 Exit Function
@@ -414,9 +414,9 @@ Partial Public Class frmSBH0020
             Do
                 ' 0 is a runner record and 16 ends the list. Any other result ends the method with
                 ' False; the message shows only when no retry is pending.
-                If ret = 0 OrElse ret = 16 Then
+                If ret = 0 OrElse ret = Global.AmsDb.AmsDb.DB_KEY_NOTHING Then
 
-                    If ret = 16 Then
+                    If ret = Global.AmsDb.AmsDb.DB_KEY_NOTHING Then
                         Exit Do
                     End If
 

@@ -149,7 +149,7 @@ Partial Public Class frmSBH0020
                             ' Return code 16 ends this horse's records without a retry check. The
                             ' column is still added, so a horse with no races gets an empty
                             ' column.
-                            If llSchRetCode = 16 Then
+                            If llSchRetCode = AmsDb.AmsDb.DB_KEY_NOTHING Then
                                 If llRowzIndex = 1 Then
                                     MdtZenso.Columns.Add("Uma" + llColCnt.ToString)
                                     ' Every horse column is inserted at position 0, so column

@@ -141,7 +141,7 @@ Partial Public Class frmSBH0020
                             ' key "No_Image" and any other code is only logged.
                             If vRetCode <> 0 Then
 
-                                If vRetCode = 16 Then
+                                If vRetCode = AmsDb.AmsDb.DB_KEY_NOTHING Then
 
                                     vFuku_ImgIndex.Initialize()
                                     vFuku_ImgIndex.Fukusyoku = "No_Image"
@@ -154,7 +154,7 @@ Partial Public Class frmSBH0020
                                     ' The fallback logs any code other than 0 and 16, so code 16
                                     ' from the fallback lookup is not logged.
                                     If vRetCode <> 0 AndAlso
-                                       vRetCode <> 16 Then
+                                       vRetCode <> AmsDb.AmsDb.DB_KEY_NOTHING Then
                                         Call GsbOutputLogError("勝負服画像取得エラー" & vRetCode.ToString())
                                     End If
                                 Else
@@ -181,7 +181,7 @@ Partial Public Class frmSBH0020
 
 
                                     If vRetCode <> 0 AndAlso
-                                       vRetCode <> 16 Then
+                                       vRetCode <> AmsDb.AmsDb.DB_KEY_NOTHING Then
                                         Call GsbOutputLogError("勝負服画像取得エラー" & vRetCode.ToString())
                                     End If
                                 End If
@@ -682,7 +682,7 @@ Partial Public Class frmSBH0020
 
                             If vRetCode <> 0 Then
 
-                                If vRetCode = 16 Then
+                                If vRetCode = AmsDb.AmsDb.DB_KEY_NOTHING Then
 
                                     vFuku_ImgIndex.Initialize()
                                     vFuku_ImgIndex.Fukusyoku = "No_Image"
@@ -693,7 +693,7 @@ Partial Public Class frmSBH0020
 
 
                                     If vRetCode <> 0 AndAlso
-                                       vRetCode <> 16 Then
+                                       vRetCode <> AmsDb.AmsDb.DB_KEY_NOTHING Then
                                         Call GsbOutputLogError("勝負服画像取得エラー" & vRetCode.ToString())
                                     End If
                                 Else
@@ -718,7 +718,7 @@ Partial Public Class frmSBH0020
 
 
                                     If vRetCode <> 0 AndAlso
-                                       vRetCode <> 16 Then
+                                       vRetCode <> AmsDb.AmsDb.DB_KEY_NOTHING Then
                                         Call GsbOutputLogError("勝負服画像取得エラー" & vRetCode.ToString())
                                     End If
                                 End If

@@ -233,7 +233,7 @@ Partial Public Class frmSBH0020
                         ' 16 is handled as "no image for this pattern", and the "No_Image" record
                         ' is read instead. On that second read, 0 and 16 are both accepted without
                         ' logging.
-                        If RetCd = 16 Then
+                        If RetCd = AmsDb.AmsDb.DB_KEY_NOTHING Then
                             _FukuImg_Index.Initialize()
                             _FukuImg_Index.Fukusyoku = "No_Image"
                             _FukuImg_Index.SetIndex()
@@ -244,7 +244,7 @@ Partial Public Class frmSBH0020
                                 Case Else
                                     Cmn.GsbOutputLogError("勝負服画像取得エラー" & RetCd.ToString)
                             End Select
-                        ElseIf RetCd <> 16 Then
+                        ElseIf RetCd <> AmsDb.AmsDb.DB_KEY_NOTHING Then
                             Cmn.GsbOutputLogError("勝負服画像取得エラー" & RetCd.ToString)
                         End If
                     Else

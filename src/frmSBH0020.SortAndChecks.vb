@@ -348,7 +348,7 @@ Partial Public Class frmSBH0020
                         ' keyed read does the runner get the six-months-earlier date; on a later
                         ' read strDataSakuseiYMD keeps the value it already held, which may come
                         ' from an earlier runner.
-                        If intRtn = 16 Then
+                        If intRtn = AmsDb.AmsDb.DB_KEY_NOTHING Then
                             If READFLG = AmsDb.AmsDb.READMODE.CURRENT Then
                                 strDataSakuseiYMD = strHanroStartDate
                             End If

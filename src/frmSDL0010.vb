@@ -208,7 +208,7 @@ Public Class frmSDL0010
 
             Do
                 intRet = mdlUmaCmn.GfnDataSelect(dbJvd, "JV_RA_RACE", 0, JVRACEIDX.stcIndexInfo, AmsDb.AmsDb.COMPPARE.EQUAL, intMode, strData, bgw)
-                If intRet = 16 OrElse intRet = 17 Then Exit Do '読込終了（データなし）
+                If intRet = AmsDb.AmsDb.DB_KEY_NOTHING OrElse intRet = AmsDb.AmsDb.DB_DATA_NOTHING Then Exit Do '読込終了（データなし）
                 If intRet <> 0 Then
                     GfnSetRetryFlag(Me, intRet)
                     Return

@@ -419,7 +419,7 @@ Public Class frmTTB0020
                         If RetStatus <> 0 Then
                             ' Status 16 falls back to the short trainer name from the nominee
                             ' record without touching the retry flag.
-                            If RetStatus = 16 Then
+                            If RetStatus = AmsDb.AmsDb.DB_KEY_NOTHING Then
 
                                 ' A fresh record is made so the previous horse's trainer data does
                                 ' not carry over.
