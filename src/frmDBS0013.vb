@@ -136,8 +136,6 @@ Public Class frmDBS0013
         '   機能説明： なし
         '   備考    ： なし
         '-----------------------------------------------------------------------
-        '   編集履歴
-        '   2010.01.29  不具合 No144
         '=======================================================================
         Try
             ' Each label is reset to its bare prefix because MfnSetDateKETTO3_INFO appends to the

@@ -201,7 +201,7 @@ Partial Public Class frmSBH0020
             dtPrnDataColorLine.Columns.Add("Data")
 
             For i = 0 To 3 '該当のレイアウト定義ファイルよりリードする
-                '２．２ＭＡ１４−０１７−２対応　２次改修　２次改修　毎回インスタンスを作成
+                '毎回インスタンスを作成
                 ap = Nothing
                 ' Each page gets a new print instance, so nothing set for one page carries over to
                 ' the next.
@@ -607,7 +607,7 @@ Partial Public Class frmSBH0020
         Try
             ' Watching is off while the download dialog is open, and Finally switches it back on
             ' even if the dialog throws.
-            GsbSwitchWatchEvent(False) '２．２ＭＡ１４−０１７−２対応　１次 '2020.03.03 一度処理追加
+            GsbSwitchWatchEvent(False)
             Using frmDlgSoku As New JvLinkConnect.frmJvLinkSokuhouDll
                 frmDlgSoku.DbPath = JRAVANDBFolder
                 frmDlgSoku.JvLinkSID = "YOUR_JVLINK_SID"
@@ -616,17 +616,16 @@ Partial Public Class frmSBH0020
                 ' becomes "05".
                 frmDlgSoku.SokuhouKey = MYear & MMonthDay & MJyoCD.PadLeft(2, "0"c) & MKaiji.PadLeft(2, "0"c) & MNichiji.PadLeft(2, "0"c) & MRaceNum.PadLeft(2, "0"c)
                 frmDlgSoku.SokuhouKubun = JvLinkConnect.frmJvLinkSokuhouDll.gebgwExec.singleSokuhouMode
-                '２．２ＭＡ１４−０１７−２対応 ２次改修 追加　（入力処理と同様に自動速報をフォーム化と速報表示フォームが別プロセスになったため）
+                '入力処理と同様に自動速報をフォーム化と速報表示フォームが別プロセスになったため
                 frmDlgSoku.AutoSokuhou = WatchEvent
                 frmDlgSoku.ShowDialog()
-                '２．２ＭＡ１４−０１７ 追加 ここから
                 GsbSetWatchEvent(frmDlgSoku.AutoSokuhou)
             End Using
         Catch ex As Exception
             Throw ex
 
         Finally
-            GsbSwitchWatchEvent(True) '２．２ＭＡ１４−０１７−２対応　１次 '2020.03.03 一度処理追加
+            GsbSwitchWatchEvent(True)
 
         End Try
     End Sub
@@ -770,12 +769,12 @@ Partial Public Class frmSBH0020
     ''' <param name="sender">引数1</param>
     ''' <param name="e">引数2</param>
     ''' <remarks></remarks>
-    Private Sub dgvTateShutsubahyo_CellMouseEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTateShutsubahyo.CellMouseEnter '2019/09/05 BugNo.2147 全体-リンク系操作(クイックマーカー)
+    Private Sub dgvTateShutsubahyo_CellMouseEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTateShutsubahyo.CellMouseEnter
         Try
             If Me.dgvTateShutsubahyo.Rows.Count < e.RowIndex OrElse Me.dgvTateShutsubahyo.Columns.Count < e.ColumnIndex Then Exit Sub
             If e.RowIndex = -1 Then Exit Sub
 
-            'リンクカーソルセット 2019/09/05 BugNo.2147 全体-リンク系操作(クイックマーカー)
+            'リンクカーソルセット
             If {2, 4, 6, 7}.Contains(e.RowIndex) Then
 
                 '出走馬名、騎手名、調教師

@@ -151,11 +151,11 @@ Partial Public Class frmSBH0020
                     ' none get no slot, so LiRow2 numbers printed horses one after another, not by
                     ' Rec.
                     If LiRow1 = 1 Then
-                        'V12-06 コメント位置指定 2015/05/07
+                        'コメント位置指定
                         If LsRet = False Then
                             LsRet = True
                         End If
-                        'V12-06 コメント位置指定 2015/05/07
+                        'コメント位置指定
 
                         LiRow2 = LiRow2 + 1
 
@@ -191,9 +191,9 @@ Partial Public Class frmSBH0020
             ' If no horse had any workout, everything is removed, including the race details added
             ' above. True is still returned.
             If LsRet = False Then
-                'V12-06 コメント位置指定 2015/05/07
+                'コメント位置指定
                 RdtData.Rows.Clear()
-                'V12-06 コメント位置指定 2015/05/07
+                'コメント位置指定
             End If
             ' Only an exception ends this function early. False is never returned.
             Return True
