@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports UmaViewNext
 
 ''' <summary>
-''' Jobs J101-J104: the hidden menu 分析 (frmSRH0010, three-step choice) and the leading ranking frmSRH0020.
+''' The hidden menu 分析 (frmSRH0010, three-step choice) and the leading ranking frmSRH0020.
 ''' </summary>
 <Collection("Program")>
 Public Class AnalysisTests
@@ -43,7 +43,7 @@ Public Class AnalysisTests
     End Function
 
     <Fact>
-    Public Sub J101_three_choices_list_the_conditions_and_open_the_ranking()
+    Public Sub Three_choices_list_the_conditions_and_open_the_ranking()
         GetType(ToolStripItem).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(P.Main.TlStrpLblAnalyze, {EventArgs.Empty})
         Dim frmSel As frmSRH0010 = P.Page(Of frmSRH0010)()
         frmSel.lstJoken1.SelectedIndex = 0
@@ -88,7 +88,7 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
-    Public Sub J102_ranking_of_this_year_jockeys_and_of_owners()
+    Public Sub Ranking_of_this_year_jockeys_and_of_owners()
         Dim strRows() As String = Rows(Ranking(0, 0), "Rank", "Namae", "Kubun", "Shozoku", "Chaku1", "Kaisu", "Win", "CareerWins")
         Assert.Equal(12, strRows.Length)
         Assert.Equal("1 桜庭　誠  美浦 81 953 8.50 660", strRows(0))
@@ -102,7 +102,7 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
-    Public Sub J103_affiliation_buttons_filter_the_rows()
+    Public Sub Affiliation_buttons_filter_the_rows()
         Dim frmRank As frmSRH0020 = Ranking(0, 0)
         frmRank.cmdMiho.PerformClick()
         Assert.Equal(Enumerable.Repeat("美浦", 6), Rows(frmRank, "Shozoku"))
@@ -114,7 +114,7 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
-    Public Sub J104_status_boxes_filter_the_rows()
+    Public Sub Status_boxes_filter_the_rows()
         Dim dicPatch As New Dictionary(Of String, Object()) From {
             {"霧島　光", {17, "1"}}, {"高嶺　航", {232, "香港"}}}
         WithJockeys(dicPatch,

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports UmaViewNext
 
 ''' <summary>
-''' Jobs J75-J100: the master search frmDBS0010 (menu データベース) and the profile pages, on the sample data.
+''' The master search frmDBS0010 (menu データベース) and the profile pages, on the sample data.
 ''' </summary>
 <Collection("Program")>
 Public Class DatabaseTests
@@ -37,7 +37,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J75_search_lists_the_names_starting_with_the_text_in_the_ticked_kinds()
+    Public Sub Search_lists_the_names_starting_with_the_text_in_the_ticked_kinds()
         Assert.Equal({"競走馬 アオゾラハート", "競走馬 アオゾラブルーム", "競走馬 アオゾラボーイ", "競走馬 アオゾララン", "馬主 アオゾラ"},
                      Search("アオ", 1, 2, 3, 4, 5, 6, 7))
         ' an owner whose company name is its name is listed once
@@ -52,14 +52,14 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J75_a_blank_text_or_no_ticked_kind_clears_the_list()
+    Public Sub A_blank_text_or_no_ticked_kind_clears_the_list()
         Assert.NotEmpty(Search("アオ", 1))
         Assert.Empty(Search("  ", 1, 2, 3, 4, 5, 6, 7))
         Assert.Empty(Search("アオ"))
     End Sub
 
     <Fact>
-    Public Sub J76_ticked_kinds_are_remembered_and_ticked_or_cleared_all_at_once()
+    Public Sub Ticked_kinds_are_remembered_and_ticked_or_cleared_all_at_once()
         Search("星野", 2, 4)
         Using frm As New frmDBS0010
             frm.Show()
@@ -72,7 +72,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J77_selecting_a_row_opens_its_record()
+    Public Sub Selecting_a_row_opens_its_record()
         Search("星野", 2, 4)
         Dim frm As frmDBS0010 = SearchPage()
         frm.dgvList.CurrentCell = frm.dgvList.Rows(1).Cells("CATEGORY_NM")
@@ -83,14 +83,14 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J78_racehorse_profile()
+    Public Sub Racehorse_profile()
         Dim frm As frmDBS0020 = Open(Of frmDBS0020)(1, "2023100082")
         Assert.Equal({"アオゾラハート", "竹谷", "ゆきどけファーム", "アオゾラ", "青空＋心", "736,900円"},
                      {frm.lblName.Text.Trim, frm.lblChoukyoshi.Text, frm.lblBreeder.Text, frm.lblBanushi.Text, frm.lblOrigin.Text, frm.lblHonshouHeichi.Text})
     End Sub
 
     <Fact>
-    Public Sub J79_pedigree_puts_the_14_ancestors_in_their_slots()
+    Public Sub Pedigree_puts_the_14_ancestors_in_their_slots()
         Dim frm As frmDBS0013 = Child(Of frmDBS0013)(Open(Of frmDBS0020)(1, "2023100082").spcKetto)
         Assert.Equal("父：ゴールドメリディアン", frm.lblUmaF.Text)
         Assert.Equal("母：ノーブルノヴァ", frm.lblUmaFM.Text)
@@ -99,7 +99,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J80_an_ancestor_opens_its_breeding_record_or_lineage()
+    Public Sub An_ancestor_opens_its_breeding_record_or_lineage()
         Dim frm As frmDBS0013 = Child(Of frmDBS0013)(Open(Of frmDBS0020)(1, "2023100082").spcKetto)
         DoubleClick(frm.lblUmaF)
         Assert.Equal("ゴールドメリディアン", Opened(Of frmDBS0070)("1000000038").lblName.Text)
@@ -110,7 +110,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J81_to_J83_placing_counts_overall_by_track_and_by_going()
+    Public Sub Placing_counts_overall_by_track_and_by_going()
         Dim frm As frmDBS0020 = Open(Of frmDBS0020)(1, "2023100082")
         frm.btnChaku.PerformClick()
         Dim frm14 As frmDBS0014 = Child(Of frmDBS0014)(frm.spcChaku)
@@ -124,7 +124,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J84_race_results_list_the_horses_runs()
+    Public Sub Race_results_list_the_horses_runs()
         Dim frm As frmDBS0020 = Open(Of frmDBS0020)(1, "2023100082")
         frm.btnRace.PerformClick()
         Dim dgv As DataGridView = Child(Of frmDBS0015)(frm.spcRace).dgvRace
@@ -133,7 +133,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J85_a_result_row_opens_the_race()
+    Public Sub A_result_row_opens_the_race()
         Dim frm As frmDBS0020 = Open(Of frmDBS0020)(1, "2023100082")
         frm.btnRace.PerformClick()
         Dim dgv As DataGridView = Child(Of frmDBS0015)(frm.spcRace).dgvRace
@@ -143,7 +143,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J86_the_trainer_breeder_and_owner_open()
+    Public Sub The_trainer_breeder_and_owner_open()
         Dim frm As frmDBS0020 = Open(Of frmDBS0020)(1, "2023100082")
         DoubleClick(frm.lblChoukyoshi)
         DoubleClick(frm.lblBreeder)
@@ -153,7 +153,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J87_jockey_profile()
+    Public Sub Jockey_profile()
         Dim frm As frmDBS0030 = Open(Of frmDBS0030)(2, "01006")
         Assert.Equal({"星野　健　（☆）", "千草", "ハジマリノウマ", "ツキカゲベル"},
                      {frm.lblName.Text, frm.lblChoukyoshi.Text, frm.lblHKijoHeichiUma.Text, frm.lblJushoShoriUma1.Text})
@@ -161,7 +161,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J88_J89_jockey_statistics_per_period_and_kind()
+    Public Sub Jockey_statistics_per_period_and_kind()
         Dim frm As frmDBS0030 = Open(Of frmDBS0030)(2, "01006")
         Assert.Equal("4,370,000円", Child(Of frmDBS0011)(frm.spcHon).lblHonSyokinTotal.Text)
         frm.btnZen.PerformClick()
@@ -178,7 +178,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J90_J91_a_graded_win_opens_its_horse_and_the_stable_trainer_opens()
+    Public Sub A_graded_win_opens_its_horse_and_the_stable_trainer_opens()
         Dim frm As frmDBS0030 = Open(Of frmDBS0030)(2, "01006")
         MintPick = clsMasterCom.eSyubetsu.UMA
         DoubleClick(frm.lblJushoShoriUma1)
@@ -190,7 +190,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J92_to_J95_trainer_profile_statistics_and_graded_win()
+    Public Sub Trainer_profile_statistics_and_graded_win()
         Dim frm As frmDBS0040 = Open(Of frmDBS0040)(3, "02007")
         Assert.Contains("星霜カップ", frm.lblJushoShoriRace1.Text)
         frm.btnRui.PerformClick()
@@ -204,21 +204,21 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J96_owner_profile_with_silks()
+    Public Sub Owner_profile_with_silks()
         Dim frm As frmDBS0050 = Open(Of frmDBS0050)(4, "301006")
         Assert.Equal({"星野　健", "白，赤星散，白袖", "240,000円"}, {frm.lblName.Text, frm.lblFukusyoku.Text, frm.lblHonSyokinTotal.Text})
         Assert.NotNull(frm.PicShobuFuku.Image)
     End Sub
 
     <Fact>
-    Public Sub J97_breeder_profile()
+    Public Sub Breeder_profile()
         Dim frm As frmDBS0060 = Open(Of frmDBS0060)(5, "00040004")
         Assert.Equal({"あおば牧場", "(有)あおば牧場", "新ひだか町"}, {frm.lblName.Text, frm.lblName_Co.Text, frm.lblAddress.Text})
         AssertFollowsWiderWindow(frm, frm.pnlBody)
     End Sub
 
     <Fact>
-    Public Sub J98_breeding_horse_pedigree_from_the_breeding_records()
+    Public Sub Breeding_horse_pedigree_from_the_breeding_records()
         ' a mare that never raced: slot i's parents are slots 2i+2 and 2i+3
         Dim frm As frmDBS0070 = Open(Of frmDBS0070)(6, "2000000041")
         Dim frm13 As frmDBS0013 = Child(Of frmDBS0013)(frm.spcKetto)
@@ -228,7 +228,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J99_a_breeding_horse_that_raced_opens_its_racing_record()
+    Public Sub A_breeding_horse_that_raced_opens_its_racing_record()
         Dim frm As frmDBS0070 = Open(Of frmDBS0070)(6, "1000000038")
         Assert.True(frm.btnKyosoba.Visible)
         frm.btnKyosoba.PerformClick()
@@ -237,7 +237,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J100_lineage_dialog_and_a_missing_lineage()
+    Public Sub Lineage_dialog_and_a_missing_lineage()
         P.Main.GsbOpenFromJumpList(7, "1000000004", SearchPage())
         Assert.StartsWith("ミスティセイル系 ミスティセイルは", MstrLineage)
         MstrLineage = Nothing

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text
 Imports UmaViewNext
 
-' Start-up, main window, settings, download and version (jobs J04-J24), through the program's own
+' Start-up, main window, settings, download and version through the program's own
 ' code on the fixture's program.
 <Collection("Program")>
 Public Class MainWindowTests

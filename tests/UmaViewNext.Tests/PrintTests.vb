@@ -1,6 +1,6 @@
 Imports UmaViewNext
 
-' 出馬表印刷 (job J54) through the race page's 印刷 button on the sample data. With a printer the
+' 出馬表印刷 through the race page's 印刷 button on the sample data. With a printer the
 ' pages go to it (three for 12/12 中山 11R: no hill training loaded, so page 4 is left out);
 ' without one the page says so in a message box. Either way the click comes back without errors.
 <Collection("Program")>
@@ -12,7 +12,7 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub J54_Print_asks_then_prints_or_says_there_is_no_printer()
+    Public Sub Print_asks_then_prints_or_says_there_is_no_printer()
         Dim frmFront As Form = CType(P.Main.SpcMain.Panel2.Controls(0), Form)
         P.Main.GsbOpenForm("SBH0020", {"2026", "1212", "06", "05", "03", "11", ""}, frmFront)
         ProgramFixture.DoEvents()

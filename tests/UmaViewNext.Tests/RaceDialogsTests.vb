@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports UmaViewNext
 
 ''' <summary>
-''' The dialogs of the race page (jobs J61-J69): race information (frmRCE0010), course (frmCRS0010),
+''' The dialogs of the race page: race information (frmRCE0010), course (frmCRS0010),
 ''' training (frmHNR0010), WIN5 (frmWNF0020) and the jump list (frmJumpList), made and shown as
 ''' their callers make and show them, on the sample weekend (WIN5 of 2026-12-13: 中山9R, 中山10R,
 ''' 阪神10R, 中山11R, 阪神11R). Records the tests write lie in 2034 or belong to a made-up horse.
@@ -42,7 +42,7 @@ Public Class RaceDialogsTests
     End Sub
 
     <Fact>
-    Public Sub J61_J62_Race_information_shows_prizes_and_the_course_record_whose_race_can_be_chosen()
+    Public Sub Race_information_shows_prizes_and_the_course_record_whose_race_can_be_chosen()
         Dim lstShown As New List(Of String)
         Using frm As New frmRCE0010
             ' As btnRaceJoho_Click: the race key of the page (中山11R 星霜カップ 2026-12-13).
@@ -63,7 +63,7 @@ Public Class RaceDialogsTests
     End Sub
 
     <Fact>
-    Public Sub J61_Grade_one_record_lists_its_holders()
+    Public Sub Grade_one_record_lists_its_holders()
         ' A G1 (special race 9001) on 2034-12-24 and the record of its 2033 running, a dead heat of three.
         Write("JV_RA_RACE", 1272, 1, "RA7203401012034122406050811" & "2", 29, "9001テスト記念", 615, "A 13A004000999999999999", 698, "2500", 706, "18")
         Dim objHolders As New List(Of Object) From {1, "RC120340101", 12, "22033122506050811", 29, "9001テスト記念", 93, "A132500182" & "2315", 107, "111"}
@@ -81,7 +81,7 @@ Public Class RaceDialogsTests
     End Sub
 
     <Fact>
-    Public Sub J63_Course_information_shows_the_description_and_picture()
+    Public Sub Course_information_shows_the_description_and_picture()
         Dim lstShown As New List(Of String)
         Using frm As New frmCRS0010
             ' As btnCourseJoho_Click (the page's MobjForm): 中山 芝2000m 内回り on the race day.
@@ -92,7 +92,7 @@ Public Class RaceDialogsTests
     End Sub
 
     <Fact>
-    Public Sub J64_Training_lists_one_horses_laps_in_the_period_newest_first()
+    Public Sub Training_lists_one_horses_laps_in_the_period_newest_first()
         For Each strRec As String In {"0202611250630", "1202612020715", "1202612090700"}
             Write("JV_HC_HANRO", 60, 1, "HC120261210" & strRec & "2099100001" & "0532138" & "0394132" & "0262130" & "132")
         Next
@@ -137,7 +137,7 @@ Public Class RaceDialogsTests
     End Function
 
     <Fact>
-    Public Sub J65_WIN5_shows_what_each_state_of_the_day_has()
+    Public Sub WIN5_shows_what_each_state_of_the_day_has()
         ' Final (the sample: a refund in a leg).
         Dim frmWin5 As frmWNF0020 = Win5(Sub(b) Return)
         Assert.Equal("2026/12/13(日)", frmWin5.lblKikan.Text)
@@ -165,7 +165,7 @@ Public Class RaceDialogsTests
     End Sub
 
     <Fact>
-    Public Sub J66_A_dead_heat_leg_offers_its_winners_and_the_choice_shows_that_combination()
+    Public Sub A_dead_heat_leg_offers_its_winners_and_the_choice_shows_that_combination()
         Dim lstShown As New List(Of String)
         ' Leg 2 (中山10R) a dead heat of 5 and 3: two combinations, each paying half.
         Win5(Sub(b)
@@ -180,7 +180,7 @@ Public Class RaceDialogsTests
     End Sub
 
     <Fact>
-    Public Sub J67_J68_A_double_click_on_a_legs_race_or_winner_returns_it()
+    Public Sub A_double_click_on_a_legs_race_or_winner_returns_it()
         Dim frmWin5 As frmWNF0020 = Win5(Sub(b) Return, Sub(f) Raise(f.lblRaceNm3, "OnMouseDoubleClick", DBL))
         Assert.Equal("1|7|2026121309050410", frmWin5.SendForm & "|" & frmWin5.Datakbn & "|" & String.Concat(frmWin5.RACE_ID.Year, frmWin5.RACE_ID.MonthDay, frmWin5.RACE_ID.JyoCD, frmWin5.RACE_ID.Kaiji, frmWin5.RACE_ID.Nichiji, frmWin5.RACE_ID.RaceNum))
         frmWin5 = Win5(Sub(b) Return, Sub(f) Raise(f.lblUma5, "OnMouseDoubleClick", DBL))
@@ -198,7 +198,7 @@ Public Class RaceDialogsTests
     '----- jump list -----
 
     <Fact>
-    Public Sub J69_Jump_list_choice_opens_the_screen_of_its_kind()
+    Public Sub Jump_list_choice_opens_the_screen_of_its_kind()
         Dim frmFrom As frmSDL0010 = P.Page(Of frmSDL0010)()
         If frmFrom Is Nothing Then P.Main.TlStrpLblRaceInf.PerformClick() : frmFrom = P.Page(Of frmSDL0010)()
         Dim stcRace As New UmaJVData.JVLink_Stluct.RACE_ID With {.Year = "2026", .MonthDay = "1213", .JyoCD = "09", .Kaiji = "05", .Nichiji = "04", .RaceNum = "11"}
@@ -208,7 +208,7 @@ Public Class RaceDialogsTests
                              frm.GsbListDataAdd(enmKind, "名前", strCode, "7", stcRace)
                              ShowModal(frm)
                              If enmKind = clsMasterCom.eSyubetsu.RACE Then
-                                 ' (the race page it opens is the race page's own job)
+                                 ' (the race page it opens is tested with the race page)
                                  Return frm.MasterSyubetu & "|" & frm.RaceDataKbn & "|" & frm.RACE_ID.JyoCD & frm.RACE_ID.RaceNum
                              End If
                              P.Main.GsbOpenFromJumpList(frm.MasterSyubetu, frm.MasterCode, frmFrom, frm.RaceDataKbn, frm.RACE_ID)

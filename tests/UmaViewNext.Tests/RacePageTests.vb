@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Text
 Imports UmaViewNext
 
-' The race page frmSBH0020 (jobs J38-J53, J55-J60) on the sample data: 12/12 中山 11R has results,
+' The race page frmSBH0020 on the sample data: 12/12 中山 11R has results,
 ' 12/13 阪神 9R (PRE) is still a card whose changes and results come as real-time data, 12/13 中山 9R
 ' is a WIN5 leg.
 <Collection("Program")>
@@ -95,7 +95,7 @@ Public Class RacePageTests
     End Function
 
     <Fact>
-    Public Sub J38_Opening_a_race_gives_its_tab_header_and_WIN5_button()
+    Public Sub Opening_a_race_gives_its_tab_header_and_WIN5_button()
         Dim frmRace As frmSBH0020 = Open(WIN5LEG)
         Assert.Equal("中山 09", P.Main.SpcMain.Panel1.Controls.OfType(Of AMSControl.AMSButton).Single(Function(b) CStr(b.Tag) = frmRace.Name).Text)
         Assert.StartsWith("2026/12/13(", frmRace.lblKikan.Text)
@@ -107,7 +107,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J39_Entry_table_shows_each_runner_with_jockey_and_silks()
+    Public Sub Entry_table_shows_each_runner_with_jockey_and_silks()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnShutsubaHyo.PerformClick()
         Dim pnlUma1 As Control = frmRace.pnlTateShutsubahyoSub.Controls("pnlUmaban1")
@@ -128,7 +128,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J40_Double_click_on_the_jockey_row_opens_the_jockey()
+    Public Sub Double_click_on_the_jockey_row_opens_the_jockey()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnShutsubaHyo.PerformClick()
         DoubleClick(frmRace.dgvTateShutsubahyo, "Uma1", 2)
@@ -136,7 +136,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J41_Horse_column_offers_horse_sire_dam_and_owner_and_opens_the_chosen_one()
+    Public Sub Horse_column_offers_horse_sire_dam_and_owner_and_opens_the_chosen_one()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         Dim lstNames As New List(Of String)
         Dim strDam As String = ""
@@ -154,7 +154,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J42_Odds_1_shows_win_place_bracket_quinella_and_wide_odds()
+    Public Sub Odds_1_shows_win_place_bracket_quinella_and_wide_odds()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnOdds1.PerformClick()
         Assert.Equal(8, frmRace.dgvTateOddsTanFuku.Rows.Count)
@@ -165,7 +165,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J43_Odds_2_shows_exacta_trio_and_trifecta_odds()
+    Public Sub Odds_2_shows_exacta_trio_and_trifecta_odds()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnOdds2.PerformClick()
         Assert.Equal(56, frmRace.dgvTateOddsUmatan.Rows.Count)
@@ -174,7 +174,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J44_Header_clicks_sort_an_odds_table_and_turn_the_order()
+    Public Sub Header_clicks_sort_an_odds_table_and_turn_the_order()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnOdds1.PerformClick()
         Dim dgvUmaren As DataGridView = frmRace.dgvTateOddsUmaren
@@ -188,7 +188,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J45_Odds_update_fetches_this_races_odds_and_marks_the_scratched_horse()
+    Public Sub Odds_update_fetches_this_races_odds_and_marks_the_scratched_horse()
         Dim frmRace As frmSBH0020 = Open(PRE)
         frmRace.btnOdds1.PerformClick()
         WithDialog(Of JvLinkConnect.frmJvLinkSokuhouDll)(Sub() frmRace.btnOddsUpd.PerformClick(), Function(f) f.DownLoadExecuteResult)
@@ -198,7 +198,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J46_Placing_counts_by_distance_surface_and_running_style()
+    Public Sub Placing_counts_by_distance_surface_and_running_style()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnChakudosu.PerformClick()
         Assert.Equal("1600以下", CStr(frmRace.dgvTateHedChakudosu(0, 2).Value))
@@ -207,7 +207,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J47_Previous_runs_are_the_races_before_the_race_day_newest_first()
+    Public Sub Previous_runs_are_the_races_before_the_race_day_newest_first()
         ' runner 2 also ran on 11/8 in a race whose race record is missing
         Store(Sample("RACE_20261115180000.txt").Single(Function(l) l.StartsWith("SE") AndAlso l.Substring(30, 10) = "2024100074").Replace("2026111509040403", "2026110805040211"))
         Dim frmRace As frmSBH0020 = Open(PRE)
@@ -220,7 +220,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J48_Double_click_on_a_previous_run_opens_that_race()
+    Public Sub Double_click_on_a_previous_run_opens_that_race()
         Dim frmRace As frmSBH0020 = Open(PRE)
         frmRace.btnZensoJoho.PerformClick()
         DoubleClick(frmRace.dgvTateZensoJoho, "Uma1", 1)
@@ -229,7 +229,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J49_Predictions_show_marks_and_the_hill_training_buttons()
+    Public Sub Predictions_show_marks_and_the_hill_training_buttons()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnYoso.PerformClick()
         Assert.Equal("馬見Ｎ", CStr(frmRace.dgvTateHedYoso(0, 6).Value))
@@ -238,7 +238,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J50_Hill_training_offers_the_download_once_then_shows_the_laps()
+    Public Sub Hill_training_offers_the_download_once_then_shows_the_laps()
         Dim frmRace As frmSBH0020 = Open(PRE)
         frmRace.btnYoso.PerformClick()
         Dim intRows As Integer = -1
@@ -258,7 +258,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J51_Results_put_the_horses_in_finishing_order()
+    Public Sub Results_put_the_horses_in_finishing_order()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnKekka.PerformClick()
         Dim lstPlaces As List(Of String) = frmRace.dgvTateKekka.Columns.Cast(Of DataGridViewColumn).OrderByDescending(Function(c) c.DisplayIndex).
@@ -284,7 +284,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J52_Double_click_on_the_trainer_row_of_the_results_opens_the_trainer()
+    Public Sub Double_click_on_the_trainer_row_of_the_results_opens_the_trainer()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         frmRace.btnKekka.PerformClick()
         DoubleClick(frmRace.dgvTateKekka, "Uma1", 2)
@@ -292,7 +292,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J53_Payouts_show_each_bet_with_not_established_and_refund_marks()
+    Public Sub Payouts_show_each_bet_with_not_established_and_refund_marks()
         ' PRE's payouts (枠連 不成立, the scratched 6 refunded), stored for the 11/29 race
         Store(Sample("0B12_" & PRE & ".txt").Last.Replace(PRE, PAST))
         Dim frmRace As frmSBH0020 = Open(PAST)
@@ -322,7 +322,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J55_Race_information_opens_and_jumps_to_the_chosen_jockey()
+    Public Sub Race_information_opens_and_jumps_to_the_chosen_jockey()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         Assert.True(WithDialog(Of frmRCE0010)(Sub() frmRace.btnRaceJoho.PerformClick(),
                                               Function(f)
@@ -333,20 +333,20 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J56_Course_information_opens()
+    Public Sub Course_information_opens()
         Dim frmRace As frmSBH0020 = Open(NAKAYAMA11)
         Assert.True(frmRace.btnCourseJoho.Enabled)
         Assert.True(WithDialog(Of frmCRS0010)(Sub() frmRace.btnCourseJoho.PerformClick()))
     End Sub
 
     <Fact>
-    Public Sub J57_WIN5_button_opens_the_days_WIN5()
+    Public Sub WIN5_button_opens_the_days_WIN5()
         Dim frmRace As frmSBH0020 = Open(WIN5LEG)
         Assert.True(WithDialog(Of frmWNF0020)(Sub() frmRace.btnWIN5Joho.PerformClick()))
     End Sub
 
     <Fact>
-    Public Sub J58_A_race_with_more_than_18_runners_gets_the_arrows_and_shows_the_first_18()
+    Public Sub A_race_with_more_than_18_runners_gets_the_arrows_and_shows_the_first_18()
         Const BIG As String = "2026110105040111"
         Store(Rec(1272, 1, "RA2", 4, "20261101", 12, BIG, 611, "0000", 698, "1600", 706, "11", 874, "1500", 882, "2020"))
         For i As Integer = 1 To 20
@@ -362,7 +362,7 @@ Public Class RacePageTests
     End Sub
 
     <Fact>
-    Public Sub J60_Real_time_changes_reach_an_open_card_scratch_jockey_post_time()
+    Public Sub Real_time_changes_reach_an_open_card_scratch_jockey_post_time()
         Dim frmRace As frmSBH0020 = Open(PRE)
         Assert.Equal("14:15発走", frmRace.lblTime.Text)
         Store(Sample("0B16_" & PRE & ".txt").Concat(Sample("0B11_" & PRE & ".txt")).ToArray)

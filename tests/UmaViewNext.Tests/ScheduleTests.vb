@@ -3,8 +3,8 @@ Imports AMSControl
 Imports UmaViewNext
 
 ''' <summary>
-''' The schedule (frmSDL0010, jobs J25-J31), the race search (frmSBH0010, J32-J36) and the wait
-''' dialog's cancel (frmWait, J37), on the sample weekend 2026-12-12/13 (中山 06, 阪神 09, 9R-11R).
+''' The schedule (frmSDL0010), the race search (frmSBH0010) and the wait
+''' dialog's cancel (frmWait), on the sample weekend 2026-12-12/13 (中山 06, 阪神 09, 9R-11R).
 ''' The races the tests write themselves lie in 2030 and 2031, away from the sample data.
 ''' </summary>
 <Collection("Program")>
@@ -97,7 +97,7 @@ Public Class ScheduleTests
     '----- frmSDL0010 -----
 
     <Fact>
-    Public Sub J25_J26_Year_shows_its_meeting_days_and_a_wrong_year_loads_nothing()
+    Public Sub Year_shows_its_meeting_days_and_a_wrong_year_loads_nothing()
         Dim frmSdl As frmSDL0010 = Schedule()
         Assert.Equal("202612", frmSdl.mclnMonth12.YearMonth)
         Assert.Contains(SAT, frmSdl.mclnMonth12.SetDays)
@@ -121,7 +121,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J27_A_day_lists_its_meetings_and_shows_WIN5_when_it_has_one()
+    Public Sub A_day_lists_its_meetings_and_shows_WIN5_when_it_has_one()
         Dim frmSdl As frmSDL0010 = Schedule()
         ClickDay(frmSdl, SUN)
         Assert.Equal({"2026/12/13|中山|星霜カップ(G3)", "2026/12/13|阪神|ジュニアスター杯(G2)"}, Rows(frmSdl.dgvList, "colNICHIJI", "colKEIBAJO_MEI", "colRACE_MEI"))
@@ -133,7 +133,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J27_Arrow_keys_move_the_day_and_the_list_follows()
+    Public Sub Arrow_keys_move_the_day_and_the_list_follows()
         Dim frmSdl As frmSDL0010 = Schedule()
         ClickDay(frmSdl, SAT)
 
@@ -154,7 +154,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J28_Date_choice_opens_the_meeting_day_or_the_week_around_another_day()
+    Public Sub Date_choice_opens_the_meeting_day_or_the_week_around_another_day()
         Dim frmSdl As frmSDL0010 = Schedule()
         ClickDay(frmSdl, SUN)
         frmSdl.cmdDateSentaku.PerformClick()
@@ -170,7 +170,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J29_Choice_of_a_meeting_opens_its_races()
+    Public Sub Choice_of_a_meeting_opens_its_races()
         Dim frmSdl As frmSDL0010 = Schedule()
         ClickDay(frmSdl, SUN)
         frmSdl.dgvList.CurrentCell = frmSdl.dgvList.Rows(1).Cells("colNICHIJI")
@@ -181,7 +181,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J30_J36_Race_list_and_schedule_open_each_other()
+    Public Sub Race_list_and_schedule_open_each_other()
         Schedule().btnSBH0010.PerformClick()
         Assert.Equal("frmSBH0010", P.Main.SpcMain.Panel2.Controls(0).Name)
         P.Page(Of frmSBH0010)().btnSDL0010.PerformClick()
@@ -189,7 +189,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J31_WIN5_shows_the_days_WIN5_and_a_race_choice_opens_the_race()
+    Public Sub WIN5_shows_the_days_WIN5_and_a_race_choice_opens_the_race()
         Dim frmSdl As frmSDL0010 = Schedule()
         ClickDay(frmSdl, SUN)
         Dim strShown As String = ""
@@ -214,7 +214,7 @@ Public Class ScheduleTests
     '----- frmSBH0010 -----
 
     <Fact>
-    Public Sub J32_Search_by_period_course_grade_and_name()
+    Public Sub Search_by_period_course_grade_and_name()
         Dim frmSbh As frmSBH0010 = Search(SAT, SUN, 7, 4)
         Assert.Equal({"2026/12/13|G3|中山|5回|4日|11R|3歳以上 オープン〔(混合)〕 ハンデ|2000ｍ|芝|第16回 星霜カップ"},
                      Rows(frmSbh.dgvList, "colNICHIJI", "colGRADE_MEI", "colKEIBAJO_MEI", "colKAISU", "colNISSU", "colR", "colJOKEN", "colKYORI", "colBABA_MEI", "colRACE_MEI"))
@@ -227,7 +227,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J32_From_after_To_is_corrected_on_leaving_either_box()
+    Public Sub From_after_To_is_corrected_on_leaving_either_box()
         Dim frmSbh As frmSBH0010 = Search(SAT, SUN)
         frmSbh.txtKikanFrom.Value = New Date(2026, 12, 24)
         Raise(frmSbh.txtKikanFrom, "OnLeave", EventArgs.Empty)
@@ -256,7 +256,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J33_Reset_gives_the_Thursday_to_Wednesday_week_around_today_and_the_set_conditions()
+    Public Sub Reset_gives_the_Thursday_to_Wednesday_week_around_today_and_the_set_conditions()
         Dim frmSbh As frmSBH0010 = Search(SAT, SUN, 7, 4, "カップ")
         frmSbh.cmdClear.PerformClick()
         Dim dteFrom As Date = frmSbh.txtKikanFrom.Value.Date
@@ -277,7 +277,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J34_Sort_orders()
+    Public Sub Sort_orders()
         Dim frmSbh As frmSBH0010 = Search(SAT, SUN)
         ' The grid sorts its table's view, which compares text as the table's culture does.
         Dim Compare = Function(a As String, b As String) Globalization.CultureInfo.CurrentCulture.CompareInfo.Compare(a, b,
@@ -297,7 +297,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J35_Choice_opens_the_race_page()
+    Public Sub Choice_opens_the_race_page()
         Dim frmSbh As frmSBH0010 = Search(SUN, SUN, 10, 4)
         frmSbh.cmdSentaku.PerformClick()
         Assert.Equal("frmSBH00202026121309050411", P.Page(Of frmSBH0020)().Name)
@@ -310,7 +310,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub J37_Cancel_stops_a_long_search_and_keeps_the_races_found()
+    Public Sub Cancel_stops_a_long_search_and_keeps_the_races_found()
         Dim intSeen As Integer = 0
         Dim tmrCancel As New Timer With {.Interval = 20}
         AddHandler tmrCancel.Tick, Sub()

@@ -1,7 +1,7 @@
 Imports UmaViewNext
 
 ''' <summary>
-''' Special registrations (jobs J70-J74): menu 特別登録馬 lists the races with nominations from today
+''' Special registrations: menu 特別登録馬 lists the races with nominations from today
 ''' on (frmTTB0010); a race opens its nominated horses (frmTTB0020), whose rows jump to a horse or
 ''' its trainer. The tests write their own races at 東京 (05), dated from the day they run.
 ''' </summary>

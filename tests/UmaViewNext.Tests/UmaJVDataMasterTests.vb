@@ -4,7 +4,7 @@ Imports UmaJVData
 
 ' UmaJVData, helper B's part: master, change and image records read from their JV-Data byte
 ' positions, and their tables and indexes read the way the screens read them.
-Public Class UmaJVDataTestsB
+Public Class UmaJVDataMasterTests
 
 
     Private Shared Function NewDb() As AMSDatabase.AMSDatabase
