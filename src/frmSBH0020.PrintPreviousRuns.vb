@@ -134,8 +134,8 @@ Partial Public Class frmSBH0020
             For iCnt As Integer = iTemp To 17
                 ' Blank slots get an opaque white background and an opaque black line, the same
                 ' line colour as filled slots.
-                RdtBackColor.Rows.Add(New String() {"txtWakuban_" & (18 - iCnt).ToString("00"), "255255255255"})
-                RdtLineColor.Rows.Add(New String() {"txtWakuban_" & (18 - iCnt).ToString("00"), "255000000000"})
+                RdtBackColor.Rows.Add(New String() {"txtWakuban_" & (cMAX_UMA - iCnt).ToString("00"), "255255255255"})
+                RdtLineColor.Rows.Add(New String() {"txtWakuban_" & (cMAX_UMA - iCnt).ToString("00"), "255000000000"})
             Next
 
             ' The function either returns True or throws; it never returns False.
