@@ -117,7 +117,6 @@ Partial Public Class frmSBH0020
 				End If
 
 				' 勝負服情報構造体作成
-				Data_Renamed = Nothing
 				FukuImg = New JVLink_Stluct.FUKU_IMG
 				FukuImgIdx.Initialize()
 				FukuImgIdx.Fukusyoku = CType(Me.MMainDtlData.Rows(intCnt)("Fukusyoku"), String)

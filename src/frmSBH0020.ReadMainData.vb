@@ -884,33 +884,30 @@ Partial Public Class frmSBH0020
 
                     If ret = 0 Then
                         stcWH.SetData(strWH)
-                        ' Each row takes the BataijyuInfo entry whose Umaban equals the row's
-                        ' UmabanSort; at most 18 entries (0 to 17) are read.
+                        ' Each row takes the BataijyuInfo entry whose Umaban equals the row's UmabanSort.
                         For i = 0 To MMainDtlData.Rows.Count - 1
                             If i > 17 Then Exit For
-                            For k As Integer = 0 To 17
-                                If stcWH.BataijyuInfo(k).Umaban <> Cmn.GfnCStr(MMainDtlData.Rows(i).Item("UmabanSort")) Then Continue For
-                                ' For rows with these DataKubun values, a weight is filled only when
-                                ' the current one converts to zero; other rows always take the weight
-                                ' record. Entries whose Umaban is "00" are skipped.
-                                Select Case MMainDtlData.Rows(i).Item("DataKubun")
-                                    Case "3", "4", "5", "6", "7", "A", "B", "0"
-                                        If stcWH.BataijyuInfo(k).Umaban <> "00" Then
-                                            If Cmn.GfnCInt(MMainDtlData.Rows(i).Item("BaTaijyu").trim) = 0 Then
-                                                MMainDtlData.Rows(i).Item("BaTaijyu") = stcWH.BataijyuInfo(k).BaTaijyu
-                                                MMainDtlData.Rows(i).Item("ZogenFugo") = stcWH.BataijyuInfo(k).ZogenFugo.Trim
-                                                MMainDtlData.Rows(i).Item("ZogenSa") = stcWH.BataijyuInfo(k).ZogenSa
-                                            End If
-                                        End If
-                                    Case Else
-                                        If stcWH.BataijyuInfo(k).Umaban <> "00" Then
+                            Dim k As Integer = Array.FindIndex(stcWH.BataijyuInfo, Function(w) w.Umaban = Cmn.GfnCStr(MMainDtlData.Rows(i).Item("UmabanSort")))
+                            If k < 0 Then Continue For
+                            ' For rows with these DataKubun values, a weight is filled only when
+                            ' the current one converts to zero; other rows always take the weight
+                            ' record. Entries whose Umaban is "00" are skipped.
+                            Select Case MMainDtlData.Rows(i).Item("DataKubun")
+                                Case "3", "4", "5", "6", "7", "A", "B", "0"
+                                    If stcWH.BataijyuInfo(k).Umaban <> "00" Then
+                                        If Cmn.GfnCInt(MMainDtlData.Rows(i).Item("BaTaijyu").trim) = 0 Then
                                             MMainDtlData.Rows(i).Item("BaTaijyu") = stcWH.BataijyuInfo(k).BaTaijyu
                                             MMainDtlData.Rows(i).Item("ZogenFugo") = stcWH.BataijyuInfo(k).ZogenFugo.Trim
                                             MMainDtlData.Rows(i).Item("ZogenSa") = stcWH.BataijyuInfo(k).ZogenSa
                                         End If
-                                End Select
-                                Exit For
-                            Next k
+                                    End If
+                                Case Else
+                                    If stcWH.BataijyuInfo(k).Umaban <> "00" Then
+                                        MMainDtlData.Rows(i).Item("BaTaijyu") = stcWH.BataijyuInfo(k).BaTaijyu
+                                        MMainDtlData.Rows(i).Item("ZogenFugo") = stcWH.BataijyuInfo(k).ZogenFugo.Trim
+                                        MMainDtlData.Rows(i).Item("ZogenSa") = stcWH.BataijyuInfo(k).ZogenSa
+                                    End If
+                            End Select
                         Next i
                     Else
                         'Select失敗時のエラーダイアログ表示

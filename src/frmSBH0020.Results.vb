@@ -220,7 +220,6 @@ Partial Public Class frmSBH0020
                     SetCnt = SetCnt + 1
 
                 Else
-                    RetBuff = Nothing
                     _FukuImg_Data = New FUKU_IMG()
                     _FukuImg_Index.Initialize()
                     _FukuImg_Index.Fukusyoku = CStr(MMainDtlData.Rows.Item(i).Item("Fukusyoku"))
