@@ -10,9 +10,6 @@ Partial Public Class frmSBH0020
 
 #Region "エリア・関数"
 
-    ' 馬柱再作成の名前省略表示用ツールチップ
-    Private MtoolTipBachu As ToolTip = Nothing
-
     ''' <summary>
     ''' フォームモードに合わせてレイアウト・出馬表再生成クラス
     ''' </summary>
@@ -37,10 +34,10 @@ Partial Public Class frmSBH0020
 
         ' One database object serves every silks lookup in this call.
         objJvn = New AMSDatabase.AMSDatabase(clsJvnDb)
-        If MtoolTipBachu Is Nothing Then
-            MtoolTipBachu = New ToolTip(components)
+        If MtoolTipShutsubahyo Is Nothing Then
+            MtoolTipShutsubahyo = New ToolTip(components)
         Else
-            MtoolTipBachu.RemoveAll()
+            MtoolTipShutsubahyo.RemoveAll()
         End If
 
         With Me
@@ -332,7 +329,7 @@ Partial Public Class frmSBH0020
                             ' Bamei. The ToolTip is added to components, so it is disposed with
                             ' that container.
                             If vUmaMeiBuff.Length > 13 Then
-                                Dim toolTip1 As ToolTip = MtoolTipBachu
+                                Dim toolTip1 As ToolTip = MtoolTipShutsubahyo
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("Bamei"))
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 12) & "…"
                                 .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive).Text = vUmaMeiBuff
@@ -360,7 +357,7 @@ Partial Public Class frmSBH0020
                             If vUmaMeiBuff.Length > 11 Then
                                 ' Sire names longer than 11 characters keep 10 plus an ellipsis,
                                 ' and the tooltip holds the full ChichiMei.
-                                Dim toolTip1 As ToolTip = MtoolTipBachu
+                                Dim toolTip1 As ToolTip = MtoolTipShutsubahyo
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtChichiMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("ChichiMei"))
 
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 10) & "…"
@@ -379,7 +376,7 @@ Partial Public Class frmSBH0020
                             If vUmaMeiBuff.Length > 11 Then
                                 ' Dam names follow the same rule, 10 characters plus an ellipsis
                                 ' above 11, with the full HahaMei in the tooltip.
-                                Dim toolTip1 As ToolTip = MtoolTipBachu
+                                Dim toolTip1 As ToolTip = MtoolTipShutsubahyo
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtHahaMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("HahaMei"))
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 10) & "…"
                                 .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtHahaMei" & vRecActive).Text = vUmaMeiBuff
@@ -752,7 +749,7 @@ Partial Public Class frmSBH0020
                             '馬名テキスト書き換え
                             vUmaMeiBuff = .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive).Text
                             If vUmaMeiBuff.Length > 13 Then
-                                Dim toolTip1 As ToolTip = MtoolTipBachu
+                                Dim toolTip1 As ToolTip = MtoolTipShutsubahyo
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("Bamei"))
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 12) & "…"
                                 .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtUmaMei" & vRecActive).Text = vUmaMeiBuff
@@ -777,7 +774,7 @@ Partial Public Class frmSBH0020
                             '父馬名('10.8.3 Mod 長いときの処理を追加) 
                             '馬名テキスト書き換え
                             If vUmaMeiBuff.Length > 11 Then
-                                Dim toolTip1 As ToolTip = MtoolTipBachu
+                                Dim toolTip1 As ToolTip = MtoolTipShutsubahyo
 
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtChichiMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("ChichiMei"))
 
@@ -795,7 +792,7 @@ Partial Public Class frmSBH0020
                             '母馬名
                             '馬名テキスト書き換え
                             If vUmaMeiBuff.Length > 11 Then
-                                Dim toolTip1 As ToolTip = MtoolTipBachu
+                                Dim toolTip1 As ToolTip = MtoolTipShutsubahyo
                                 toolTip1.SetToolTip(.pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtHahaMei" & vRecActive), MMainDtlData.Rows(vLoopCnt1).Item("HahaMei"))
                                 vUmaMeiBuff = vUmaMeiBuff.Substring(0, 10) & "…"
                                 .pnlTateShutsubahyoSub.Controls("pnlUmaban" & vRecActive).Controls("txtHahaMei" & vRecActive).Text = vUmaMeiBuff
