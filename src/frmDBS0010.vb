@@ -1,6 +1,6 @@
 ''' <summary>
-''' This is the master search screen. MdtData is bound to dgvList; the worker adds rows to MdtData,
-''' and GsbRefreshdgvList updates the grid as each row arrives.
+''' This is the master search screen. MdtData is bound to dgvList; the worker has each row added to
+''' MdtData on the form's thread, and GsbRefreshdgvList updates the grid as each row arrives.
 ''' </summary>
 Public Class frmDBS0010
 
@@ -503,19 +503,23 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recUM.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        ' CATEGORY_CD is the number cmdSentaku_Click parses and passes to
-                        ' GsbOpenFromJumpList. Each search method writes its own code, 1 to 7, in
-                        ' the same order as the DoWork loop.
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 1
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "競走馬"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recUM.KettoNum.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recUM.Bamei.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = recUM.BameiKana.Trim.ToString
-                        ' The two-digit category prefix puts the category ahead of the name in the
-                        ' key, e.g. "01_" for racehorses and "04_" for owners.
-                        MdtData.Rows(intCtr)("SORT_KEY") = "01_" & recUM.Bamei.Trim.ToString
+                        ' MdtData is bound to dgvList, so its rows are added on the form's thread,
+                        ' where the grid reads them.
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            ' CATEGORY_CD is the number cmdSentaku_Click parses and passes to
+                            ' GsbOpenFromJumpList. Each search method writes its own code, 1 to 7, in
+                            ' the same order as the DoWork loop.
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 1
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "競走馬"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recUM.KettoNum.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recUM.Bamei.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = recUM.BameiKana.Trim.ToString
+                            ' The two-digit category prefix puts the category ahead of the name in the
+                            ' key, e.g. "01_" for racehorses and "04_" for owners.
+                            MdtData.Rows(intCtr)("SORT_KEY") = "01_" & recUM.Bamei.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else
@@ -591,14 +595,16 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recKS.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 2
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "騎手"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recKS.KisyuCode.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recKS.KisyuName.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recKS.KisyuNameKana.Trim.ToString)
-                        MdtData.Rows(intCtr)("SORT_KEY") = "02_" & recKS.KisyuName.Trim.ToString
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 2
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "騎手"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recKS.KisyuCode.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recKS.KisyuName.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recKS.KisyuNameKana.Trim.ToString)
+                            MdtData.Rows(intCtr)("SORT_KEY") = "02_" & recKS.KisyuName.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else
@@ -675,14 +681,16 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recCH.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 3
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "調教師"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recCH.ChokyosiCode.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recCH.ChokyosiName.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recCH.ChokyosiNameKana.Trim.ToString)
-                        MdtData.Rows(intCtr)("SORT_KEY") = "03_" & recCH.ChokyosiName.Trim.ToString
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 3
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "調教師"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recCH.ChokyosiCode.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recCH.ChokyosiName.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recCH.ChokyosiNameKana.Trim.ToString)
+                            MdtData.Rows(intCtr)("SORT_KEY") = "03_" & recCH.ChokyosiName.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else
@@ -765,17 +773,19 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recBN.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 4
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "馬主"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recBN.BanusiCode.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recBN.BanusiName.Trim.ToString
-                        ' The hidden MASTER_NM2 column holds the other form of the name: the
-                        ' company name here, and the personal name in the company pass.
-                        MdtData.Rows(intCtr)("MASTER_NM2") = recBN.BanusiName_Co.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recBN.BanusiNameKana.Trim.ToString)
-                        MdtData.Rows(intCtr)("SORT_KEY") = "04_" & recBN.BanusiName.Trim.ToString
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 4
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "馬主"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recBN.BanusiCode.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recBN.BanusiName.Trim.ToString
+                            ' The hidden MASTER_NM2 column holds the other form of the name: the
+                            ' company name here, and the personal name in the company pass.
+                            MdtData.Rows(intCtr)("MASTER_NM2") = recBN.BanusiName_Co.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recBN.BanusiNameKana.Trim.ToString)
+                            MdtData.Rows(intCtr)("SORT_KEY") = "04_" & recBN.BanusiName.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else
@@ -864,15 +874,17 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recBN.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 4
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "馬主"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recBN.BanusiCode.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recBN.BanusiName_Co.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM2") = recBN.BanusiName.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recBN.BanusiNameKana.Trim.ToString)
-                        MdtData.Rows(intCtr)("SORT_KEY") = "04_" & recBN.BanusiName_Co.Trim.ToString
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 4
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "馬主"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recBN.BanusiCode.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recBN.BanusiName_Co.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM2") = recBN.BanusiName.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recBN.BanusiNameKana.Trim.ToString)
+                            MdtData.Rows(intCtr)("SORT_KEY") = "04_" & recBN.BanusiName_Co.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else
@@ -949,15 +961,17 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recBR.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 5
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "生産者"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recBR.BreederCode.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recBR.BreederName.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM2") = recBR.BreederName_Co.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recBR.BreederNameKana.Trim.ToString)
-                        MdtData.Rows(intCtr)("SORT_KEY") = "05_" & recBR.BreederName.Trim.ToString
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 5
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "生産者"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recBR.BreederCode.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recBR.BreederName.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM2") = recBR.BreederName_Co.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recBR.BreederNameKana.Trim.ToString)
+                            MdtData.Rows(intCtr)("SORT_KEY") = "05_" & recBR.BreederName.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else
@@ -1045,15 +1059,17 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recBR.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 5
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "生産者"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recBR.BreederCode.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recBR.BreederName_Co.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM2") = recBR.BreederName.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recBR.BreederNameKana.Trim.ToString)
-                        MdtData.Rows(intCtr)("SORT_KEY") = "05_" & recBR.BreederName_Co.Trim.ToString
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 5
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "生産者"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recBR.BreederCode.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recBR.BreederName_Co.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM2") = recBR.BreederName.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = GfnReplaceSpaceOne(recBR.BreederNameKana.Trim.ToString)
+                            MdtData.Rows(intCtr)("SORT_KEY") = "05_" & recBR.BreederName_Co.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else
@@ -1127,14 +1143,16 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recHN.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 6
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "繁殖馬"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recHN.HansyokuNum.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recHN.Bamei.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = recHN.BameiKana.Trim.ToString
-                        MdtData.Rows(intCtr)("SORT_KEY") = "06_" & recHN.Bamei.Trim.ToString
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 6
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "繁殖馬"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recHN.HansyokuNum.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recHN.Bamei.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = recHN.BameiKana.Trim.ToString
+                            MdtData.Rows(intCtr)("SORT_KEY") = "06_" & recHN.Bamei.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else
@@ -1208,15 +1226,17 @@ Public Class frmDBS0010
 
                     'データ区分が0の場合、リストへを追加しない
                     If recBT.head.DataKubun.Trim.ToString <> "0" Then
-                        MdtData.Rows.Add()
-                        intCtr = MdtData.Rows.Count - 1
-                        MdtData.Rows(intCtr)("CATEGORY_CD") = 7
-                        MdtData.Rows(intCtr)("CATEGORY_NM") = "系統情報"
-                        MdtData.Rows(intCtr)("MASTER_CD") = recBT.HansyokuNum.Trim.ToString
-                        MdtData.Rows(intCtr)("MASTER_NM") = recBT.KeitoName.Trim.ToString
-                        ' Bloodline rows have no kana, so the column is set to an empty string.
-                        MdtData.Rows(intCtr)("MASTER_NM_KANA") = ""
-                        MdtData.Rows(intCtr)("SORT_KEY") = "07_" & recBT.KeitoName.Trim.ToString
+                        Me.Invoke(New MethodInvoker(Sub()
+                            MdtData.Rows.Add()
+                            intCtr = MdtData.Rows.Count - 1
+                            MdtData.Rows(intCtr)("CATEGORY_CD") = 7
+                            MdtData.Rows(intCtr)("CATEGORY_NM") = "系統情報"
+                            MdtData.Rows(intCtr)("MASTER_CD") = recBT.HansyokuNum.Trim.ToString
+                            MdtData.Rows(intCtr)("MASTER_NM") = recBT.KeitoName.Trim.ToString
+                            ' Bloodline rows have no kana, so the column is set to an empty string.
+                            MdtData.Rows(intCtr)("MASTER_NM_KANA") = ""
+                            MdtData.Rows(intCtr)("SORT_KEY") = "07_" & recBT.KeitoName.Trim.ToString
+                        End Sub))
                         GsbRefreshdgvList(intCtr, RintColor)
                     End If
                 Else

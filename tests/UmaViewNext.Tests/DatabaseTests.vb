@@ -38,8 +38,17 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub Search_lists_the_names_starting_with_the_text_in_the_ticked_kinds()
-        Assert.Equal({"競走馬 アオゾラハート", "競走馬 アオゾラブルーム", "競走馬 アオゾラボーイ", "競走馬 アオゾララン", "馬主 アオゾラ"},
-                     Search("アオ", 1, 2, 3, 4, 5, 6, 7))
+        ' the list's rows are added on the page's own thread, where the grid reads them, not on the
+        ' search's worker
+        Dim frmSearch As frmDBS0010 = SearchPage()
+        Dim dtList As DataTable = CType(frmSearch.dgvList.DataSource, DataTable)
+        Dim blnOffThread As Boolean
+        Dim subChanged As DataRowChangeEventHandler = Sub() blnOffThread = blnOffThread OrElse frmSearch.InvokeRequired
+        AddHandler dtList.RowChanged, subChanged
+        Dim strFound() As String = Search("アオ", 1, 2, 3, 4, 5, 6, 7)
+        RemoveHandler dtList.RowChanged, subChanged
+        Assert.Equal({"競走馬 アオゾラハート", "競走馬 アオゾラブルーム", "競走馬 アオゾラボーイ", "競走馬 アオゾララン", "馬主 アオゾラ"}, strFound)
+        Assert.False(blnOffThread)
         ' an owner whose company name is its name is listed once
         Assert.Equal({"騎手 星野　健", "馬主 星野　健"}, Search("星野", 1, 2, 3, 4, 5, 6, 7))
         Assert.Equal(5, Search("株式会社", 4).Length)
