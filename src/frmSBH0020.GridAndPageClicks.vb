@@ -556,9 +556,6 @@ Partial Public Class frmSBH0020
 
         Catch ex As Exception
             GsbError(ex.ToString)
-            ' Unlike the other handlers, this one reports the error and then rethrows it to the
-            ' caller.
-            Throw ex
         Finally
             Me.Cursor = Cursors.Default
         End Try
