@@ -100,11 +100,12 @@ Partial Public Class frmSBH0020
 			'出馬表データ作成--------------------------------------------
 			For intCnt As Integer = 0 To Me.MMainDtlData.Rows.Count - 1
 
-				' A row with a blank KettoNum is an empty slot. It still gets controls and a
-				' column so slot numbers stay aligned with row positions, but its cells are left
-				' unset.
+				' A row with a blank KettoNum is an empty slot. It still gets controls, made again
+				' empty, and a column so slot numbers stay aligned with row positions, but its
+				' cells are left unset.
 				If Cmn.GfnCStr(Me.MMainDtlData.Rows(intCnt)("KettoNum").ToString().Trim()) = "" Then
 
+					sbDeleteBacyuCtrlTate(iCntUma, pnlTateShutsubahyoSub)
 					sbMakeBacyuCtrlTate(iCntUma, pnlTateShutsubahyoSub)
 
 					'列情報ｾｯﾄ

@@ -112,11 +112,13 @@ Partial Public Class frmSBH0020
                             vSyussoTotal = vSyussoTotal + 1
 
                             ' A row without KettoNum still uses up a slot and counts toward
-                            ' vSyussoTotal. None of its controls are written here, and it joins the
-                            ' last ordering list, with "", "0" and "1".
+                            ' vSyussoTotal. Its column is made again empty, and it joins the last
+                            ' ordering list, with "", "0" and "1".
                             ReDim Preserve vTorisukiArray(vCnt_Torisuki)
                             vTorisukiArray(vCnt_Torisuki) = GfnCStr(vRecActive)
                             vCnt_Torisuki = vCnt_Torisuki + 1
+                            sbDeleteBacyuCtrlTate(vRecActive, .pnlTateShutsubahyoSub)
+                            sbMakeBacyuCtrlTate(vRecActive, .pnlTateShutsubahyoSub)
                             vRecActive = vRecActive + 1
                         Else
                             '競走馬名が設定されている場合
@@ -661,7 +663,9 @@ Partial Public Class frmSBH0020
                         If GfnCStr(MMainDtlData.Rows(vLoopCnt1).Item("KettoNum").ToString.Trim) = "" Then
 
                             ' A row without KettoNum still uses up a slot number, so later runners
-                            ' keep their row position. Its controls are not written here.
+                            ' keep their row position. Its column is made again empty.
+                            sbDeleteBacyuCtrlTate(vRecActive, .pnlTateShutsubahyoSub)
+                            sbMakeBacyuCtrlTate(vRecActive, .pnlTateShutsubahyoSub)
                             vRecActive = vRecActive + 1
                         Else
 

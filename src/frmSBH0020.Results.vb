@@ -204,11 +204,12 @@ Partial Public Class frmSBH0020
             For i As Integer = 0 To MMainDtlData.Rows.Count - 1
 
                 If (GfnCStr(MMainDtlData.Rows.Item(i).Item("KettoNum").ToString.Trim)) = "" Then
-                    ' A row with an empty KettoNum still takes a column number and a column. It
-                    ' gets no data and joins the last ordering group.
+                    ' A row with an empty KettoNum still takes a column number and a column, made
+                    ' again empty. It gets no data and joins the last ordering group.
                     ReDim Preserve TorisukiHidden(TorisukiCnt)
                     TorisukiHidden(TorisukiCnt) = GfnCStr(SetCnt)
                     TorisukiCnt += 1
+                    Call sbDeleteBacyuCtrlTate(SetCnt, pnlTateShutsubahyoSub)
                     Call sbMakeBacyuCtrlTate(SetCnt, pnlTateShutsubahyoSub)
 
                     MdtKekka.Columns.Add("Uma" & SetCnt.ToString)

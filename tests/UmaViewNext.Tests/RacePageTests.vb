@@ -371,6 +371,23 @@ Public Class RacePageTests
         Assert.Equal("曇", frmRace.lblTenki.Text)
         Assert.Equal("☆桜庭", Cell(frmRace.dgvTateShutsubahyo, 3, 2))
         Assert.Equal("取消", Cell(frmRace.dgvTateShutsubahyo, 6, 1))
+        ' a runner record without its horse (horse number 00) that arrives for an open page gets the
+        ' first column, empty, in each view, not the horse that stood there
+        Const BLANK As String = "2026110105040112"
+        Store(Rec(1272, 1, "RA7", 4, "20261101", 12, BLANK, 611, "0000", 698, "1600", 706, "11", 874, "1500", 882, "0303"))
+        For i As Integer = 1 To 3
+            Store(Rec(555, 1, "SE7", 4, "20261101", 12, BLANK, 28, i.ToString, 29, i.ToString("00"), 31, "20258200" & i.ToString("00"), 41, "テストホース" & i,
+                      289, "550", 332, "0", 335, i.ToString("00")))
+        Next
+        For Each strView As String In {"btnOdds1", "btnShutsubaHyo", "btnKekka", "btnHarai"}
+            Store(Rec(555, 1, "SE0", 4, "20261101", 12, BLANK, 28, "0", 29, "00"))
+            frmRace = Open(BLANK)
+            CType(frmRace.Controls.Find(strView, True).Single, Button).PerformClick()
+            Store(Rec(555, 1, "SE7", 4, "20261101", 12, BLANK, 28, "0", 29, "00"))
+            P.Main.GsbRealtimeFormReload("0B12")
+            Assert.Equal({"", ""}, {frmRace.pnlTateShutsubahyoSub.Controls("lblUmaban1").Text, frmRace.pnlTateShutsubahyoSub.Controls("pnlUmaban1").Controls("txtUmaMei1").Text})
+            P.Main.TlStrpLblExitMenu.PerformClick()
+        Next
     End Sub
 
 End Class
